@@ -1,0 +1,33 @@
+Imports MySql.Data.MySqlClient
+
+Partial Public Class Form1
+    Inherits Form
+
+#Region "Functions"
+    Public Function ultusu() As Integer
+        Dim v As Integer
+        Dim PaC As New MySqlCommand
+        Dim ReD As IDataReader
+
+        If DBCon IsNot Nothing Then DBCon.Close()
+        DBCon.Open()
+        PaC.Connection = DBCon
+        PaC.CommandText = "select * from usuarios"
+        PaC.CommandType = CommandType.Text
+        ReD = PaC.ExecuteReader
+
+        ' Each row overwrites v, so it ends holding the id of the last row read.
+        While ReD.Read()
+            v = CInt(Val(ReD.Item("id")))
+        End While
+
+        ReD.Close()
+        ReD = Nothing
+        DBCon.Close()
+
+        ' With no rows v stays 0, so the first user gets 1.
+        ultusu = v + 1
+    End Function
+
+#End Region
+End Class
