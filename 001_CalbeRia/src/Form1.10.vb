@@ -56,6 +56,114 @@ Partial Public Class Form1
         DBCon2.Close()
 
     End Sub
+    Public Sub llenarsecciones2()
+
+        listusu.seccion.Items.Clear()
+
+        If My.Settings.idioma = "1" Then
+            listusu.seccion.Items.Add("Escoja Sección")
+        ElseIf My.Settings.idioma = "2" Then
+            listusu.seccion.Items.Add("Choose Section")
+        Else
+            listusu.seccion.Items.Add("Escoja Sección")
+        End If
+
+        listusu.seccion.SelectedIndex = 0
+
+        ' DBCon2, because the listusu row load changes departamento while its own DBCon reader is
+        ' still open.
+        If Not DBCon2 Is Nothing Then DBCon2.Close()
+        DBCon2.Open()
+
+        Dim mydata As IDataReader
+        Dim cmd2 As New MySqlCommand
+        cmd2.Connection = DBCon2
+        cmd2.CommandText = "SELECT * FROM secciones where ndepartamento = @ndepartamento"
+        cmd2.Parameters.AddWithValue("@ndepartamento", CStr(listusu.departamento.SelectedIndex))
+        cmd2.CommandType = CommandType.Text
+        Try
+            mydata = cmd2.ExecuteReader
+        Catch ex As Exception
+            Call ADD_aVISO("Error " & ex.ToString)
+            Exit Sub
+        End Try
+
+        Do While mydata.Read
+            listusu.seccion.Items.Add(mydata.Item("id") & " - " & mydata.Item("seccion"))
+        Loop
+
+        mydata = Nothing
+        DBCon2.Close()
+
+    End Sub
+    ''' <summary>
+    ''' Refills every department combo: a placeholder at index 0, then "id - descripcion" ordered by
+    ''' id, so the list index equals the department id.
+    ''' </summary>
+    Public Sub llenardepartamentos()
+
+        listusu.departamento.Items.Clear()
+        alta_usuarios.departamento.Items.Clear()
+        fichemp.departamento.Items.Clear()
+        secciones.depsec.Items.Clear()
+        secciones.depsecn.Items.Clear()
+
+        Select Case My.Settings.idioma
+            Case "1"
+                listusu.departamento.Items.Add("Escoja Departamento")
+                alta_usuarios.departamento.Items.Add("Escoja Departamento")
+                fichemp.departamento.Items.Add("0 - Todos los Departamentos")
+                secciones.depsec.Items.Add("Escoja Departamento")
+                secciones.depsecn.Items.Add("Escoja Departamento")
+            Case "2"
+                listusu.departamento.Items.Add("Choose Department")
+                alta_usuarios.departamento.Items.Add("Choose Department")
+                fichemp.departamento.Items.Add("0 - All Departments")
+                secciones.depsec.Items.Add("Choose Department")
+                secciones.depsecn.Items.Add("Choose Department")
+            Case Else
+                listusu.departamento.Items.Add("Escoja Departamento")
+                alta_usuarios.departamento.Items.Add("Escoja Departamento")
+                fichemp.departamento.Items.Add("0 - Todos los Departamentos")
+                secciones.depsec.Items.Add("Escoja Departamento")
+                secciones.depsecn.Items.Add("Escoja Departamento")
+        End Select
+
+        ' Set before the reader opens: each change runs a handler that reopens DBCon or DBCon2.
+        listusu.departamento.SelectedIndex = 0
+        alta_usuarios.departamento.SelectedIndex = 0
+        fichemp.departamento.SelectedIndex = 0
+        secciones.depsec.SelectedIndex = 0
+        secciones.depsecn.SelectedIndex = 0
+
+        If Not DBCon Is Nothing Then DBCon.Close()
+        DBCon.Open()
+
+        Dim mydata As IDataReader
+        Dim cmd As New MySqlCommand
+        cmd.Connection = DBCon
+        cmd.CommandText = "SELECT * FROM departamentos ORDER BY id"
+        cmd.CommandType = CommandType.Text
+        Try
+            mydata = cmd.ExecuteReader
+        Catch ex As Exception
+            Call ADD_aVISO("Error - " & ex.ToString)
+            Exit Sub
+        End Try
+
+        Do While mydata.Read
+            listusu.departamento.Items.Add(mydata.Item("id") & " - " & mydata.Item("descripcion"))
+            alta_usuarios.departamento.Items.Add(mydata.Item("id") & " - " & mydata.Item("descripcion"))
+            fichemp.departamento.Items.Add(mydata.Item("id") & " - " & mydata.Item("descripcion"))
+            secciones.depsec.Items.Add(mydata.Item("id") & " - " & mydata.Item("descripcion"))
+            secciones.depsecn.Items.Add(mydata.Item("id") & " - " & mydata.Item("descripcion"))
+        Loop
+
+        mydata.Close()
+        mydata = Nothing
+        DBCon.Close()
+
+    End Sub
     Public Sub llenarseccionesalta()
 
         alta_usuarios.seccion.Items.Clear()
@@ -447,18 +555,18 @@ Partial Public Class Form1
     Private Sub SHOWDATA2()
 
 
-        altausuario.horarioALTA.Items.Clear()
+        alta_usuarios.horario.Items.Clear()
 
 
         If My.Settings.idioma = "1" Then
-            altausuario.horarioALTA.Items.Add("Escoja Sección")
+            alta_usuarios.horario.Items.Add("Escoja Sección")
         ElseIf My.Settings.idioma = "2" Then
-            altausuario.horarioALTA.Items.Add("Choose Section")
+            alta_usuarios.horario.Items.Add("Choose Section")
         Else
-            altausuario.horarioALTA.Items.Add("Escoja Sección")
+            alta_usuarios.horario.Items.Add("Escoja Sección")
         End If
 
-        altausuario.horarioALTA.SelectedIndex = 0
+        alta_usuarios.horario.SelectedIndex = 0
 
         If Not DBCon Is Nothing Then DBCon.Close()
         DBCon.Open()

@@ -610,6 +610,105 @@ aqui:
 
     End Sub
     '********************************************************************************************************************************************
+    'Actualizar horario (listhorarios >> Guardar Cambios)
+    Public Sub actualizarhorario(ByVal id As Integer)
+
+        With listhorarios
+            Dim labo_0, labo_1, labo_2, labo_3, labo_4, labo_5, labo_6 As Integer
+
+            If .labo_0.Checked Then
+                labo_0 = 1
+            End If
+
+            If .labo_1.Checked Then
+                labo_1 = 1
+            End If
+
+            If .labo_2.Checked Then
+                labo_2 = 1
+            End If
+
+            If .labo_3.Checked Then
+                labo_3 = 1
+            End If
+
+            If .labo_4.Checked Then
+                labo_4 = 1
+            End If
+
+            If .labo_5.Checked Then
+                labo_5 = 1
+            End If
+
+            If .labo_6.Checked Then
+                labo_6 = 1
+            End If
+
+            If DBCon IsNot Nothing Then
+                DBCon.Close()
+            End If
+
+            DBCon.Open()
+
+            ' Same column-to-control mapping as insertnhorario.
+            Dim query As String = "UPDATE horarios SET alias=@ali" _
+            & ",LHE1=@hentr1_0,LHS1=@hsal1_0,LHE2=@hentr2_0,LHS2=@hsal2_0,LL=@labo_0" _
+            & ",MHE1=@hentr1_1,MHS1=@hsal1_1,MHE2=@hentr2_1,MHS2=@hsal2_1,ML=@labo_1" _
+            & ",XHE1=@hentr1_2,XHS1=@hsal1_2,XHE2=@hentr2_2,XHS2=@hsal2_2,XL=@labo_2" _
+            & ",JHE1=@hentr1_3,JHS1=@hsal1_3,JHE2=@hentr2_3,JHS2=@hsal2_3,JL=@labo_3" _
+            & ",VHE1=@hentr1_4,VHS1=@hsal1_4,VHE2=@hentr2_4,VHS2=@hsal2_4,VL=@labo_4" _
+            & ",SHE1=@hentr1_5,SHS1=@hsal1_5,SHE2=@hentr2_5,SHS2=@hsal2_5,SL=@labo_5" _
+            & ",DHE1=@hentr1_6,DHS1=@hsal1_6,DHE2=@hentr2_6,DHS2=@hsal2_6,DL=@labo_6" _
+            & " WHERE id = @id"
+
+            Dim cmd As New MySqlCommand
+            cmd.CommandText = query
+            cmd.Parameters.AddWithValue("@ali", .ali.Text)
+            cmd.Parameters.AddWithValue("@hentr1_0", .hentr1_0.Text)
+            cmd.Parameters.AddWithValue("@hsal1_0", .hsal1_0.Text)
+            cmd.Parameters.AddWithValue("@hentr2_0", .hentr2_0.Text)
+            cmd.Parameters.AddWithValue("@hsal2_0", .hsal2_0.Text)
+            cmd.Parameters.AddWithValue("@labo_0", CStr(labo_0))
+            cmd.Parameters.AddWithValue("@hentr1_1", .hentr1_1.Text)
+            cmd.Parameters.AddWithValue("@hsal1_1", .hsal1_1.Text)
+            cmd.Parameters.AddWithValue("@hentr2_1", .hentr2_1.Text)
+            cmd.Parameters.AddWithValue("@hsal2_1", .hsal2_1.Text)
+            cmd.Parameters.AddWithValue("@labo_1", CStr(labo_1))
+            cmd.Parameters.AddWithValue("@hentr1_2", .hentr1_2.Text)
+            cmd.Parameters.AddWithValue("@hsal1_2", .hsal1_2.Text)
+            cmd.Parameters.AddWithValue("@hentr2_2", .hentr2_2.Text)
+            cmd.Parameters.AddWithValue("@hsal2_2", .hsal2_2.Text)
+            cmd.Parameters.AddWithValue("@labo_2", CStr(labo_2))
+            cmd.Parameters.AddWithValue("@hentr1_3", .hentr1_3.Text)
+            cmd.Parameters.AddWithValue("@hsal1_3", .hsal1_3.Text)
+            cmd.Parameters.AddWithValue("@hentr2_3", .hentr2_3.Text)
+            cmd.Parameters.AddWithValue("@hsal2_3", .hsal2_3.Text)
+            cmd.Parameters.AddWithValue("@labo_3", CStr(labo_3))
+            cmd.Parameters.AddWithValue("@hentr1_4", .hentr1_4.Text)
+            cmd.Parameters.AddWithValue("@hsal1_4", .hsal1_4.Text)
+            cmd.Parameters.AddWithValue("@hentr2_4", .hentr2_4.Text)
+            cmd.Parameters.AddWithValue("@hsal2_4", .hsal2_4.Text)
+            cmd.Parameters.AddWithValue("@labo_4", CStr(labo_4))
+            cmd.Parameters.AddWithValue("@hentr1_5", .hentr1_5.Text)
+            cmd.Parameters.AddWithValue("@hsal1_5", .hsal1_5.Text)
+            cmd.Parameters.AddWithValue("@hentr2_5", .hentr2_5.Text)
+            cmd.Parameters.AddWithValue("@hsal2_5", .hsal2_5.Text)
+            cmd.Parameters.AddWithValue("@labo_5", CStr(labo_5))
+            cmd.Parameters.AddWithValue("@hentr1_6", .hentr1_6.Text)
+            cmd.Parameters.AddWithValue("@hsal1_6", .hsal1_6.Text)
+            cmd.Parameters.AddWithValue("@hentr2_6", .hentr2_6.Text)
+            cmd.Parameters.AddWithValue("@hsal2_6", .hsal2_6.Text)
+            cmd.Parameters.AddWithValue("@labo_6", CStr(labo_6))
+            cmd.Parameters.AddWithValue("@id", id)
+            cmd.CommandType = CommandType.Text
+            cmd.Connection = DBCon
+            cmd.ExecuteNonQuery()
+
+            DBCon.Close()
+        End With
+
+    End Sub
+    '********************************************************************************************************************************************
     'llenar NUm selector de numero de hor
     Sub llenarnumhorarios()
 

@@ -97,7 +97,7 @@ Partial Public Class Form1
             ' The user code is the text of the selected list entry up to its first space, compared
             ' in lower case.
             lsz = Len(.usuarioslistados.SelectedItem.ToString())
-            For c = 1 To lsz
+            For c As Integer = 1 To lsz
                 ctexto = Mid(.usuarioslistados.SelectedItem.ToString(), c, 1)
                 If ctexto = " " Then
                     sccad = Mid(.usuarioslistados.SelectedItem.ToString(), 1, c - 1)
@@ -255,7 +255,7 @@ Partial Public Class Form1
         DBCon.Close()
 
     End Sub
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' The timers are stopped first so no tick runs while the form closes. Hiding the tray icon
         ' removes it from the notification area at exit.

@@ -430,6 +430,26 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
+    ''' Builds constr for the BSO database from the stored server and password (always as root, as in
+    ''' CrearBD) and creates the three connections, left closed. When the database can't be opened, the
+    ''' setup window CrearBD is shown: it creates BSO and stores server and password, and the program then
+    ''' ends, to be started again.
+    ''' </summary>
+    Private Sub Conexion()
+        constr = "server=" & serv & ";uid=root;password=" & PASS & ";database=BSO"
+        DBCon = New MySqlConnection(constr)
+        DBCon2 = New MySqlConnection(constr)
+        DBCon3 = New MySqlConnection(constr)
+        Try
+            DBCon.Open()
+            DBCon.Close()
+        Catch ex As Exception
+            ADD_aVISO("Error - " + ex.Message)
+            CrearBD.ShowDialog()
+            End
+        End Try
+    End Sub
+    ''' <summary>
     ''' Only opens and closes to try the link; failures are ignored. dbCon_ext is assigned before
     ''' Open, so later calls have an object even when the open failed.
     ''' </summary>

@@ -11,7 +11,7 @@ Partial Public Class Form1
     ''' an admin code if none is set, then contact the I.A.D. service. Each step reads settings or
     ''' globals filled in by the steps before it.
     ''' </summary>
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Each MkDir has its own Try, so an error such as the folder already existing does not
             ' stop the others. The parent folder comes first so the subfolders can be created

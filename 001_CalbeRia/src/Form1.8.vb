@@ -460,6 +460,42 @@ Partial Public Class Form1
             .TextBox4.Text = tvalor
         End With
     End Sub
+    ''' <summary>
+    ''' Fills parametros.ComboBox1-ComboBox12 with a placeholder and then every terminal, so the
+    ''' indexes carparam selects exist.
+    ''' </summary>
+    Public Sub llenarterminales()
+        Dim terminales As New List(Of String)
+        Select Case My.Settings.idioma
+            Case "1"
+                terminales.Add("Ninguno")
+            Case "2"
+                terminales.Add("None")
+            Case Else
+                terminales.Add("Ninguno")
+        End Select
+        If DBCon IsNot Nothing Then DBCon.Close()
+        DBCon.Open()
+        Dim cmd As New MySqlCommand("SELECT * FROM confiterminales ORDER BY id", DBCon)
+        Dim reader As IDataReader
+        Try
+            reader = cmd.ExecuteReader
+            While reader.Read
+                terminales.Add(reader("id") & " - " & reader("descripcion"))
+            End While
+            reader.Close()
+        Catch ex As Exception
+            ADD_aVISO("Error - " & ex.ToString)
+        End Try
+        DBCon.Close()
+        With parametros
+            For Each combo As ComboBox In New ComboBox() {.ComboBox1, .ComboBox2, .ComboBox3, .ComboBox4, .ComboBox5, .ComboBox6, .ComboBox7, .ComboBox8, .ComboBox9, .ComboBox10, .ComboBox11, .ComboBox12}
+                combo.Items.Clear()
+                combo.Items.AddRange(terminales.ToArray())
+                combo.SelectedIndex = 0
+            Next
+        End With
+    End Sub
 
 
 #Region "Form Designer"

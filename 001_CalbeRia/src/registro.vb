@@ -169,7 +169,7 @@ Public Class registro
         End If
 
 
-        If empresa.Text = "" Then
+        If registradoa.Text = "" Then
             Select Case My.Settings.idioma
                 Case "1"
                     MsgBox("Introduzca empresa, por favor.")
@@ -184,7 +184,7 @@ Public Class registro
 
         My.Settings.prueba = "1"
         My.Settings.email = email.Text
-        My.Settings.empresa = empresa.Text
+        My.Settings.empresa = registradoa.Text
         My.Settings.maquina = nmaquina.Text
         ' Now.Date drops the time of day, so only the start date of the trial is stored.
         My.Settings.f_prueba = Now.Date

@@ -9,6 +9,8 @@ Public Module Modales
     Public Mensajes As New List(Of String)
     Public Respuesta As DialogResult = DialogResult.OK
     Public Manejar As Action(Of Form)
+    ''' <summary>When set, each message is also appended to this file (for a child process).</summary>
+    Public Registro As String
     Private hilo As Control
     Private atendidos As New HashSet(Of Form)
 
@@ -54,17 +56,23 @@ Public Module Modales
     End Sub
 
     Private Sub Atender(ByVal sender As Object, ByVal e As EventArgs)
-        atendidos.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                If Registro <> "" Then IO.File.AppendAllText(Registro, Mensajes.Last() & vbLf)
                 f.DialogResult = Respuesta
             ElseIf Manejar IsNot Nothing AndAlso atendidos.Add(f) Then
+                RemoveHandler f.VisibleChanged, AddressOf Oculta
+                AddHandler f.VisibleChanged, AddressOf Oculta
                 Dim m As Action(Of Form) = Manejar
                 hilo.BeginInvoke(New MethodInvoker(Sub() m(f)))
             End If
         Next
+    End Sub
+
+    Private Sub Oculta(ByVal sender As Object, ByVal e As EventArgs)
+        If Not CType(sender, Form).Visible Then atendidos.Remove(CType(sender, Form))
     End Sub
 
 End Module

@@ -1,0 +1,9 @@
+''' <summary>
+''' Send a message to the terminal. Only shown with ShowDialog; the device command is not known.
+''' </summary>
+Public Class enmsg
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Hide()
+    End Sub
+End Class

@@ -1,0 +1,6 @@
+''' <summary>
+''' Registrar Incidencia: opened by Form1's RegistrarIncidencia menu item; the code uses no members.
+''' </summary>
+Public Class listinci
+
+End Class

@@ -1,0 +1,9 @@
+''' <summary>
+''' Terminal type dialog. Only shown with ShowDialog; no Form1 method belongs to it.
+''' </summary>
+Public Class tipo_term
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Hide()
+    End Sub
+End Class

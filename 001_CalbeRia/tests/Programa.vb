@@ -1,0 +1,89 @@
+Imports MySql.Data.MySqlClient
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helper: the program's default forms, a scratch working directory for its settings files,
+''' the MariaDB login of .ci/mariadb, and a start of the program as a user meets it.
+''' </summary>
+Public Module Programa
+
+    Public ReadOnly Clave As String = If(Environment.GetEnvironmentVariable("BSO_DB_PASSWORD"), "bso")
+    Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "calberia_" & Guid.NewGuid().ToString("N"))
+
+    Friend ReadOnly Property F As CalbeRia.My.MyProject.MyForms
+        Get
+            Return CalbeRia.My.MyProject.Forms
+        End Get
+    End Property
+
+    Friend ReadOnly Property Ajustes As CalbeRia.My.MySettings
+        Get
+            Return CalbeRia.My.MySettings.Default
+        End Get
+    End Property
+
+    ''' <summary>A value read with the test's own connection, as root on 127.0.0.1.</summary>
+    Public Function Valor(ByVal sql As String, ParamArray args() As Object) As Object
+        Using con As New MySqlConnection("server=127.0.0.1;uid=root;password=" & Clave & ";database=BSO")
+            con.Open()
+            Dim cmd As New MySqlCommand(sql, con)
+            For i As Integer = 0 To args.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, args(i))
+            Next
+            Return cmd.ExecuteScalar()
+        End Using
+    End Function
+
+    ''' <summary>A new install: no BSO database, default settings, an empty settings folder.</summary>
+    Public Sub InstalacionNueva()
+        Using con As New MySqlConnection("server=127.0.0.1;uid=root;password=" & Clave)
+            con.Open()
+            Call New MySqlCommand("DROP DATABASE IF EXISTS BSO", con).ExecuteNonQuery()
+        End Using
+        Directory.SetCurrentDirectory(Directory.CreateDirectory(Path.Combine(Carpeta, Guid.NewGuid().ToString("N"))).FullName)
+        AjustesPorDefecto()
+    End Sub
+
+    Public Sub AjustesPorDefecto()
+        For Each p As Configuration.SettingsProperty In Ajustes.Properties
+            Ajustes(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Answers the start-up dialogs as a new user does: CrearBD with this machine's server and root
+    ''' password, the registration dialog with a trial (Versión de Prueba), and the first admin-code
+    ''' dialog with codigo.
+    ''' </summary>
+    Public Sub PruebaYCodigos(ByVal f As Form, Optional ByVal codigo As String = "1234")
+        If TypeOf f Is CrearBD Then
+            Dim c As CrearBD = CType(f, CrearBD)
+            c.serv.Text = "localhost"
+            c.pass.Text = Clave
+            c.Button1.PerformClick()
+        ElseIf TypeOf f Is registro Then
+            Dim r As registro = CType(f, registro)
+            r.email.Text = "prueba@example.com"
+            r.registradoa.Text = "Empresa de Prueba"
+            r.Button3.PerformClick()
+        ElseIf TypeOf f Is codadminusu Then
+            Dim c As codadminusu = CType(f, codadminusu)
+            c.TextBox1.Text = codigo
+            c.TextBox2.Text = codigo
+            c.Button1.PerformClick()
+            c.TextBox3.Text = "9999"
+            c.TextBox4.Text = "9999"
+            c.Button2.PerformClick()
+            c.Button3.PerformClick()
+        End If
+    End Sub
+
+    ''' <summary>Starts the program's main window, answering its start-up dialogs with responder.</summary>
+    Public Sub Arrancar(ByVal responder As Action(Of Form))
+        Manejar = responder
+        F.Form1.Show()
+        Esperar(500)
+    End Sub
+
+End Module
