@@ -6,9 +6,9 @@ cd "$(dirname "$0")"
 dotnet build BSO.slnx || exit 1
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 log=$(mktemp)
-MONO_IOMAP=all xvfb-run -a mono "$runner" 002_InstaladorBSOF/tests/bin/Debug/net48/InstaladorBSOF.Tests.dll 2>&1 | tee -a "$log"
+MONO_IOMAP=all xvfb-run -a mono "$runner" 002_InstaladorBSOF/tests/bin/Debug/net48/InstaladorBSOF.Tests.dll -noappdomain 2>&1 | tee -a "$log"
 rc1=$?
-xvfb-run -a mono "$runner" 001_CalbeRia/tests/bin/Debug/net48/CalbeRia.Tests.exe 2>&1 | tee -a "$log"
+xvfb-run -a mono "$runner" 001_CalbeRia/tests/bin/Debug/net48/CalbeRia.Tests.exe -noappdomain 2>&1 | tee -a "$log"
 rc2=$?
 total=$(grep -o 'Total: [0-9]*' "$log" | awk '{s+=$2} END {print s+0}')
 failed=$(grep -o 'Errors: [0-9]*, Failed: [0-9]*' "$log" | awk '{gsub(",","");s+=$2+$4} END {print s+0}')

@@ -1463,6 +1463,10 @@ ok2:
         iad.Visible = False
         iadok.Visible = True
 
+        ' Under Mono a form that is hidden and shown again while a modal dialog is open (registro,
+        ' Timer9) stays disabled after that dialog closes, so the window is enabled once start-up ends.
+        Me.Enabled = True
+
     End Sub
 
 End Class

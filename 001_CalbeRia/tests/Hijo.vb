@@ -9,7 +9,7 @@ Public Module Hijo
         Registro = "mensajes.txt"
         EnUI(Sub()
                  AjustesPorDefecto()
-                 Arrancar(Sub(f) PruebaYCodigos(f))
+                 Arrancar(Sub(v) PruebaYCodigos(v))
                  Esperar(60000)
              End Sub)
     End Sub

@@ -9,6 +9,7 @@ Imports MySql.Data.MySqlClient
 Public Module Programa
 
     Public ReadOnly Clave As String = If(Environment.GetEnvironmentVariable("BSO_DB_PASSWORD"), "bso")
+    Public ReadOnly Servidor As String = If(Environment.GetEnvironmentVariable("BSO_DB_SERVER"), "localhost")
     Public ReadOnly Carpeta As String = Path.Combine(Path.GetTempPath(), "calberia_" & Guid.NewGuid().ToString("N"))
 
     Friend ReadOnly Property F As CalbeRia.My.MyProject.MyForms
@@ -25,7 +26,7 @@ Public Module Programa
 
     ''' <summary>A value read with the test's own connection, as root on 127.0.0.1.</summary>
     Public Function Valor(ByVal sql As String, ParamArray args() As Object) As Object
-        Using con As New MySqlConnection("server=127.0.0.1;uid=root;password=" & Clave & ";database=BSO")
+        Using con As New MySqlConnection("server=" & Servidor & ";uid=root;password=" & Clave & ";database=BSO")
             con.Open()
             Dim cmd As New MySqlCommand(sql, con)
             For i As Integer = 0 To args.Length - 1
@@ -35,9 +36,17 @@ Public Module Programa
         End Using
     End Function
 
+    ''' <summary>A value read with the test's own connection to the server, outside BSO.</summary>
+    Public Function ValorSinBase(ByVal sql As String) As Object
+        Using con As New MySqlConnection("server=" & Servidor & ";uid=root;password=" & Clave)
+            con.Open()
+            Return New MySqlCommand(sql, con).ExecuteScalar()
+        End Using
+    End Function
+
     ''' <summary>A new install: no BSO database, default settings, an empty settings folder.</summary>
     Public Sub InstalacionNueva()
-        Using con As New MySqlConnection("server=127.0.0.1;uid=root;password=" & Clave)
+        Using con As New MySqlConnection("server=" & Servidor & ";uid=root;password=" & Clave)
             con.Open()
             Call New MySqlCommand("DROP DATABASE IF EXISTS BSO", con).ExecuteNonQuery()
         End Using
@@ -56,19 +65,19 @@ Public Module Programa
     ''' password, the registration dialog with a trial (Versión de Prueba), and the first admin-code
     ''' dialog with codigo.
     ''' </summary>
-    Public Sub PruebaYCodigos(ByVal f As Form, Optional ByVal codigo As String = "1234")
-        If TypeOf f Is CrearBD Then
-            Dim c As CrearBD = CType(f, CrearBD)
-            c.serv.Text = "localhost"
+    Public Sub PruebaYCodigos(ByVal v As Form, Optional ByVal codigo As String = "1234")
+        If TypeOf v Is CrearBD Then
+            Dim c As CrearBD = CType(v, CrearBD)
+            c.serv.Text = Servidor
             c.pass.Text = Clave
             c.Button1.PerformClick()
-        ElseIf TypeOf f Is registro Then
-            Dim r As registro = CType(f, registro)
+        ElseIf TypeOf v Is registro Then
+            Dim r As registro = CType(v, registro)
             r.email.Text = "prueba@example.com"
             r.registradoa.Text = "Empresa de Prueba"
             r.Button3.PerformClick()
-        ElseIf TypeOf f Is codadminusu Then
-            Dim c As codadminusu = CType(f, codadminusu)
+        ElseIf TypeOf v Is codadminusu Then
+            Dim c As codadminusu = CType(v, codadminusu)
             c.TextBox1.Text = codigo
             c.TextBox2.Text = codigo
             c.Button1.PerformClick()
@@ -79,11 +88,42 @@ Public Module Programa
         End If
     End Sub
 
-    ''' <summary>Starts the program's main window, answering its start-up dialogs with responder.</summary>
+    ''' <summary>
+    ''' Starts the program's main window, as the program does, answering its start-up dialogs with
+    ''' responder, and waits while Timer9 keeps it hidden behind the start events window. A main
+    ''' window still open from an earlier start is closed first (activated before, since Mono closes
+    ''' no form while another, modal one, is the active form).
+    ''' </summary>
     Public Sub Arrancar(ByVal responder As Action(Of Form))
+        F.Form1.Activate()
+        F.Form1.Close()
         Manejar = responder
         F.Form1.Show()
-        Esperar(500)
+        Manejar = Nothing
+
+        Dim fin As Date = Now.AddSeconds(15)
+        Do While F.Form1.Timer9.Enabled AndAlso Now < fin
+            Esperar(100)
+        Loop
+    End Sub
+
+    ''' <summary>A new install with its database made by CrearBD, the program's own setup window.</summary>
+    Public Sub BaseDeDatosNueva()
+        InstalacionNueva()
+        F.CrearBD.Show()
+        PruebaYCodigos(F.CrearBD)
+        Mensajes.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' The main window for the job tests: started once on a new database, with a trial and the admin
+    ''' code 1234, as a new user starts it.
+    ''' </summary>
+    Public Sub Iniciado()
+        If F.Form1.Visible AndAlso Ajustes.prueba = "1" Then Return
+        BaseDeDatosNueva()
+        Arrancar(Sub(v) PruebaYCodigos(v))
+        Mensajes.Clear()
     End Sub
 
 End Module

@@ -66,7 +66,7 @@ Public Class InstaladorTests
 
     ''' <summary>The placeholder data folder of stubs/, as the README lays it beside the installer.</summary>
     Private Shared Sub CopiarDatos()
-        Dim stubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "InstaladorBSOF", "data"))
+        Dim stubs As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(New Uri(GetType(InstaladorTests).Assembly.CodeBase).LocalPath), "..", "..", "..", "..", "..", "stubs", "InstaladorBSOF", "data"))
         Directory.CreateDirectory("data")
         For Each archivo In Directory.GetFiles(stubs)
             File.Copy(archivo, Path.Combine("data", Path.GetFileName(archivo)))
