@@ -1,6 +1,7 @@
 Imports System.Diagnostics
 
 ''' <summary>Start-up of the program: database setup on a new install, trial, splash, main window.</summary>
+<Collection("Programa")>
 Public Class ArranqueTests
 
     <Fact>

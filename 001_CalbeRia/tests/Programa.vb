@@ -127,3 +127,24 @@ Public Module Programa
     End Sub
 
 End Module
+
+''' <summary>
+''' All test classes share one collection, so the program's windows are disposed on the UI thread
+''' once the last test has run, before Mono's finalizers would reach them.
+''' </summary>
+<CollectionDefinition("Programa")>
+Public Class ColeccionPrograma
+    Implements ICollectionFixture(Of Cierre)
+End Class
+
+Public Class Cierre
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        EnUI(Sub()
+                 For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
+                     ventana.Dispose()
+                 Next
+             End Sub)
+    End Sub
+End Class
