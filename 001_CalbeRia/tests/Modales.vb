@@ -13,6 +13,8 @@ Public Module Modales
     Public Registro As String
     Private hilo As Control
     Private atendidos As New HashSet(Of Form)
+    ''' <summary>The message boxes answered, disposed by Cerrar before the windows that own them.</summary>
+    Private cajas As New List(Of Form)
 
     Public Sub EnUI(ByVal accion As Action)
         If hilo Is Nothing Then
@@ -62,6 +64,7 @@ Public Module Modales
                 Mensajes.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
                 If Registro <> "" Then IO.File.AppendAllText(Registro, Mensajes.Last() & vbLf)
                 f.DialogResult = Respuesta
+                cajas.Add(f)
             ElseIf Manejar IsNot Nothing AndAlso atendidos.Add(f) Then
                 RemoveHandler f.VisibleChanged, AddressOf Oculta
                 AddHandler f.VisibleChanged, AddressOf Oculta
@@ -69,6 +72,20 @@ Public Module Modales
                 hilo.BeginInvoke(New MethodInvoker(Sub() m(f)))
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Disposes the message boxes, then every window, on the UI thread, and finalizes what is left
+    ''' unreferenced there: at exit Mono's finalizers would reach them after GDI+ is gone.
+    ''' </summary>
+    Public Sub Cerrar()
+        EnUI(Sub()
+                 For Each ventana As Form In cajas.Concat(Application.OpenForms.Cast(Of Form)).ToList()
+                     ventana.Dispose()
+                 Next
+                 GC.Collect()
+                 GC.WaitForPendingFinalizers()
+             End Sub)
     End Sub
 
     Private Sub Oculta(ByVal sender As Object, ByVal e As EventArgs)

@@ -129,8 +129,8 @@ Public Module Programa
 End Module
 
 ''' <summary>
-''' All test classes share one collection, so the program's windows are disposed on the UI thread
-''' once the last test has run, before Mono's finalizers would reach them.
+''' All test classes share one collection, whose fixture disposes the program's windows once the
+''' last test has run (Modales.Cerrar).
 ''' </summary>
 <CollectionDefinition("Programa")>
 Public Class ColeccionPrograma
@@ -141,10 +141,6 @@ Public Class Cierre
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        EnUI(Sub()
-                 For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
-                     ventana.Dispose()
-                 Next
-             End Sub)
+        Cerrar()
     End Sub
 End Class
