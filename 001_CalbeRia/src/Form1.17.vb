@@ -165,6 +165,9 @@ Partial Public Class Form1
     Sub crearbd_c()
 
         CrearBD.ShowDialog()
+        ' Under Mono a main window closed from inside a dialog does not end the program, so it
+        ' ends here once CrearBD has closed this window.
+        If IsDisposed Then End
 
     End Sub
     Private Sub EliminarBaseDeDatosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EliminarBaseDeDatosToolStripMenuItem.Click

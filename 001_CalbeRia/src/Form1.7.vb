@@ -356,7 +356,7 @@ Partial Public Class Form1
             confiterminal.limit.Text = My.Settings.limit_digitos
         End If
 
-        idioma_1()
+        revisar_idioma()
 
         server.Text = My.Settings.servidor
         serv = server.Text

@@ -411,6 +411,6 @@ Partial Public Class Form1
     ''' </summary>
     Public constr As String
     Public constr_Ext As String
-    Public AppPath As String
+    Public AppPath As String = Application.StartupPath
 
 End Class

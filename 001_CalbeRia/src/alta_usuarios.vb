@@ -20,8 +20,8 @@ Public Class alta_usuarios
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Hide keeps the form instance alive, so it can be shown again without being rebuilt.
-        Me.Hide()
+        ' A closed modal dialog is only hidden, so the same instance is shown again, not rebuilt.
+        Me.Close()
     End Sub
 
     Private Sub departamento_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles departamento.SelectedIndexChanged

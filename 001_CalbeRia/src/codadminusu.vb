@@ -25,7 +25,7 @@ Public Class codadminusu
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub MsgCodigosNoCoinciden()

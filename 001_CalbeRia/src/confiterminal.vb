@@ -8,9 +8,9 @@ Imports MySql.Data.MySqlClient
 Public Class confiterminal
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' Hides rather than closes, so the same form instance and its field values stay for the
-        ' next time it is shown.
-        Me.Hide()
+        ' Close ends ShowDialog; a modal form is not disposed, so the same form instance and its
+        ' field values stay for the next time it is shown.
+        Me.Close()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
@@ -104,6 +104,8 @@ Public Class confiterminal
                         coddepartamenton.Text = readDB.Item("ID")
                         TextBox2.Text = readDB.Item("ip")
                         descdepartamenton.Text() = readDB.Item("descripcion")
+                        port_2.Text() = readDB.Item("port")
+                        pass_2.Text() = readDB.Item("pass")
 
                         ' Saving is enabled once a terminal's fields have been loaded.
                         guardep.Enabled = True
@@ -125,8 +127,8 @@ Public Class confiterminal
     End Sub
 
     ''' <summary>
-    ''' Only this handler also loads port and pass. A content click raises this event as well as
-    ''' CellClick.
+    ''' Loads port and pass as CellClick does, and clears them first. A content click raises this
+    ''' event as well as CellClick.
     ''' </summary>
     Private Sub DataGrid2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGrid2.CellContentClick
 

@@ -4,6 +4,6 @@
 Public Class enmsg
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

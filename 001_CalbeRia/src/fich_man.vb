@@ -31,8 +31,8 @@ Public Class fich_man
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        ' Hide keeps this instance and its field values for the next time it is shown.
-        Me.Hide()
+        ' Close ends ShowDialog; a modal form is not disposed, so its field values remain.
+        Me.Close()
 
     End Sub
 

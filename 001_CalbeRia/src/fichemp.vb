@@ -181,7 +181,7 @@ Public Class fichemp
         fuente2 = New Font("Arial", 8, FontStyle.Bold)
         ' The logo is read from disk on every page. If the file is missing, the exception comes
         ' out of prt.Print() and is shown by its Catch.
-        Dim imagen As Image = System.Drawing.Image.FromFile(Application.StartupPath() & "\Resources\logotipo2.jpg")
+        Dim imagen As Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath(), "Resources", "logotipo2.jpg"))
 
         ip.X = 15.0F : ip.Y = 15.0F
         e.Graphics.DrawImage(imagen, ip)
@@ -330,9 +330,9 @@ Public Class fichemp
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ' Hides instead of closing, so the form instance and its filter values remain for the next
-        ' time it is shown.
-        Me.Hide()
+        ' Close ends ShowDialog; a modal form is not disposed, so its filter values remain for the
+        ' next time it is shown.
+        Me.Close()
     End Sub
 
     Private Sub departamento_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles departamento.SelectedIndexChanged

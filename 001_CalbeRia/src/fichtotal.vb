@@ -141,7 +141,7 @@ Public Class fichtotal
         texto = New PointF()
         fuentetitulo = New Font("Arial", 14, FontStyle.Bold)
         fuentereport = New Font("Arial", 8, FontStyle.Bold)
-        imagen = Image.FromFile(Application.StartupPath + "\Resources\logotipo2.jpg")
+        imagen = Image.FromFile(IO.Path.Combine(Application.StartupPath, "Resources", "logotipo2.jpg"))
 
 
         texto.X = 15
@@ -271,9 +271,9 @@ Public Class fichtotal
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ' The form is hidden rather than closed, so this instance keeps its dates and grid
-        ' contents.
-        Me.Hide()
+        ' Close ends ShowDialog; a modal form is not disposed, so this instance keeps its dates and
+        ' grid contents.
+        Me.Close()
 
     End Sub
 End Class

@@ -45,8 +45,8 @@ Public Class frmdistri
         Button2.Enabled = False
         Form1.distrib = TextBox3.Text
         Form1.distri.Text = TextBox2.Text
-        ' Hidden, not closed, so Load does not run again on a later Show and the code must be
-        ' re-entered to edit.
-        Me.Hide()
+        ' Closed, not hidden: under Mono only a closed dialog enables the main window again. The
+        ' boxes stay locked, so the code must be re-entered to edit.
+        Me.Close()
     End Sub
 End Class

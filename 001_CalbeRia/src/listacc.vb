@@ -47,6 +47,6 @@ Public Class listacc
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

@@ -99,8 +99,8 @@ Public Class listusu
     End Sub
 
     ''' <summary>
-    ''' Locks the fields and hides the form instead of closing it, so the same instance and its
-    ''' loaded data remain for the next show.
+    ''' Locks the fields and closes the dialog, which only hides a modal dialog, so the same instance
+    ''' and its loaded data remain for the next show.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         nombre.Enabled = False
@@ -121,7 +121,7 @@ Public Class listusu
         falta.Enabled = False
         fecha_hasta.Enabled = False
         dni.Enabled = False
-        Me.Hide()
+        Me.Close()
 
     End Sub
 

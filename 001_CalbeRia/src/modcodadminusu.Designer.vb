@@ -13,7 +13,6 @@ Partial Class modcodadminusu
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(324, 294)
         Me.Name = "modcodadminusu"
         Me.Text = "     Modificar codigo de Administrador / Usuario"
         Me.ResumeLayout(False)

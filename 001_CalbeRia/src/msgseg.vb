@@ -23,7 +23,7 @@ Public Class msgseg
         If Not CheckBox1.Checked Then
             TextBox1.Text = ""
         End If
-        Me.Hide()
+        Me.Close()
 
         Select Case Form1.m
             Case 2
@@ -63,7 +63,7 @@ Public Class msgseg
         If Not CheckBox1.Checked Then
             TextBox1.Text = ""
         End If
-        Me.Hide()
+        Me.Close()
     End Sub
 
 End Class
