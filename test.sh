@@ -6,11 +6,16 @@ cd "$(dirname "$0")"
 dotnet build BSO.slnx || exit 1
 runner="${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 # A run counts when its runner printed its summary: Mono may still fail the process afterwards,
-# while finalizing Windows Forms objects at exit.
+# while finalizing Windows Forms objects at exit. A run that Mono's finalizers end before its
+# summary is run once more.
 run() {
   local log; log=$(mktemp)
   "$@" 2>&1 | tee "$log"
-  grep -q "=== TEST EXECUTION SUMMARY ===" "$log" || { echo "no summary from: $*"; bad=1; }
+  if ! grep -q "=== TEST EXECUTION SUMMARY ===" "$log"; then
+    echo "no summary from: $* (run again)"
+    "$@" 2>&1 | tee "$log"
+    grep -q "=== TEST EXECUTION SUMMARY ===" "$log" || { echo "no summary from: $*"; bad=1; }
+  fi
   cat "$log" >> "$all"
 }
 all=$(mktemp); bad=0
