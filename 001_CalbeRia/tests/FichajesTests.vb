@@ -11,14 +11,6 @@ Public Class FichajesTests
     Private Shared ReadOnly Dia1 As New Date(2025, 3, 3)
     Private Shared ReadOnly Dia2 As New Date(2025, 3, 4)
 
-    ''' <summary>Answers the admin-code gate with the code Iniciado set.</summary>
-    Private Shared Sub Puerta(ByVal v As Form)
-        If TypeOf v Is msgseg Then
-            F.msgseg.TextBox1.Text = "1234"
-            F.msgseg.Button1.PerformClick()
-        End If
-    End Sub
-
     ''' <summary>A user's click on a control, or on a row of a grid.</summary>
     Private Shared Sub Pulsar(ByVal control As Control, Optional ByVal fila As Integer = -1)
         Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -33,11 +25,6 @@ Public Class FichajesTests
     Private Shared Sub Elegir(ByVal caja As TextBox, ByVal calendario As MonthCalendar, ByVal dia As Date)
         Pulsar(caja)
         calendario.SetDate(dia)
-    End Sub
-
-    ''' <summary>Runs one of Form1's unwired (Private) menu handlers, as its menu item would.</summary>
-    Private Shared Sub Manejador(ByVal nombre As String)
-        GetType(Form1).GetMethod(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.Form1, {Nothing, EventArgs.Empty})
     End Sub
 
     ''' <summary>

@@ -4,19 +4,6 @@ Imports System.Reflection
 <Collection("Programa")>
 Public Class HorariosTests
 
-    ''' <summary>Answers the admin-code gate with the code Iniciado set.</summary>
-    Private Shared Sub Puerta(ByVal v As Form)
-        If TypeOf v Is msgseg Then
-            F.msgseg.TextBox1.Text = "1234"
-            F.msgseg.Button1.PerformClick()
-        End If
-    End Sub
-
-    ''' <summary>Runs one of Form1's unwired (Private) menu handlers, as its menu item would.</summary>
-    Private Shared Sub Manejador(ByVal nombre As String)
-        GetType(Form1).GetMethod(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.Form1, {Nothing, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub Nuevo_Horario_shows_the_next_number_saves_the_schedule_and_the_user_forms_offer_it()
         Dim numero As String = "", esperado As String = "", guardado As Boolean, listado As New List(Of String), alta As New List(Of String)

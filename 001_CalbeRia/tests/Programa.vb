@@ -100,11 +100,28 @@ Public Module Programa
         Manejar = responder
         F.Form1.Show()
         Manejar = Nothing
+        EsperarEventos()
+    End Sub
 
+    ''' <summary>Waits while Timer9 shows the events window and keeps the main window hidden.</summary>
+    Public Sub EsperarEventos()
         Dim fin As Date = Now.AddSeconds(15)
         Do While F.Form1.Timer9.Enabled AndAlso Now < fin
             Esperar(100)
         Loop
+    End Sub
+
+    ''' <summary>Answers the admin-code gate with the code Iniciado set.</summary>
+    Public Sub Puerta(ByVal v As Form)
+        If TypeOf v Is msgseg Then
+            F.msgseg.TextBox1.Text = "1234"
+            F.msgseg.Button1.PerformClick()
+        End If
+    End Sub
+
+    ''' <summary>Runs one of Form1's unwired (Private) handlers, or a timer's tick, as its event would.</summary>
+    Public Sub Manejador(ByVal nombre As String)
+        GetType(Form1).GetMethod(nombre, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F.Form1, {F.Form1, EventArgs.Empty})
     End Sub
 
     ''' <summary>A new install with its database made by CrearBD, the program's own setup window.</summary>

@@ -12,18 +12,12 @@ Public Class TerminalesTests
     Private Shared Function TrasLaClave(ByVal ventana As Action(Of Form)) As Action(Of Form)
         Return Sub(v)
                    If TypeOf v Is msgseg Then
-                       F.msgseg.TextBox1.Text = "1234"
-                       F.msgseg.Button1.PerformClick()
+                       Puerta(v)
                    Else
                        ventana(v)
                    End If
                End Sub
     End Function
-
-    ''' <summary>A Form1 handler that nothing wires, or a timer's tick, run as its event would run it.</summary>
-    Private Shared Sub Invocar(ByVal manejador As String)
-        GetType(Form1).GetMethod(manejador, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.Form1, {F.Form1, EventArgs.Empty})
-    End Sub
 
     ''' <summary>One terminal on this machine, read into the main window's panels as Añadir does.</summary>
     Private Shared Sub UnTerminal()
@@ -31,14 +25,6 @@ Public Class TerminalesTests
         Valor("INSERT INTO confiterminales (ip, descripcion, pass, port) VALUES ('127.0.0.1', 'Entrada', '0', '5005')")
         F.Form1.recuperar_confiterminales()
         EsperarEventos()
-    End Sub
-
-    ''' <summary>Waits while Timer9 shows the events window and keeps the main window hidden.</summary>
-    Private Shared Sub EsperarEventos()
-        Dim fin As Date = Now.AddSeconds(15)
-        Do While F.Form1.Timer9.Enabled AndAlso Now < fin
-            Esperar(100)
-        Loop
     End Sub
 
     <Fact>
@@ -119,7 +105,7 @@ Public Class TerminalesTests
                      F.Form1.recuperar_confiterminales()
                      EsperarEventos()
                      F.dat.ListBox1.Items.Clear()
-                     Invocar("Timer_reconexiones_Tick")
+                     Manejador("Timer_reconexiones_Tick")
                      estados.Add(F.Form1.e_p1.BackColor.Name & " " & F.Form1.e_p2.BackColor.Name & " " & String.Join("|", F.dat.ListBox1.Items.Cast(Of String)))
                  Next
              End Sub)
@@ -188,8 +174,8 @@ Public Class TerminalesTests
                  F.confiterminal.CheckBox2.Checked = True
                  Assert.True(F.Form1.Timer1.Enabled)
                  F.Form1.UFT.Text = ""
-                 Invocar("Timer1_Tick")
-                 Invocar("Timer1_Tick")
+                 Manejador("Timer1_Tick")
+                 Manejador("Timer1_Tick")
                  F.confiterminal.CheckBox2.Checked = False
                  Assert.False(F.Form1.Timer1.Enabled)
                  lineas.AddRange(F.dat.ListBox1.Items.Cast(Of String))
@@ -216,7 +202,7 @@ Public Class TerminalesTests
                                            p.Button1.PerformClick()
                                            p.Button2.PerformClick()
                                        End Sub)
-                 Invocar("ParametrosToolStripMenuItem_Click")
+                 Manejador("ParametrosToolStripMenuItem_Click")
                  Assert.True(F.Form1.Enabled)
                  Assert.True(F.msgseg.Enabled)
              End Sub)

@@ -33,14 +33,6 @@ Public Class UsuariosTests
         Return Directory.GetFiles(".").Where(Function(v) Path.GetFileName(v).StartsWith("c:\Informes\Informe - ")).ToArray()
     End Function
 
-    ''' <summary>Answers the admin-code gate with the code set at start-up.</summary>
-    Private Shared Sub Codigo(ByVal v As Form)
-        If TypeOf v Is msgseg Then
-            F.msgseg.TextBox1.Text = "1234"
-            F.msgseg.Button1.PerformClick()
-        End If
-    End Sub
-
     <Fact>
     Public Sub Departamento_lists_adds_refuses_an_empty_description_and_renames_in_every_department_list()
         Dim visto As New List(Of String)
@@ -114,7 +106,7 @@ Public Class UsuariosTests
                      File.Delete(informe)
                  Next
                  Manejar = Sub(v)
-                               Codigo(v)
+                               Puerta(v)
                                If Not TypeOf v Is listusu Then Return
                                Dim u As listusu = CType(v, listusu)
                                visto.Add(CStr(u.DataGrid1.RowCount))
@@ -168,7 +160,7 @@ Public Class UsuariosTests
                  Valor("TRUNCATE TABLE usuarios")
                  Valor("INSERT INTO usuarios (id, name, departamento, seccion, horario, DF) VALUES (1, 'Ana Garcia', '2', '3', '1', 'f')")
                  Manejar = Sub(v)
-                               Codigo(v)
+                               Puerta(v)
                                If TypeOf v Is listusu Then
                                    F.listusu.Button8.PerformClick()
                                    visto.Add(CStr(F.listusu.DataGrid1.RowCount))
@@ -210,7 +202,7 @@ Public Class UsuariosTests
                  Valor("TRUNCATE TABLE usuarios")
                  Valor("DELETE FROM secciones WHERE ndepartamento = '1'")
                  Manejar = Sub(v)
-                               Codigo(v)
+                               Puerta(v)
                                If TypeOf v Is listusu Then
                                    F.listusu.Button8.PerformClick()
                                    F.listusu.Button1.PerformClick()
