@@ -58,6 +58,8 @@ Public Class GateMenusTests
                               F.registro.Button2.PerformClick()
                           End Sub
                 F.Form1.RegistrarDCPToolStripMenuItem.PerformClick()
+            Case "ayuda"
+                F.Form1.AyudaToolStripMenuItem1.PerformClick()
         End Select
     End Sub
 
@@ -263,12 +265,25 @@ Public Class GateMenusTests
     End Sub
 
     <Fact>
-    Public Sub Ayuda_looks_for_the_help_file_beside_the_program_and_ends_in_the_viewer_error()
-        EnUI(Sub()
-                 Iniciado()
-                 F.Form1.AyudaToolStripMenuItem1.PerformClick()
-             End Sub)
-        Assert.Contains(Application.StartupPath & "/Resources/Ayuda DCP Retail.chm", Mensajes.Single())
+    Public Sub Ayuda_hands_the_help_file_beside_the_program_to_the_help_viewer()
+        EnUI(AddressOf Iniciado)
+        ' The viewer is a script of the test's own that records the file it is asked to open.
+        Dim visor As String = Path.GetFullPath("visor.sh")
+        File.WriteAllText(visor, "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > visor.tmp && mv visor.tmp visor.txt" & vbLf)
+        Process.Start("chmod", "+x """ & visor & """").WaitForExit()
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", visor)
+        Try
+            EnProcesoHijo("ayuda")
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
+        Dim fin As Date = Now.AddSeconds(10)
+        Do Until File.Exists("visor.txt") OrElse Now > fin
+            Threading.Thread.Sleep(100)
+        Loop
+        Dim ayuda As String = File.ReadAllText("visor.txt")
+        Assert.Equal(Path.Combine(Path.GetDirectoryName(GetType(Form1).Assembly.Location), "Resources", "Ayuda DCP Retail.chm"), ayuda)
+        Assert.True(File.Exists(ayuda))
     End Sub
 
     <Fact>
