@@ -54,15 +54,18 @@ Partial Public Class Form1
                 i = 1
                 ADD_aVISO(DeviceInfo_str)
                 ' The condition is always true. Ids are requested as 1, 2, 3 and so on, so
-                ' enumeration stops at the first id whose reply lacks a name.
+                ' enumeration stops at the first id whose reply lacks a name or gets an error.
                 While 1
+                    ' Each id starts empty: nothing carries over from the previous user.
+                    ReDim userinfo(18)
+                    nombre = Nothing : autoridad = Nothing : tarjeta = Nothing : opendoor = Nothing : chequeo = Nothing
                     Dim str As String
                     str = "GetEmployee(id=" & Chr(34) & i & Chr(34) & ")"
                     ADD_aVISO(str)
                     Try
 
                         ' A return of zero is taken as success, with outParam1 holding the reply
-                        ' text. Any other value skips parsing.
+                        ' text. Any other value ends the import.
                         usersize = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), str, Len(str), outParam1, outParam2, 0)
 
                     Catch ex As Exception
@@ -82,10 +85,10 @@ Partial Public Class Form1
                         ' "name" anywhere in the reply.
                         namei = InStr(outParam1, "name", CompareMethod.Binary) + 6
                         ' namei is 6 only when InStr returned 0, meaning the reply has no name.
-                        ' That ends the whole import, and this is the only exit from the loop
-                        ' besides the exception handler.
+                        ' That ends the whole import, as an error code or an exception from the
+                        ' call does.
                         If namei = 6 Then Exit Sub
-                        ' Scans for the closing quote. If none follows, nombre is left as it was.
+                        ' Scans for the closing quote. If none follows, nombre stays empty.
                         For nc = namei To Len(outParam1)
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
@@ -98,8 +101,10 @@ Partial Public Class Form1
                         Next
                         ' Same pattern as name: the 9 letters of "authority" plus the equals sign
                         ' and quote give 11. The offset assumes no spaces around the equals sign.
+                        ' namei is exactly 11 only for a reply without the key: the scan is then
+                        ' skipped and the field stays empty, as for card_num and the types below.
                         namei = InStr(outParam1, "authority", CompareMethod.Binary) + 11
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 11, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -111,7 +116,7 @@ Partial Public Class Form1
                         Next
                         ' The 8 letters of "card_num" plus the equals sign and quote give 10.
                         namei = InStr(outParam1, "card_num", CompareMethod.Binary) + 10
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 10, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -124,7 +129,7 @@ Partial Public Class Form1
                         ' The 13 letters of "opendoor_type" plus the equals sign and quote give
                         ' 15.
                         namei = InStr(outParam1, "opendoor_type", CompareMethod.Binary) + 15
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 15, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -136,7 +141,7 @@ Partial Public Class Form1
                         Next
                         ' The 10 letters of "check_type" plus the equals sign and quote give 12.
                         namei = InStr(outParam1, "check_type", CompareMethod.Binary) + 12
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 12, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -166,26 +171,27 @@ Partial Public Class Form1
                             RespInstLector = Microsoft.VisualBasic.Mid(RespInstLector, blq(countval) + 1, Len(RespInstLector) - blq(countval))
                             cont = InStr(RespInstLector, "face_data", CompareMethod.Binary)
                             bl(countval) = cont
-                            ' A template is stored only when another "face_data" occurs later in
-                            ' the reply, or when it is the 18th. The loop ends at the first
-                            ' template with no successor. A reply with no "face_data" at all
+                            ' A template is stored for every "face_data" found, up to the 18th;
+                            ' the loop ends when none is left. A reply with no "face_data" at all
                             ' stores nothing.
-                            If cont = 0 And countval <> 18 Then
+                            If facedata = 0 Then
 
                                 Exit While
                             Else
-                                ' Copies a fixed 901 characters starting at position 10 of the
+                                ' Copies a fixed 901 characters starting at position 11 of the
                                 ' remainder. The remainder begins at the second letter of
-                                ' "face_data", so position 10 is the second character after the
-                                ' keyword. Mid stops at the end of the string, so fewer characters
+                                ' "face_data", so position 11 is the first character after the
+                                ' keyword, the equals sign and the opening quote, as for the fields
+                                ' above. Mid stops at the end of the string, so fewer characters
                                 ' may be copied.
-                                userinfo(countval) = Microsoft.VisualBasic.Mid(RespInstLector, 10, 901)
+                                userinfo(countval) = Microsoft.VisualBasic.Mid(RespInstLector, 11, 901)
                                 countval = countval + 1
                             End If
                         End While
                     Else
-                        ' The insert below still runs for this id.
+                        ' An error code ends the import; the rows already inserted stay.
                         ADD_aVISO("Error:" & usersize)
+                        Exit While
                     End If
                     ' The connection is closed and reopened for every record.
                     If DBCon IsNot Nothing Then DBCon.Close()
@@ -215,7 +221,7 @@ Partial Public Class Form1
                     Next
                     mySqlCMemp1.ExecuteNonQuery()
                     DBCon.Close()
-                    ' Advances to the next id whether or not the call succeeded.
+                    ' Advances to the next id.
                     i = i + 1
 
                 End While
@@ -246,6 +252,9 @@ Partial Public Class Form1
                 Dim i As Integer
                 i = 1
                 While 1
+                    ' Each id starts empty: nothing carries over from the previous user.
+                    ReDim userinfo(18)
+                    nombre = Nothing : autoridad = Nothing : tarjeta = Nothing : opendoor = Nothing : chequeo = Nothing
                     Dim str As String
                     str = "GetEmployee(id=" & Chr(34) & i & Chr(34) & ")"
                     ' There is no Try around this call, unlike the Spanish branch, so an exception
@@ -267,7 +276,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "authority", CompareMethod.Binary) + 11
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 11, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -278,7 +287,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "card_num", CompareMethod.Binary) + 10
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 10, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -289,7 +298,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "opendoor_type", CompareMethod.Binary) + 15
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 15, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -300,7 +309,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "check_type", CompareMethod.Binary) + 12
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 12, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -324,15 +333,17 @@ Partial Public Class Form1
                             RespInstLector = Microsoft.VisualBasic.Mid(RespInstLector, blq(countval) + 1, Len(RespInstLector) - blq(countval))
                             cont = InStr(RespInstLector, "face_data", CompareMethod.Binary)
                             bl(countval) = cont
-                            If cont = 0 And countval <> 18 Then
+                            If facedata = 0 Then
 
                                 Exit While
                             Else
-                                userinfo(countval) = Microsoft.VisualBasic.Mid(RespInstLector, 10, 901)
+                                userinfo(countval) = Microsoft.VisualBasic.Mid(RespInstLector, 11, 901)
                                 countval = countval + 1
                             End If
                         End While
                     Else
+                        ADD_aVISO("Error:" & usersize)
+                        Exit While
                     End If
                     If DBCon IsNot Nothing Then DBCon.Close()
                     DBCon.Open()
@@ -387,6 +398,9 @@ Partial Public Class Form1
                 Dim i As Integer
                 i = 1
                 While 1
+                    ' Each id starts empty: nothing carries over from the previous user.
+                    ReDim userinfo(18)
+                    nombre = Nothing : autoridad = Nothing : tarjeta = Nothing : opendoor = Nothing : chequeo = Nothing
                     ' The device string is logged before every request, not once as in the first
                     ' branch.
                     ADD_aVISO(DeviceInfo_str)
@@ -414,7 +428,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "authority", CompareMethod.Binary) + 11
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 11, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -425,7 +439,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "card_num", CompareMethod.Binary) + 10
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 10, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -436,7 +450,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "opendoor_type", CompareMethod.Binary) + 15
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 15, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -447,7 +461,7 @@ Partial Public Class Form1
                             End If
                         Next
                         namei = InStr(outParam1, "check_type", CompareMethod.Binary) + 12
-                        For nc = namei To Len(outParam1)
+                        For nc = namei To If(namei = 12, 0, Len(outParam1))
                             Dim xname As String
                             xname = Microsoft.VisualBasic.Mid(outParam1, nc, 1)
                             If xname = Chr(34) Then
@@ -471,16 +485,17 @@ Partial Public Class Form1
                             RespInstLector = Microsoft.VisualBasic.Mid(RespInstLector, blq(countval) + 1, Len(RespInstLector) - blq(countval))
                             cont = InStr(RespInstLector, "face_data", CompareMethod.Binary)
                             bl(countval) = cont
-                            If cont = 0 And countval <> 18 Then
+                            If facedata = 0 Then
 
                                 Exit While
                             Else
-                                userinfo(countval) = Microsoft.VisualBasic.Mid(RespInstLector, 10, 901)
+                                userinfo(countval) = Microsoft.VisualBasic.Mid(RespInstLector, 11, 901)
                                 countval = countval + 1
                             End If
                         End While
                     Else
-
+                        ADD_aVISO("Error:" & usersize)
+                        Exit While
                     End If
                     If DBCon IsNot Nothing Then DBCon.Close()
                     DBCon.Open()

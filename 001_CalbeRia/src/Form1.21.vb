@@ -7,8 +7,8 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Walks terminal user ids upward from ultusu(), one GetEmployee call per id, and inserts each
-    ''' reply as a new row in usuarios. It stops at the first id the terminal rejects or whose reply
-    ''' has no "name".
+    ''' reply as a new row in usuarios. It stops at the first id the terminal rejects, whose call
+    ''' throws or whose reply has no "name".
     ''' </summary>
     Private Sub importar_nuevos_usuarios_term1() ' importar nuevos usuarios que no tenemos en nuestra base de datos
 
@@ -98,6 +98,9 @@ Partial Public Class Form1
 
 
         Do ' verificar si existen usuarios en el texto
+            ' Each id starts empty: nothing carries over from the previous user.
+            ReDim Face_data(18)
+            Username = Nothing : Password = Nothing : CardNumx = Nothing : Opends = Nothing : Chec = Nothing
 
             sCMD = "GetEmployee(id=" & """" & numero_usuario & """" & ")"
 
@@ -106,6 +109,7 @@ Partial Public Class Form1
                 iRet = HwDev_Execute(sUserInfo, Len(sUserInfo), sCMD, Len(sCMD), sRetBuff, iRetBufLen, iTimeout)
             Catch ex As Exception
                 ADD_aVISO(ex.ToString()) ' registro en el log de Aviso
+                Exit Sub
             End Try
 
 
@@ -130,8 +134,8 @@ Partial Public Class Form1
                 ' name , limitacion para localizar la variable
                 h = Len(sRetBuff)
 
-                ' The value ends at the next double quote. With no closing quote, Username keeps
-                ' what it held for the previous user.
+                ' The value ends at the next double quote. With no closing quote, Username stays
+                ' empty.
                 For L = inicio To h
                     dato = Mid(sRetBuff, L, 1)
                     If dato = Chr(34) Then ' ver si el caracter es comillado  
@@ -145,7 +149,9 @@ Partial Public Class Form1
 
                 ' authority , limitacion para localizar la variable
                 inicio = InStr(sRetBuff, "authority") + 11
-                h = Len(sRetBuff)
+                ' A reply without the key gives exactly the offset: h = 0 skips the scan and the
+                ' field stays empty, here and for the fields below.
+                h = If(inicio = 11, 0, Len(sRetBuff))
 
                 For L = inicio To h
                     dato = Mid(sRetBuff, L, 1)
@@ -161,7 +167,7 @@ Partial Public Class Form1
 
                 ' card_num , limitacion para localizar la variable
                 inicio = InStr(sRetBuff, "card_num") + 10
-                h = Len(sRetBuff)
+                h = If(inicio = 10, 0, Len(sRetBuff))
 
                 For L = inicio To h
                     dato = Mid(sRetBuff, L, 1)
@@ -176,7 +182,7 @@ Partial Public Class Form1
 
                 ' opendoor_type , limitacion para localizar la variable
                 inicio = InStr(sRetBuff, "opendoor_type") + 15
-                h = Len(sRetBuff)
+                h = If(inicio = 15, 0, Len(sRetBuff))
 
                 For L = inicio To h
                     dato = Mid(sRetBuff, L, 1)
@@ -191,7 +197,7 @@ Partial Public Class Form1
 
                 ' check_type , limitacion para localizar la variable
                 inicio = InStr(sRetBuff, "check_type") + 12
-                h = Len(sRetBuff)
+                h = If(inicio = 12, 0, Len(sRetBuff))
 
                 For L = inicio To h
                     dato = Mid(sRetBuff, L, 1)
@@ -223,17 +229,18 @@ Partial Public Class Form1
                     D = InStr(M, "face_data")
                     Z_FINAL(cont) = D
 
-                    ' The 18th template is kept even with no marker after it. Earlier slots need a
-                    ' following marker or the loop ends.
-                    If D = 0 And cont <> 18 Then
+                    ' Every marker found gives a template, up to the 18th; the loop ends when none
+                    ' is left.
+                    If R = 0 Then
 
                         Exit Do
 
                     End If
 
-                    ' M starts at "ace_data", so position 10 skips the key plus two characters. A
-                    ' fixed 901 characters are taken, whatever the actual length.
-                    Face_data(cont) = Mid(M, 10, 901)
+                    ' M starts at "ace_data", so position 11 skips the key plus two characters, as
+                    ' for the fields above. A fixed 901 characters are taken, whatever the actual
+                    ' length.
+                    Face_data(cont) = Mid(M, 11, 901)
 
                     cont = cont + 1
 
