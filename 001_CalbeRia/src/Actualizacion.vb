@@ -35,10 +35,12 @@ Public Class Actualizacion
         My.Computer.Network.DownloadFile(Url, Path_Destino, "", "", True, 500, True)
 
         PictureBox1.Visible = False
-        Form1.Hide()
+        If Err.Number = 0 Then Form1.Hide()
         Me.Hide()
         System.Windows.Forms.Application.DoEvents()
 
+        ' A failed or cancelled download leaves the program open and shows its error below.
+        If Err.Number = 0 Then
         Select Case My.Settings.idioma
             Case "1"
                 MsgBox("Se va a cerrar la aplicacion para instalar la actualización")
@@ -54,6 +56,7 @@ Public Class Actualizacion
         End If
         Form1.salir()
         Form1.Close()
+        End If
 
         If Err.Number = 0 Then
 

@@ -339,9 +339,11 @@ Public Class GateMenusTests
                  Assert.True(F.Actualizacion.Visible)
                  F.Actualizacion.Button1.PerformClick()
                  Assert.False(F.Actualizacion.Visible)
+                 Assert.True(F.Form1.Visible)
              End Sub)
-        Assert.Equal("Se va a cerrar la aplicacion para instalar la actualización", Mensajes.First())
-        Assert.Equal(2, Mensajes.Count)
+        ' Only the download's error: no notice that the update will be installed.
+        Assert.DoesNotContain("Se va a cerrar la aplicacion para instalar la actualización", Mensajes)
+        Assert.Equal(1, Mensajes.Count)
     End Sub
 
 End Class
