@@ -73,12 +73,11 @@ Public Class copiaseg
 
             creararchivobat(linea, ruta_dr & "copia.bat")
             Label4.Text = ruta_dr & "copia.bat"
-            System.Diagnostics.Process.Start(ruta_dr & "copia.bat")
             ' Shell starts "copia.bat" by relative name, so the process-wide current directory
             ' must be the bin folder first.
             IO.Directory.SetCurrentDirectory(ruta_dr)
-            ' Waits at most 2000 ms for the batch to finish.
-            Shell("copia.bat", AppWinStyle.MinimizedFocus, True, 2000)
+            ' Waits until the batch has finished, so the dump is complete before the file is deleted.
+            Shell("copia.bat", AppWinStyle.MinimizedFocus, True)
             Kill(ruta_dr & "copia.bat")
 
             ' "2" selects English; any other setting shows Spanish.
@@ -214,13 +213,13 @@ Public Class copiaseg
                     ' --force makes the mysql client continue past SQL errors.
                     orden = Chr(34) & x & "bin\" & Chr(34) & "mysql.exe --host=localhost" & " --user=root --password=" & ArgumentoBat(Form1.password.Text) & " --force BSO < " & RutaBat(TextBox1.Text)
                     Try
-                        retorno = creararchivobat(orden, Application.StartupPath & "restaurar.bat")
+                        retorno = creararchivobat(orden, IO.Path.Combine(Application.StartupPath, "restaurar.bat"))
                         If retorno = True Then
                             ' Blocks the UI until the batch exits, so the file is deleted only
                             ' after the restore has ended.
-                            System.Diagnostics.Process.Start(Application.StartupPath & "restaurar.bat").WaitForExit()
+                            System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "restaurar.bat")).WaitForExit()
                             Me.Hide()
-                            Kill(Application.StartupPath & "restaurar.bat")
+                            Kill(IO.Path.Combine(Application.StartupPath, "restaurar.bat"))
                         Else
                             Select Case My.Settings.idioma
                                 Case Is = "1"

@@ -240,13 +240,23 @@ Public Class GateMenusTests
                                Else
                                    F.copiaseg.TextBox1.Text = "c:\copias\copia.sql"
                                    F.copiaseg.Button1.PerformClick()
+                                   Respuesta = DialogResult.Yes
+                                   F.copiaseg.Button3.PerformClick()
                                    F.copiaseg.Button2.PerformClick()
                                End If
                            End Sub
                  F.Form1.CopiaDeSeguridadDeLaBaseDeDatosToolStripMenuItem.PerformClick()
                  Assert.True(F.Form1.Enabled)
              End Sub)
-        Assert.Equal({"Ha ocurrido un error al intentar respaldar la base de datos."}, Mensajes)
+        ' Restoring writes its batch inside the program's folder, not beside it under a joined name.
+        Dim fuera As String = Application.StartupPath & "restaurar.bat"
+        Dim dentro As String = Path.Combine(Application.StartupPath, "restaurar.bat")
+        Dim fuera_escrito As Boolean = File.Exists(fuera)
+        For Each bat In {fuera, dentro}
+            If File.Exists(bat) Then File.Delete(bat)
+        Next
+        Assert.False(fuera_escrito)
+        Assert.Equal({"Ha ocurrido un error al intentar respaldar la base de datos.", "¿Estas seguro que quieres respaldar la base de datos?"}, Mensajes)
     End Sub
 
     <Fact>
