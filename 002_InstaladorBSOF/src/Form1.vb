@@ -32,7 +32,10 @@ Public Class Form1
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Process.Start(AppPath & "\data\setup.msi")
+        Try
+            Process.Start(AppPath & "\data\setup.msi")
+        Catch
+        End Try
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -63,6 +66,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        Dim fallo As Exception = Nothing
         Try
 
             ' The 32-bit branch copies only into system32 and registers the OCX. The other branch
@@ -79,32 +83,32 @@ Public Class Form1
                     ' un_d.Text is the drive prefix, "C:" by default or whatever Button11 set. For
                     ' example, "C:" gives "C:\windows\system32\HDCP_Utils.dll".
                     FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\system32\HDCP_Utils.dll")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\MSADODC.DEP", "" & un_d.Text & "\windows\system32\MSADODC.DEP") 'copiar las dependencias de adodc
-                Catch
+                Catch fallo
                 End Try
 
 
                 Try
                     FileCopy(AppPath & "\data\msadodc.ocx", "" & un_d.Text & "\windows\system32\msadodc.ocx")
-                Catch : End Try
+                Catch fallo : End Try
 
                 Try
                     FileCopy(AppPath & "\data\adodb.dll", "" & un_d.Text & "\windows\system32\adodb.dll")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\MySql.Data.dll", "" & un_d.Text & "\windows\system32\MySql.Data.dll")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
@@ -119,64 +123,71 @@ Public Class Form1
                 '1° Copiar a system32 de windows
                 Try
                     FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\system32\HDCP_Utils.dll")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\system32\HDCP_Utils.dll")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\syswow64\HDCP_Utils.dll")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\syswow64\HwDevComm.dll") ' copiar los drivers
-                Catch
+                Catch fallo
                 End Try
 
                 '64 bits
                 Try
                     FileCopy(AppPath & "\data\MSADODC.DEP", "" & un_d.Text & "\windows\system32\MSADODC.DEP") 'copiar las dependencias de adodc
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\msadodc.ocx", "" & un_d.Text & "\windows\system32\msadodc.ocx")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\adodb.dll", "" & un_d.Text & "\windows\system32\adodb.dll")
-                Catch
+                Catch fallo
                 End Try
 
                 Try
                     FileCopy(AppPath & "\data\MySql.Data.dll", "" & un_d.Text & "\windows\system32\MySql.Data.dll")
+                Catch fallo
+                End Try
+
+                Try
+                    Shell("regsvr32 """ + un_d.Text + "\windows\system32\msadodc.ocx""")
                 Catch
                 End Try
 
-
             End If
+            ' A copy that failed above ends in the error message below.
+            If fallo IsNot Nothing Then Throw fallo
 
         Catch ex As Exception
             MsgBox(ex.ToString)
             MsgBox("Error Copiando drivers. " + vbNewLine + vbNewLine + "Si usted esta usando WINDOWS VISTA por favor deshabilite el control de cuentas por windows mientras realiza la instalacion." + vbNewLine + vbNewLine + "Vaya a 'Panel de Control' -> 'Cuentas de Usuario' -> 'Desactivar el Control de Cuentas de Usuario.'" + vbNewLine + vbNewLine + "Reinicie y prosiga con la instalacion.")
+            Exit Sub
         End Try
 
-        ' This line sits after the outer Try, so step 3 is unlocked even when copies failed.
+        ' Step 3 is unlocked only when every copy succeeded.
         Button3.Enabled = True
 
     End Sub

@@ -64,6 +64,64 @@ Public Class InstaladorTests
         Next
     End Sub
 
+    <Fact>
+    Public Sub Step2_for_64_bits_copies_into_system32_and_syswow64_and_registers_the_control()
+        ' regsvr32 is the test's own script, first on the PATH, that records the file it registers.
+        Dim bin As String = Path.Combine(raiz, Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "regsvr32"), "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > """ & bin & "/reg.tmp"" && mv """ & bin & "/reg.tmp"" """ & bin & "/reg.txt""" & vbLf)
+        Process.Start("chmod", "+x """ & Path.Combine(bin, "regsvr32") & """").WaitForExit()
+        Dim ruta As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & ruta)
+        Dim destino As String = ""
+        Try
+            EnUI(Sub()
+                     Dim f = Nuevo()
+                     CopiarDatos()
+                     destino = Path.Combine(Directory.GetCurrentDirectory(), "D")
+                     Directory.CreateDirectory(Path.Combine(destino, "windows", "system32"))
+                     Directory.CreateDirectory(Path.Combine(destino, "windows", "syswow64"))
+                     f.ComboBox1.Text = destino
+                     f.Button11.PerformClick()
+                     f.RadioButton2.Checked = True
+                     f.Button1.PerformClick()
+                     f.Button5.PerformClick()
+                     Assert.True(f.Button3.Enabled)
+                     f.Close()
+                 End Sub)
+        Finally
+            Environment.SetEnvironmentVariable("PATH", ruta)
+        End Try
+        Dim fin As Date = Now.AddSeconds(10)
+        Do Until File.Exists(Path.Combine(bin, "reg.txt")) OrElse Now > fin
+            Threading.Thread.Sleep(100)
+        Loop
+        Assert.Equal(destino & "\windows\system32\msadodc.ocx", File.ReadAllText(Path.Combine(bin, "reg.txt")))
+        For Each archivo In {"HDCP_Utils.dll", "HwDevComm.dll"}
+            Assert.True(File.Exists(Path.Combine(destino, "windows", "syswow64", archivo)), archivo)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Step2_with_a_data_file_missing_shows_the_error_and_keeps_step3_locked()
+        EnUI(Sub()
+                 Dim f = Nuevo()
+                 CopiarDatos()
+                 File.Delete(Path.Combine("data", "adodb.dll"))
+                 Dim destino As String = Path.Combine(Directory.GetCurrentDirectory(), "D")
+                 Directory.CreateDirectory(Path.Combine(destino, "windows", "system32"))
+                 f.ComboBox1.Text = destino
+                 f.Button11.PerformClick()
+                 f.RadioButton1.Checked = True
+                 f.Button1.PerformClick()
+                 f.Button5.PerformClick()
+                 Assert.False(f.Button3.Enabled)
+                 f.Close()
+             End Sub)
+        Assert.Equal(2, Mensajes.Count)
+        Assert.StartsWith("Error Copiando drivers.", Mensajes(1))
+    End Sub
+
     ''' <summary>The placeholder data folder of stubs/, as the README lays it beside the installer.</summary>
     Private Shared Sub CopiarDatos()
         Dim stubs As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(New Uri(GetType(InstaladorTests).Assembly.CodeBase).LocalPath), "..", "..", "..", "..", "..", "stubs", "InstaladorBSOF", "data"))
