@@ -16,12 +16,12 @@ Partial Public Class Form1
     Private Declare Function GetVolumeSerialNumber Lib "kernel32" Alias _
     "GetVolumeInformationA" (ByVal lpRootPathName As String, _
     ByVal lpVolumeNameBuffer As String, _
-    ByVal nVolumeNameSize As Long, _
-    ByVal lpVolumeSerialNumber As Long, _
-    ByVal lpMaximumComponentLength As Long, _
-    ByVal lpFileSystemFlags As Long, _
+    ByVal nVolumeNameSize As Integer, _
+    ByRef lpVolumeSerialNumber As Integer, _
+    ByRef lpMaximumComponentLength As Integer, _
+    ByRef lpFileSystemFlags As Integer, _
     ByVal lpFileSystemNameBuffer As String, _
-    ByVal nFileSystemNameSize As Long) As Long
+    ByVal nFileSystemNameSize As Integer) As Integer
 
     Private components As System.ComponentModel.IContainer
     Friend WithEvents AcercaDeDCPRetailToolStripMenuItem As ToolStripMenuItem
