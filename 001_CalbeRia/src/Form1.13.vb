@@ -35,6 +35,7 @@ Partial Public Class Form1
         Dim hhora As DateTime
         Dim aadelanto As DateTime
         Dim shoras As DateTime
+        Dim tshoras As DateTime
         Dim lala As DateTime
         Dim extras As DateTime
         Dim tiempo_trabajado As DateTime
@@ -198,8 +199,7 @@ Partial Public Class Form1
                 insCmd1.ExecuteNonQuery()
                 DBCon.Close()
 
-            ' This variant creates only the six per-pair columns, under English names, and none of
-            ' the three totals columns.
+            ' The same columns as Case "1": every insert below names them, whatever the language.
             Case "2"
                 Dim qwe As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
                " `id` int(11) NULL AUTO_INCREMENT, " & _
@@ -209,49 +209,70 @@ Partial Public Class Form1
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `ID_user` varchar(40) NULL DEFAULT NULL;"
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
                 insCmd1.CommandText = qwe
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `User` varchar(140) NULL DEFAULT NULL;"
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `usuario` varchar(140) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
                 insCmd1.CommandText = qwe
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Date` varchar(40) NULL DEFAULT NULL;"
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `fecha` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
                 insCmd1.CommandText = qwe
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Input` varchar(40) NULL DEFAULT NULL;"
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Entrada` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
                 insCmd1.CommandText = qwe
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Output` varchar(40) NULL DEFAULT NULL;"
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Salida` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
                 insCmd1.CommandText = qwe
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Hours_worked` varchar(40) NULL DEFAULT NULL;"
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
                 insCmd1.CommandText = qwe
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-            ' Identical to Case "1", so any setting other than "2" gets the Spanish layout.
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Total_Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
+
+                insCmd1 = New MySqlCommand()
+                insCmd1.CommandText = qwe
+                insCmd1.CommandType = CommandType.Text
+                insCmd1.Connection = DBCon
+                insCmd1.ExecuteNonQuery()
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_LaborabLes` varchar(40) NULL DEFAULT NULL;"
+
+                insCmd1 = New MySqlCommand()
+                insCmd1.CommandText = qwe
+                insCmd1.CommandType = CommandType.Text
+                insCmd1.Connection = DBCon
+                insCmd1.ExecuteNonQuery()
+                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Extra` varchar(40) NULL DEFAULT NULL;"
+
+                insCmd1 = New MySqlCommand()
+                insCmd1.CommandText = qwe
+                insCmd1.CommandType = CommandType.Text
+                insCmd1.Connection = DBCon
+                insCmd1.ExecuteNonQuery()
+            ' Identical to Case "1".
             Case Else
                 Dim qwe As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
                " `id` int(11) NULL AUTO_INCREMENT, " & _
@@ -380,16 +401,15 @@ Partial Public Class Form1
 
 
                     ' retraso and anticipo are optional per row. When a read throws, for instance
-                    ' on a DBNull that cannot become a Date, p or s keeps the value from the
-                    ' previous row.
+                    ' on a DBNull that cannot become a Date, p or s counts as zero for that row.
                     Try
 
 
                         p = reader("retraso")
-                    Catch : End Try
+                    Catch : p = Nothing : End Try
                     Try
                         s = reader("anticipo")
-                    Catch : End Try
+                    Catch : s = Nothing : End Try
 
 
                     ' The entry marker follows the language setting: "Entrada" for "1" and unknown
@@ -518,9 +538,7 @@ Partial Public Class Form1
 
                                 '' Insertar los campos 
                                 Dim insC2 As MySqlCommand = New MySqlCommand
-                                ' These English column names exist only in the table built by Case
-                                ' "2" above.
-                                insC2.CommandText = "INSERT INTO " & tabla & " (ID_user,user,date,input,output, hours_worked) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
+                                insC2.CommandText = "INSERT INTO " & tabla & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
                                 insC2.Parameters.AddWithValue("@codusuario", usuario)
                                 insC2.Parameters.AddWithValue("@usuario", v2)
                                 insC2.Parameters.AddWithValue("@fecha", fecha)
@@ -823,12 +841,11 @@ Partial Public Class Form1
                 While reader5.Read()
                     q4 = reader5("id")
                     v2 = reader5("name")
-                    ' The three running totals restart for each employee from a time-only Date,
-                    ' whose date part is 0001-01-01, so each totals row covers just that employee.
+                    ' The hours worked restart for each employee from a time-only Date, whose date
+                    ' part is 0001-01-01, so each totals row covers just that employee; tshoras
+                    ' sums them for the labels, and hhora and aadelanto run on over all employees.
                     ' hora and the entry timestamp are not reset, so they carry over from the
                     ' previous employee until a new entry is read.
-                    hhora = "00:00:00"
-                    aadelanto = "00:00:00"
                     shoras = "00:00:00"
 
 
@@ -877,10 +894,10 @@ Partial Public Class Form1
                         fecha = reader2("fecha")
                         Try
                             p = reader2("retraso")
-                        Catch : End Try
+                        Catch : p = Nothing : End Try
                         Try
                             s = reader2("anticipo")
-                        Catch : End Try
+                        Catch : s = Nothing : End Try
 
                         ' In this branch only the Spanish "Entrada" marks an entry, whatever the
                         ' language setting. Any other ES value is treated as an exit.
@@ -1171,6 +1188,7 @@ Partial Public Class Form1
 
 
                     insC5.ExecuteNonQuery()
+                    tshoras = tshoras.Add(shoras - Date.MinValue)
 
 
                     DBCon2.Close()
@@ -1179,6 +1197,7 @@ Partial Public Class Form1
                 reader5.Close()
                 reader5 = Nothing
                 DBCon3.Close()
+                shoras = tshoras
                 'seccion y departamento
             ElseIf .departamento.SelectedIndex <> 0 And .seccion.SelectedIndex <> 0 Then
 
@@ -1208,9 +1227,7 @@ Partial Public Class Form1
                 While reader5.Read()
                     q4 = reader5("id")
                     v2 = reader5("name")
-                    ' Totals restart per employee, as in the department branch.
-                    hhora = "00:00:00"
-                    aadelanto = "00:00:00"
+                    ' The hours worked restart per employee, as in the department branch.
                     shoras = "00:00:00"
 
 
@@ -1254,10 +1271,10 @@ Partial Public Class Form1
                         fecha = reader2("fecha")
                         Try
                             p = reader2("retraso")
-                        Catch : End Try
+                        Catch : p = Nothing : End Try
                         Try
                             s = reader2("anticipo")
-                        Catch : End Try
+                        Catch : s = Nothing : End Try
 
                         ' Only "Entrada" counts as an entry here as well; any other ES value is an
                         ' exit.
@@ -1538,6 +1555,7 @@ Partial Public Class Form1
 
 
                     insC5.ExecuteNonQuery()
+                    tshoras = tshoras.Add(shoras - Date.MinValue)
 
 
                     DBCon2.Close()
@@ -1545,6 +1563,7 @@ Partial Public Class Form1
                 reader5.Close()
                 reader5 = Nothing
                 DBCon3.Close()
+                shoras = tshoras
 
             Else
 
@@ -1569,8 +1588,6 @@ Partial Public Class Form1
                 While reader5.Read()
                     q4 = reader5("id")
                     v2 = reader5("name")
-                    hhora = "00:00:00"
-                    aadelanto = "00:00:00"
                     shoras = "00:00:00"
                     ' This branch sums tiempo_trabajado rather than lala, so it also restarts at
                     ' zero for each employee.
@@ -1616,10 +1633,10 @@ Partial Public Class Form1
                         fecha = reader2("fecha")
                         Try
                             p = reader2("retraso")
-                        Catch : End Try
+                        Catch : p = Nothing : End Try
                         Try
                             s = reader2("anticipo")
-                        Catch : End Try
+                        Catch : s = Nothing : End Try
                         If h = "Entrada" Then
                             hora = reader2("hora")
                             Try
@@ -1889,6 +1906,7 @@ Partial Public Class Form1
 
 
                     insC5.ExecuteNonQuery()
+                    tshoras = tshoras.Add(shoras - Date.MinValue)
 
 
                     DBCon2.Close()
@@ -1896,14 +1914,15 @@ Partial Public Class Form1
                 reader5.Close()
                 reader5 = Nothing
                 DBCon3.Close()
+                shoras = tshoras
 
             End If
 
 
             ' The final labels format shoras, hhora and aadelanto the same way, as H:MM:SS with
             ' hours beyond 24 folded into the hour field. Day <> 1 is the same test as Day > 1,
-            ' since Day is never below 1. In the loop branches these values come from the last
-            ' employee processed.
+            ' since Day is never below 1. In the loop branches these values cover every employee
+            ' processed.
             Dim ControlDeHorasL_Y_E_tb As String = "0"
             Dim ControlDeHorasL_Y_E_b As String = "0"
             Dim ControlDeHorasL_Y_E_D_b As String = "0"

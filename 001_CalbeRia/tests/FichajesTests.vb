@@ -171,6 +171,42 @@ Public Class FichajesTests
     End Sub
 
     <Fact>
+    Public Sub Fichajes_Emparejados_of_a_department_totals_all_its_employees_with_empty_delays_in_either_language()
+        Dim totales As New List(Of String)
+        EnUI(Sub()
+                 Iniciado()
+                 Plantilla()
+                 Valor("UPDATE fichajes SET retraso = NULL WHERE hora = '16:00:00'")
+                 Valor("UPDATE fichajes SET retraso = NULL, anticipo = NULL WHERE codusuario = '2'")
+                 Manejar = Sub(v)
+                               Puerta(v)
+                               If TypeOf v Is fichemp Then
+                                   Dim e As fichemp = F.fichemp
+                                   e.departamento.SelectedIndex = e.departamento.FindStringExact("1 - Produccion")
+                                   Elegir(e.fechalistadosemp1, e.MC1, Dia1)
+                                   Elegir(e.fechalistadosemp2, e.MC2, Dia2)
+                                   Try
+                                       e.Button1.PerformClick()
+                                       totales.Add(e.thoras.Text & " | " & e.tretraso.Text & " | " & e.tanticipo.Text)
+                                   Catch ex As Exception
+                                       totales.Add(ex.Message)
+                                   End Try
+                                   e.Button4.PerformClick()
+                               End If
+                           End Sub
+                 F.Form1.ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick()
+                 F.Form1.EnglishToolStripMenuItem.PerformClick()
+                 Try
+                     F.Form1.ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick()
+                 Finally
+                     F.Form1.EspañolToolStripMenuItem.PerformClick()
+                 End Try
+             End Sub)
+        Assert.Equal({"Total Horas Trabajadas : 24:15:00 | Total Horas Perdidas del Horario: 00:15:00 | Total Horas Añadidas al Horario: 01:00:00",
+                      "Total Hours Worked: 24:15:00 | Total Hours Hours losses: 00:15:00 | Total Hours Added to Schedule: 01:00:00"}, totales)
+    End Sub
+
+    <Fact>
     Public Sub Fichajes_Totales_gives_each_employee_s_hours_between_two_dates()
         Dim filasTotales As String() = {}
         EnUI(Sub()
