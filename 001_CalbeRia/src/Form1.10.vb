@@ -237,10 +237,9 @@ Partial Public Class Form1
         cmd.CommandType = CommandType.Text
         Dim proto_registro As IDataReader
         proto_registro = cmd.ExecuteReader
-        ' Keeps the id of the last row read, not the largest, so the result depends on the order
-        ' the rows come back. An empty table gives 1.
+        ' Keeps the largest id read, whatever order the rows come back in. An empty table gives 1.
         While proto_registro.Read
-            h = Val(proto_registro.Item("id"))
+            If Val(proto_registro.Item("id")) > h Then h = Val(proto_registro.Item("id"))
         End While
         proto_registro.Close()
         proto_registro = Nothing

@@ -54,7 +54,7 @@ Partial Public Class Form1
         End Try
 
 
-        DBCon2.Close()
+        DBCon.Close()
 
         ' This only clears the local reference. The default form instance and its grid data stay
         ' alive.
@@ -102,6 +102,7 @@ Partial Public Class Form1
 
         Catch ex As Exception
             ADD_aVISO("Error - " & ex.ToString)
+            DBCon.Close()
             Exit Sub
         End Try
 

@@ -73,6 +73,7 @@ Partial Public Class Form1
         Try
             reader = cmd.ExecuteReader
         Catch
+            DBCon.Close()
             Exit Sub
         End Try
         Do While reader.Read 'postavljam naredbu za citanje 
@@ -119,6 +120,7 @@ Partial Public Class Form1
         Try
             reader = cmd.ExecuteReader
         Catch
+            DBCon.Close()
             Exit Sub
         End Try
         Do While reader.Read 'postavljam naredbu za citanje 

@@ -406,6 +406,8 @@ Partial Public Class Form1
                 reader2 = COMMAND2.ExecuteReader()
             Catch myerror As Exception
                 ADD_aVISO("Error - " + myerror.ToString())
+                DBCon.Close()
+                DBCon3.Close()
                 Exit Sub
             End Try
 

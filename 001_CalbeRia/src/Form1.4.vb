@@ -177,6 +177,8 @@ Partial Public Class Form1
                 ' Leaving here keeps the rows already inserted for earlier employees and skips the
                 ' grid refresh.
                 ADD_aVISO("Error - " + ex.ToString)
+                DBCon.Close()
+                DBCon3.Close()
                 Exit Sub
             End Try
 

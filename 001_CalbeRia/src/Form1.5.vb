@@ -63,8 +63,7 @@ Partial Public Class Form1
         End With
 
         ' Labels here are numbered independently of their position on the screen. Check the name
-        ' against the form before changing a caption, since the same number can carry different
-        ' texts within one block.
+        ' against the form before changing a caption.
         With confiterminal
             .Text = "     Configuración del Terminal Biometrico"
             .Label5.Text = "ID Terminal" 'copia
@@ -73,7 +72,7 @@ Partial Public Class Form1
             .Button3.Text = "Añadir" 'copia
 
             .Label4.Text = "ID Terminal" 'copia
-            .Label5.Text = "Dirección IP" 'copia
+            .Label6.Text = "Dirección IP" 'copia
             .Label3.Text = "Descripción del Terminal" 'copia
             .guardep.Text = "Modificar Terminal" 'copia
             .CheckBox1.Text = "Borrar los Fichajes despues de importarlos" 'copia
@@ -378,13 +377,11 @@ Partial Public Class Form1
             .Label1.Text = "Codigo" ' Copia
             .Label2.Text = "Repetir Codigo" ' Copia
             .Button1.Text = "Guardar" ' Copia
-            .GroupBox2.Text = "Nuevo codigo de Administrador" ' Copia
+            .GroupBox2.Text = "Nuevo codigo de Usuario" ' Copia
             .Label4.Text = "Codigo" ' Copia
             .Label3.Text = "Repetir Codigo" ' Copia
-            ' Button2 and Button3 both receive "Guardar" here. Each is a separate control, so a
-            ' wording change has to be made on both lines.
             .Button2.Text = "Guardar" ' Copia
-            .Button3.Text = "Guardar" ' Copia
+            .Button3.Text = "Cerrar" ' Copia
         End With
 
         '    || _________________________________________________________________ |

@@ -58,7 +58,7 @@ Partial Class Form1
             .Label2.Text = "Description Terminal"
             .Button3.Text = "Add"
             .Label4.Text = "Terminal ID"
-            .Label5.Text = "IP Address"
+            .Label6.Text = "IP Address"
             .Label3.Text = "Description Terminal"
             .guardep.Text = "Modify Terminal"
             .CheckBox1.Text = "Delete after import Transfers"
@@ -331,19 +331,17 @@ Partial Class Form1
             .Button4.Text = "Search"
             .Button1.Text = "Close"
         End With
-        ' Both group boxes in this window receive the same caption. Check each control's place on
-        ' the form before changing one of them.
         With modcodadminusu
             .Text = "     Edit Code Administrator / User"
             .GroupBox1.Text = "New manager code"
             .Label1.Text = "Code"
             .Label2.Text = "Repeat Code"
             .Button1.Text = "Save"
-            .GroupBox2.Text = "New manager code"
+            .GroupBox2.Text = "New user code"
             .Label4.Text = "Code"
             .Label3.Text = "Repeat Code"
             .Button2.Text = "Save"
-            .Button3.Text = "Save"
+            .Button3.Text = "Close"
         End With
 
         ' This window asks for the administrator code. Its "Remember" check box caption is only

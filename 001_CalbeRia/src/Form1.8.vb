@@ -233,7 +233,7 @@ Partial Public Class Form1
         Try
             Dim Myprocess As Process
             For Each Myprocess In Process.GetProcessesByName("GarriNo OFF Face")
-                Myprocess.Kill()
+                Try : Myprocess.Kill() : Catch : End Try
             Next
         Catch ex As Exception
         End Try

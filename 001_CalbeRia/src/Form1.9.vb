@@ -43,6 +43,7 @@ Partial Public Class Form1
 
             Catch ex As Exception
                 ADD_aVISO("Error " & ex.ToString)
+                DBCon.Close()
                 Exit Sub
             End Try
             ' When an id has no row, that slot's controls stay as they were. When an id has

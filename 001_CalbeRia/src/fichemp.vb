@@ -198,6 +198,7 @@ Public Class fichemp
         posy += fuente.GetHeight(e.Graphics)
         posy += margen
 
+        fuente.Dispose()
         fuente = New Font("Arial", 8, FontStyle.Regular)
         e.Graphics.DrawString(empresa.nempresa.Text, fuente, Brushes.Black, 500, 35)
         posy += fuente.GetHeight(e.Graphics)
@@ -319,13 +320,15 @@ Public Class fichemp
         posy += fuente.GetHeight(e.Graphics)
         posy += margen
 
-        ' Asks for another page whenever the row area reached 1100. The rows left over are printed
-        ' on the next call, starting from f.
-        If posy >= 1100 Then
+        ' Asks for another page whenever the row area reached 1100 with rows left over. They are
+        ' printed on the next call, starting from f.
+        If f < Filas Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
         End If
+        imagen.Dispose()
+        fuente.Dispose() : fuente2.Dispose()
 
     End Sub
 

@@ -260,13 +260,15 @@ Public Class fichtotal
         yPos += interlineado
 
 
-        ' A page that stopped at the 1100 limit asks for another page. With no rows left, printing
-        ' ends.
-        If yPos >= 1100 Then
+        ' A page that stopped at the 1100 limit with rows left asks for another page. With no rows
+        ' left, printing ends.
+        If f < Filas Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
         End If
+        imagen.Dispose()
+        fuente.Dispose() : fuentereport.Dispose() : fuentetitulo.Dispose()
 
     End Sub
 
