@@ -240,13 +240,23 @@ Public Class GateMenusTests
                                Else
                                    F.copiaseg.TextBox1.Text = "c:\copias\copia.sql"
                                    F.copiaseg.Button1.PerformClick()
+                                   Respuesta = DialogResult.Yes
+                                   F.copiaseg.Button3.PerformClick()
                                    F.copiaseg.Button2.PerformClick()
                                End If
                            End Sub
                  F.Form1.CopiaDeSeguridadDeLaBaseDeDatosToolStripMenuItem.PerformClick()
                  Assert.True(F.Form1.Enabled)
              End Sub)
-        Assert.Equal({"Ha ocurrido un error al intentar respaldar la base de datos."}, Mensajes)
+        ' Restoring writes its batch inside the program's folder, not beside it under a joined name.
+        Dim fuera As String = Application.StartupPath & "restaurar.bat"
+        Dim dentro As String = Path.Combine(Application.StartupPath, "restaurar.bat")
+        Dim fuera_escrito As Boolean = File.Exists(fuera)
+        For Each bat In {fuera, dentro}
+            If File.Exists(bat) Then File.Delete(bat)
+        Next
+        Assert.False(fuera_escrito)
+        Assert.Equal({"Ha ocurrido un error al intentar respaldar la base de datos.", "¿Estas seguro que quieres respaldar la base de datos?"}, Mensajes)
     End Sub
 
     <Fact>
@@ -339,9 +349,11 @@ Public Class GateMenusTests
                  Assert.True(F.Actualizacion.Visible)
                  F.Actualizacion.Button1.PerformClick()
                  Assert.False(F.Actualizacion.Visible)
+                 Assert.True(F.Form1.Visible)
              End Sub)
-        Assert.Equal("Se va a cerrar la aplicacion para instalar la actualización", Mensajes.First())
-        Assert.Equal(2, Mensajes.Count)
+        ' Only the download's error: no notice that the update will be installed.
+        Assert.DoesNotContain("Se va a cerrar la aplicacion para instalar la actualización", Mensajes)
+        Assert.Equal(1, Mensajes.Count)
     End Sub
 
 End Class
