@@ -41,21 +41,21 @@ Public Class Actualizacion
 
         ' A failed or cancelled download leaves the program open and shows its error below.
         If Err.Number = 0 Then
-        Select Case My.Settings.idioma
-            Case "1"
-                MsgBox("Se va a cerrar la aplicacion para instalar la actualización")
+            Select Case My.Settings.idioma
+                Case "1"
+                    MsgBox("Se va a cerrar la aplicacion para instalar la actualización")
 
-            Case "2"
-                MsgBox("About to close the application to install the update")
-            Case Else
-                MsgBox("Se va a cerrar la aplicacion para instalar la actualización")
-        End Select
+                Case "2"
+                    MsgBox("About to close the application to install the update")
+                Case Else
+                    MsgBox("Se va a cerrar la aplicacion para instalar la actualización")
+            End Select
 
-        If Err.Number = 0 Then
-            System.Diagnostics.Process.Start("c:\infobso\actualizaciones\setup.exe")
-        End If
-        Form1.salir()
-        Form1.Close()
+            If Err.Number = 0 Then
+                System.Diagnostics.Process.Start("c:\infobso\actualizaciones\setup.exe")
+            End If
+            Form1.salir()
+            Form1.Close()
         End If
 
         If Err.Number = 0 Then
