@@ -16,9 +16,9 @@ Partial Public Class Form1
         PaC.CommandType = CommandType.Text
         ReD = PaC.ExecuteReader
 
-        ' Each row overwrites v, so it ends holding the id of the last row read.
+        ' v ends holding the highest id read, whatever the order of the rows.
         While ReD.Read()
-            v = CInt(Val(ReD.Item("id")))
+            v = Math.Max(v, CInt(Val(ReD.Item("id"))))
         End While
 
         ReD.Close()

@@ -20,7 +20,7 @@ Partial Public Class Form1
         Dim c_dia As String, c_mes_nro As String, lo As Integer, con_1 As String, bio As String
 
         Dim aBio1 As Double, dd As Integer, p As Integer
-        Dim compa As String, hfc As Integer, ff As Integer, ini As Integer, end1 As Integer
+        Dim compa As String, hfc As String, ff As String, ini As Integer, end1 As Integer
         Dim k As Integer, ult_pos As Integer, pri_pos As Integer, abcd As String
         Dim org As String, abc As String, dev_name As String, tmco As String, bufs As String
 
@@ -205,12 +205,12 @@ Partial Public Class Form1
 
             o = 0
 
-            ' Sized on the assumption that each record takes about 60 characters. If there are
-            ' more records, the write to uhora(c) throws and the Try below ends the split. Index 0
-            ' is never used because c starts at 1.
-            Dim uhora(Len(buf) / 60) As Integer
-            Dim vhora(Len(buf) / 60) As Integer
-            Dim timex(Len(buf) / 60) As String
+            ' Sized at one slot per 4 characters, the length of the "time" key that starts each
+            ' record, so every record of the buffer has a slot. Index 0 is never used because c
+            ' starts at 1.
+            Dim uhora(Len(buf) / 4) As Integer
+            Dim vhora(Len(buf) / 4) As Integer
+            Dim timex(Len(buf) / 4) As String
             Dim ii As Integer, c As Integer, con As Integer, con_aux As Integer, con_aux2 As Integer, utc As Integer
             Dim tiempo As Integer, dia_nro As Integer, b As Integer, [ME] As Integer, me_nro As Integer, aBio As Double
             Dim bio1, cont, fecha_real As String, funcion, arreglo As Integer
@@ -249,7 +249,7 @@ Partial Public Class Form1
                     timex(c) = Mid(buf, uhora(c), vhora(c))
                 End If
 
-                buf = Mid(buf, utc, Len(buf) - utc)
+                buf = Mid(buf, uhora(c) + utc)
                 c = c + 1
 
             Loop
@@ -348,13 +348,19 @@ salir_largo:
                 ' One screen line per punch: name, id, time, flag.
                 Text1.Text = Text1.Text & vbCrLf & name & " " & data & " " & time & " " & flag
 
-                ' A failure while recording is ignored. The saved time has already moved past this
-                ' punch, so the next run will not fetch it again.
+                ' A failure while recording is logged, the saved time goes back to one second before
+                ' this punch and the log is not cleared, so the next run fetches it again.
                 Try
                     anotar_fichaje(data, time, flag, name)
 
                 Catch ex As Exception
-
+                    ADD_aVISO("Error - " & ex.ToString)
+                    If id <= 8 Then
+                        My.Settings("ULT_FICHAJA_TRAIDO_t" & id) = Format(CDate(time & " " & flag).AddSeconds(-1), "yyyy-MM-dd HH:mm:ss")
+                        insertar_Configuracion("uft" & id & ".dp", My.Settings("ULT_FICHAJA_TRAIDO_t" & id), True)
+                    End If
+                    My.Settings.Save()
+                    Exit Sub
                 End Try
 
 
@@ -365,7 +371,7 @@ salir_largo:
             ' delete call fails.
             My.Settings.Save()
 
-            ' Clearing runs only after all parsed punches have been passed to anotar_fichaje.
+            ' Clearing runs only after all parsed punches have been recorded by anotar_fichaje.
             If My.Settings.Borrar_dato_al_traer = "1" Then
 
                 If My.Settings.modo_pass_port = True Then

@@ -51,16 +51,17 @@ Partial Public Class Form1
                 DBCon3.Close()
             End If
 
-            DBCon3.Open()
-            myCommand_terms3.Connection = DBCon3
-            myCommand_terms3.CommandText = "SELECT * FROM confiterminales;"
-
-            myCommand_terms3.CommandType = CommandType.Text
             Try
+                DBCon3.Open()
+                myCommand_terms3.Connection = DBCon3
+                myCommand_terms3.CommandText = "SELECT * FROM confiterminales;"
+
+                myCommand_terms3.CommandType = CommandType.Text
                 myRdr3 = myCommand_terms3.ExecuteReader
             Catch ex As Exception
                 ADD_aVISO("Error - " & ex.ToString)
-
+                DBCon3.Close()
+                en_Ello = False
                 Exit Sub
             End Try
 
@@ -144,6 +145,7 @@ Partial Public Class Form1
 
             ' Cerramos todo.
             SR.Close()
+            On Error GoTo 0
 
         Else
             Exit Sub
@@ -156,18 +158,18 @@ Partial Public Class Form1
             la_linea_a_estudiar = str_orgs(i).ToString
             If la_linea_a_estudiar <> "" Then
                 Dim enque As String = la_linea_a_estudiar ' txttexto.Text
-                ' Arrays are sized at one slot per 60 characters of the line. Dividing with "/"
-                ' gives a Double that VB rounds to an Integer bound: a 150-character line gives
-                ' 2.5, rounded to 2, so slots 1 and 2 are used because x starts at 1.
-                Dim result2(Len(enque) / 60) As String
+                ' Arrays are sized at one slot per 4 characters of the line, the length of the
+                ' "time" key that starts each record, so every record of the line has a slot
+                ' (x starts at 1).
+                Dim result2(Len(enque) / 4) As String
                 Dim carac2 As Integer = 0
 
                 Dim x As Integer = 1
                 Dim char_esta As Integer
                 Dim char_esto_dos As Integer
                 Dim char_esto_tres As Integer
-                Dim result(Len(enque) / 60) As Integer
-                Dim result_2(Len(enque) / 60) As Integer
+                Dim result(Len(enque) / 4) As Integer
+                Dim result_2(Len(enque) / 4) As Integer
 
 
                 ' Cuts the line into one chunk per "time" occurrence. It stops when no "time"
@@ -197,7 +199,7 @@ Partial Public Class Form1
                     End If
 
 
-                    enque = Mid(enque, char_esto_dos, Len(enque) - char_esto_dos)
+                    enque = Mid(enque, result(x) + char_esto_dos)
                     x = x + 1
 
                 End While
@@ -384,6 +386,7 @@ Partial Public Class Form1
         Try
             myRdr_vers = Command_vers.ExecuteReader
         Catch
+            dbCon_ext.Close()
             Exit Sub
 
         End Try
@@ -397,6 +400,8 @@ Partial Public Class Form1
                 que_es = myRdr_vers("mejoras")
                 quefecha = CDate(myRdr_vers("fecha"))
             Catch ex As Exception
+                myRdr_vers.Close()
+                dbCon_ext.Close()
                 Exit Sub
             End Try
 
@@ -406,8 +411,9 @@ Partial Public Class Form1
         myRdr_vers.Close()
 
         ' Both versions are compared as integers, so a local "9" against a remote "10" shows the
-        ' update panel, where a string comparison would not. Both must hold whole-number text.
-        If CInt(versionDCP) < CInt(Versio_actual) Then
+        ' update panel, where a string comparison would not. With no row the remote version is
+        ' empty, which Val reads as 0, so no update is shown.
+        If CInt(versionDCP) < CInt(Val(Versio_actual)) Then
             P_Act.Visible = True
             Actualizacion.soft.Text = aDutalizadoString
             Actualizacion.ver.Text = Versio_actual

@@ -211,4 +211,85 @@ Public Class TerminalesTests
         Assert.Equal("10 1 1 30", Valor("SELECT GROUP_CONCAT(valor ORDER BY id SEPARATOR ' ') FROM configuracion WHERE id IN (5, 6, 13, 23)"))
     End Sub
 
+    <Fact>
+    Public Sub Timer1_tick_with_the_terminals_query_failing_logs_it_closes_the_connection_and_the_next_ticks_poll_again()
+        Dim avisos As String = "", estado As ConnectionState, lineas As New List(Of String)
+        EnUI(Sub()
+                 Iniciado()
+                 UnTerminal()
+                 F.dat.ListBox1.Items.Clear()
+                 F.Form1.AVISOS.Text = ""
+                 Valor("RENAME TABLE confiterminales TO confiterminales_aparte")
+                 Try
+                     Manejador("Timer1_Tick")
+                     Manejador("Timer1_Tick")
+                 Finally
+                     Valor("RENAME TABLE confiterminales_aparte TO confiterminales")
+                 End Try
+                 avisos = F.Form1.AVISOS.Text
+                 estado = F.Form1.DBCon3.State
+                 Manejador("Timer1_Tick")
+                 lineas.AddRange(F.dat.ListBox1.Items.Cast(Of String))
+                 EsperarEventos()
+             End Sub)
+        Assert.Equal(2, avisos.Split({"Error - "}, StringSplitOptions.None).Length - 1)
+        Assert.Equal(ConnectionState.Closed, estado)
+        Assert.Equal({"Importando datos del terminal 1 -> Entrada - 127.0.0.1"}, lineas)
+    End Sub
+
+    <Fact>
+    Public Sub Importar_los_nuevos_usuarios_starts_after_the_highest_user_id_whatever_the_order_of_the_rows()
+        Dim siguiente As Integer
+        EnUI(Sub()
+                 Iniciado()
+                 Valor("TRUNCATE TABLE usuarios")
+                 Valor("INSERT INTO usuarios (id, name, df) VALUES (5, 'Ana Garcia', 'f'), (2, 'Luis Perez', 'f')")
+                 siguiente = F.Form1.ultusu()
+                 Valor("TRUNCATE TABLE usuarios")
+             End Sub)
+        Assert.Equal(6, siguiente)
+    End Sub
+
+    ''' <summary>Importar Fichajes desde Archivo, the file's name typed in Mono's file dialog, then Open.</summary>
+    Private Shared Sub ImportarFichajesDeArchivo(ByVal lineas As String())
+        File.WriteAllLines("terminal1.log", lineas)
+        Manejar = Sub(v)
+                      Dim campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F.Form1.OpenFileDialog1)
+                      CType(campo("fileNameComboBox"), ComboBox).Text = Path.GetFullPath("terminal1.log")
+                      CType(campo("openSaveButton"), Button).PerformClick()
+                  End Sub
+        Try
+            F.Form1.ImportarFichajesDesdeArchivoToolStripMenuItem.PerformClick()
+        Finally
+            F.Form1.NotifyIcon1.Visible = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Importar_Fichajes_desde_Archivo_records_every_short_record_of_a_line()
+        EnUI(Sub()
+                 Iniciado()
+                 Valor("DELETE FROM fichajes WHERE fecha = '2025-05-05'")
+                 ImportarFichajesDeArchivo({"time=""2025-05-05 08:00:00"" id=""7"" name=""Ana"" time=""2025-05-05 08:01:00"" id=""8"" name=""Luis"" time=""2025-05-05 08:02:00"" id=""9"" name=""Eva"" "})
+             End Sub)
+        Assert.Equal({"Fin de la Importación"}, Mensajes)
+        Assert.Equal("7 Ana 08:00:00|8 Luis 08:01:00|9 Eva 08:02:00", Valor("SELECT GROUP_CONCAT(CONCAT_WS(' ', codusuario, usuario, hora) ORDER BY id SEPARATOR '|') FROM fichajes WHERE fecha = '2025-05-05'"))
+    End Sub
+
+    <Fact>
+    Public Sub Importar_Fichajes_desde_Archivo_does_not_report_success_when_a_clock_in_cannot_be_recorded()
+        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(
+            Sub() EnUI(Sub()
+                           Iniciado()
+                           Valor("RENAME TABLE fichajes TO fichajes_aparte")
+                           Try
+                               ImportarFichajesDeArchivo({"time=""2025-05-06 08:00:00"" id=""7"" name=""Ana"" "})
+                           Finally
+                               Valor("RENAME TABLE fichajes_aparte TO fichajes")
+                           End Try
+                       End Sub))
+        Assert.Contains("fichajes' doesn't exist", ex.InnerException.Message)
+        Assert.Empty(Mensajes)
+    End Sub
+
 End Class
