@@ -54,13 +54,20 @@ Public Class CrearBD
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
             command_MySql.Connection = conection
-            ' Any failure of CREATE DATABASE lands here. That covers a connection that never
-            ' opened above, a BSO database that already exists, and any other refusal by the
-            ' server, and all of them show the same connection message. Exit Sub leaves before any
-            ' table is touched and before the server and password settings further down are saved.
+            ' Any failure of CREATE DATABASE lands here. A connection that never opened above
+            ' shows the connection message; any other refusal by the server, such as a BSO
+            ' database that already exists, shows and logs the server's own error. The connection
+            ' is closed, and Exit Sub leaves before any table is touched and before the server and
+            ' password settings further down are saved.
             Try
                 command_MySql.ExecuteNonQuery()
-            Catch
+            Catch ex As Exception
+                conection.Close()
+                If Conectado Then
+                    MsgBox(ex.Message.ToString)
+                    Form1.gestion_de_error(ex.ToString)
+                    Exit Sub
+                End If
                 ' idioma "2" selects the English text; "1" and any other value select the Spanish
                 ' text.
                 Select Case My.Settings.idioma
@@ -80,7 +87,7 @@ Public Class CrearBD
         ' Each table is created with only its id and then grown one ADD COLUMN at a time. ADD
         ' COLUMN appends at the end, so a table's column order follows the order of these
         ' statements. USUARIOS uses MyISAM, while every other table here is InnoDB.
-        str_sql = "CREATE TABLE `BSO`.`USUARIOS` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=MyISAM;"
+        str_sql = "CREATE TABLE `BSO`.`USUARIOS` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=MyISAM;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -298,7 +305,7 @@ Public Class CrearBD
             Application.DoEvents()
             Me.Refresh()
             'Datos Empresa
-            str_sql = "CREATE TABLE `BSO`.`empresa` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+            str_sql = "CREATE TABLE `BSO`.`empresa` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
             command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -370,7 +377,7 @@ Public Class CrearBD
             command_MySql.Connection = conection
             command_MySql.ExecuteNonQuery()
             'EVENTOS
-            str_sql = "CREATE TABLE `BSO`.`Eventos` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+            str_sql = "CREATE TABLE `BSO`.`Eventos` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
             command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -408,7 +415,7 @@ Public Class CrearBD
             command_MySql.ExecuteNonQuery()
             PB.Value = 30
         'CAMARAS
-        str_sql = "CREATE TABLE `BSO`.`Camaras` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`Camaras` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -464,7 +471,7 @@ Public Class CrearBD
                 x += 1
             Next
             'aCCESOS
-        str_sql = "CREATE TABLE `BSO`.`ACCESOS` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`ACCESOS` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -510,7 +517,7 @@ Public Class CrearBD
             command_MySql.Connection = conection
             command_MySql.ExecuteNonQuery()
         'CONFIGURACION DE LA TABLA DE TERMINALES
-        str_sql = "CREATE TABLE `BSO`.`CONFITERMINALES` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`CONFITERMINALES` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -541,7 +548,7 @@ Public Class CrearBD
             command_MySql.Connection = conection
             command_MySql.ExecuteNonQuery()
         'DEPARTAMENTOS
-        str_sql = "CREATE TABLE `BSO`.`DEPARTAMENTOS` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`DEPARTAMENTOS` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -555,7 +562,7 @@ Public Class CrearBD
             command_MySql.ExecuteNonQuery()
             PB.Value = 35
         ' SECCIONES
-        str_sql = "CREATE TABLE `BSO`.`secciones` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`secciones` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -581,7 +588,7 @@ Public Class CrearBD
             command_MySql.ExecuteNonQuery()
             PB.Value = 40
             ' CONFIGURACION
-            str_sql = "CREATE TABLE `BSO`.`CONFIGURACION` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+            str_sql = "CREATE TABLE `BSO`.`CONFIGURACION` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
             command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -646,7 +653,7 @@ Public Class CrearBD
             command_MySql.Connection = conection
             command_MySql.ExecuteNonQuery()
         ' TIPOS INCIDENCIAS
-        str_sql = "CREATE TABLE `BSO`.`Tipos_Incidencia` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`Tipos_Incidencia` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -671,7 +678,7 @@ Public Class CrearBD
             y += 1
         Next
         'TIPOS INCIDENCIAS TEMPORAL
-            str_sql = "CREATE TABLE `BSO`.`Tipos_Incidencia_Temp` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+            str_sql = "CREATE TABLE `BSO`.`Tipos_Incidencia_Temp` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
             command_MySql = New MySql.Data.MySqlClient.MySqlCommand
             command_MySql.CommandText = str_sql
             command_MySql.CommandType = CommandType.Text
@@ -703,7 +710,7 @@ Public Class CrearBD
             y += 1
         Next
         ' LISTADO EN INCIDENCIAS TEMPORAL
-        str_sql = "CREATE TABLE `BSO`.`List_inc_temp` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`List_inc_temp` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
         command_MySql.CommandText = str_sql
         command_MySql.CommandType = CommandType.Text
@@ -728,7 +735,7 @@ Public Class CrearBD
         command_MySql.Connection = conection
         command_MySql.ExecuteNonQuery()
         ''''FICHAJES
-        str_sql = "CREATE TABLE `BSO`.`fichajes` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`fichajes` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
         command_MySql.CommandText = str_sql
         command_MySql.CommandType = CommandType.Text
@@ -777,7 +784,7 @@ Public Class CrearBD
         command_MySql.Connection = conection
         command_MySql.ExecuteNonQuery()
         'HORARIOS
-        str_sql = "CREATE TABLE `BSO`.`Horarios` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`Horarios` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
         command_MySql.CommandText = str_sql
         command_MySql.CommandType = CommandType.Text
@@ -1053,7 +1060,7 @@ Public Class CrearBD
         command_MySql.Connection = conection
         command_MySql.ExecuteNonQuery()
         'INCIDENCIAS
-        str_sql = "CREATE TABLE `BSO`.`incidencias` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        str_sql = "CREATE TABLE `BSO`.`incidencias` (  `id` int(11) NOT NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         command_MySql = New MySql.Data.MySqlClient.MySqlCommand
         command_MySql.CommandText = str_sql
         command_MySql.CommandType = CommandType.Text

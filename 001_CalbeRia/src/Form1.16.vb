@@ -171,8 +171,8 @@ Partial Public Class Form1
             cmd10.ExecuteNonQuery()
             DBCon.Close()
 
-            ' Kill raises an error if this file does not exist.
-            Kill("c:\infoBS\bshubc.fdb")
+            ' Kill raises an error if this file does not exist, so it runs only when the file is there.
+            If System.IO.File.Exists("c:\infoBS\bshubc.fdb") Then Kill("c:\infoBS\bshubc.fdb")
 
             Select Case My.Settings.idioma
                 Case "1"

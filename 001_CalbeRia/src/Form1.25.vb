@@ -343,8 +343,11 @@ Partial Public Class Form1
         Dim BORRADO, ULTHORA, DOCID, FECHANAC, DOMICILIO, NSS, TELEF, MAIL As String
         Dim FECHACAD, ACCESOS, ULTBASE, PRIMBASE, WEBSERVICE, ID_PDA, IMEI, ID_ANTERIOR As String
         Dim VERERROR, ID_ULTPDA, NACIONALIDAD, TORNOS, ID_RIESGO As String
-        ' The table is emptied before the file dialog opens, so cancelling the dialog still leaves
-        ' usuarios empty.
+        ' The table is emptied only after a file was chosen; cancelling the dialog leaves usuarios
+        ' as it was. Clearing FileName makes a cancelled dialog leave it empty.
+        OpenFileDialog1.FileName = ""
+        OpenFileDialog1.ShowDialog()
+        If OpenFileDialog1.FileName = "" Then Exit Sub
         Dim fic As String = "Truncate Table usuarios"
         'BORRAR CONTENIDO DE TABLA TEMPORAL
         If DBCon IsNot Nothing Then DBCon.Close()   'borrar contenido tabla para luego llenar
@@ -359,30 +362,25 @@ Partial Public Class Form1
         r = 1
         Dim pcs As String
         pcs = r
-        ' ci is declared once for the whole import and never cleared, so slots not reached on a
-        ' line keep the templates of an earlier line. ci(0) is unused; slots 1 to 18 feed
-        ' face_data_1 to face_data_18.
+        ' ci is cleared for each line, so slots not reached on a line stay empty. ci(0) is unused;
+        ' slots 1 to 18 feed face_data_1 to face_data_18.
         Dim ci(18) As String
         UFT.Text = My.Settings.ULT_FICHAJA_TRAIDO_t1
-        ' Clearing FileName makes a cancelled dialog leave it empty, which skips the read.
-        OpenFileDialog1.FileName = ""
         Dim i As Integer
         Dim d As Short
 
         Dim fic_lin_t1() As String
 
         i = 0
-        OpenFileDialog1.ShowDialog()
         If OpenFileDialog1.FileName <> "" Then
             Dim lineas As String() = IO.File.ReadAllLines(OpenFileDialog1.FileName)
             ' ReadAllLines is used only for the count. ReDim gives Length + 1 slots; for example,
             ' 3 lines give indexes 0 to 3.
             ReDim fic_lin_t1(lineas.Length)
 
-            ' From here to the end of the sub, a runtime error moves on to the next statement
-            ' instead of stopping. A bad line, file or insert does not halt the import, and the
-            ' final message still appears.
-            On Error Resume Next
+            ' From here to the end of the sub, a runtime error stops the import at fallo, which
+            ' shows the error instead of the final message.
+            On Error GoTo fallo
             Dim Fic_t1 As FileStream
             Dim sr As StreamReader
             Fic_t1 = System.IO.File.Open(OpenFileDialog1.FileName, FileMode.OpenOrCreate, FileAccess.Read)
@@ -397,8 +395,8 @@ Partial Public Class Form1
         End If
 
         Dim q As Integer
-        ' The loop runs to i inclusive, which is one pass more than the number of lines read.
-        For q = 0 To i
+        ' The loop runs once for each of the i lines read.
+        For q = 0 To i - 1
             ' Keeps the form repainting and responding while a long file is processed.
             Application.DoEvents()
             Dim s As String
@@ -408,9 +406,9 @@ Partial Public Class Form1
                 ' closing quote and one more character. For "name" that is 4 + 2 = 6. The value
                 ' runs up to, but not including, the next double quote.
                 r = InStr(s, "id", Microsoft.VisualBasic.CompareMethod.Binary) + 4
-                ' InStr returns 0 when "id" is absent, which gives 4. Only a line whose "id"
-                ' starts at position 2 gives 6, and that line is skipped along with its insert.
-                If r = 6 Then Continue For
+                ' InStr returns 0 when "id" is absent, which gives 4, and that line is skipped
+                ' along with its insert.
+                If r = 4 Then Continue For
                 Dim largo As Integer
                 largo = Len(s)
                 Dim temp_dat As String
@@ -493,6 +491,7 @@ Partial Public Class Form1
                 Str2 = s
 
                 tx = 0
+                ReDim ci(18)
                 k = 1
                 While k <> 19
                     ' Each pass finds the next "face_data" in what is left of the line and cuts
@@ -504,10 +503,9 @@ Partial Public Class Form1
                     f = InStr(Str2, "face_data", Microsoft.VisualBasic.CompareMethod.Binary)
                     r2(k) = f
                     ' Str2 begins one character into the key here, so position 10 is the second
-                    ' character after "face_data"; up to 901 characters are copied from there. A
-                    ' template is kept only when another "face_data" follows it, except in slot
-                    ' 18, so the last match on a line is stored only if it is the 18th.
-                    If f = 0 And k <> 18 Then Exit While Else ci(k) = Mid(Str2, 10, 901)
+                    ' character after "face_data"; up to 901 characters are copied from there. Every
+                    ' match is kept, the last one on a line too; the loop ends when none is left.
+                    If r = 0 Then Exit While Else ci(k) = Mid(Str2, 10, 901)
                     k = k + 1
                 End While
             Else
@@ -538,7 +536,7 @@ Partial Public Class Form1
             DBCon.Close()
             r = r + 1
         Next q
-        ' This message appears whether or not any line failed, since errors were passed over.
+        ' This message appears only when every line was read and inserted.
         Select Case My.Settings.idioma
             Case "1"
                 MsgBox("Fin de la Importación")
@@ -547,5 +545,8 @@ Partial Public Class Form1
             Case Else
                 MsgBox("Fin de la Importación")
         End Select
+        Exit Sub
+fallo:
+        MsgBox(Err.Description)
     End Sub
 End Class

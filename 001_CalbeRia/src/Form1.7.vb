@@ -600,17 +600,18 @@ continuar2:
             dat.Show()
             Timer9.Enabled = True
 
+ok:
             ' MySqlConnection.Open throws if the connection is already open, so it is closed first
-            ' and then opened fresh for the upgrade.
+            ' and then opened fresh for each upgrade step (UPDATE_CONFIGURACION closes it).
             If Not DBCon Is Nothing Then
                 DBCon.Close()
             End If
             DBCon.Open()
 
-ok:
-            ' The match is on the exact string in bdnec. A value that matches no Case runs no
-            ' statements and falls through to ok2, which still reports the database as updated.
-            Select Case bdnec
+            ' The match is on the exact string in tvalor, which each step sets to the version it
+            ' leaves the schema at. A value that matches no Case runs no statements and falls
+            ' through to ok2, which still reports the database as updated.
+            Select Case tvalor
                 ' "0" and "1.1" jump to ok2 without writing any version, so the next start finds
                 ' the same stored value again.
                 Case "0"
@@ -631,10 +632,10 @@ ok:
                     End With
 
                     ' Writes versionbd as the stored schema version in configuration record 4,
-                    ' then goes straight to ok2 without running the later cases.
+                    ' then goes on with the later cases.
                     UPDATE_CONFIGURACION(versionbd, 4)
-                    tvalor = versionbd
-                    GoTo ok2
+                    tvalor = "1.13"
+                    GoTo ok
                 Case "1.13"
                     Dim instr As String
 
@@ -677,7 +678,7 @@ ok:
                     End With
 
                     instr = "CREATE TABLE `BSO`.`Tipos_Incidencia_Temp` (" & _
-                             "  `id` int(11) NULL AUTO_INCREMENT," & _
+                             "  `id` int(11) NOT NULL AUTO_INCREMENT," & _
                              "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                     Dim mycommand5 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand5
@@ -718,49 +719,6 @@ ok:
                         End With
                     Next
 
-                    instr = "CREATE TABLE `BSO`.`Tipos_Incidencia_Temp` (" & _
-                            "  `id` int(11) NULL AUTO_INCREMENT," & _
-                            "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
-                    Dim mycommand51 As New MySql.Data.MySqlClient.MySqlCommand
-                    With mycommand51
-                        .CommandText = instr
-                        .CommandType = CommandType.Text
-                        .Connection = DBCon
-                        .ExecuteNonQuery()
-                    End With
-
-                    instr = "ALTER TABLE `BSO`.`Tipos_Incidencia_temp` ADD COLUMN `descripcion` varchar(40) NULL DEFAULT NULL;"
-                    Dim mycommand61 As New MySql.Data.MySqlClient.MySqlCommand
-                    With mycommand61
-                        .CommandText = instr
-                        .CommandType = CommandType.Text
-                        .Connection = DBCon
-                        .ExecuteNonQuery()
-                    End With
-
-                    instr = "ALTER TABLE `BSO`.`Tipos_Incidencia_temp` ADD COLUMN `Tiempo` varchar(40) NULL DEFAULT NULL;"
-                    Dim mycommand71 As New MySql.Data.MySqlClient.MySqlCommand
-                    With mycommand71
-                        .CommandText = instr
-                        .CommandType = CommandType.Text
-                        .Connection = DBCon
-                        .ExecuteNonQuery()
-                    End With
-
-                    For n As Integer = 1 To 9
-                        instr = "INSERT INTO BSO.Tipos_Incidencia_temp(descripcion,tiempo) values( 'Incidencia','30' )"
-                        Dim mycommand81 As New MySql.Data.MySqlClient.MySqlCommand
-                        With mycommand81
-                            .CommandText = instr
-                            .CommandType = CommandType.Text
-                            .Connection = DBCon
-                            .ExecuteNonQuery()
-                        End With
-                    Next
-
-
-
-
                     instr = "ALTER TABLE `BSO`.`usuarios` ADD COLUMN `password` varchar(40) NULL DEFAULT NULL;"
                     Dim mycommand9 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand9
@@ -771,7 +729,7 @@ ok:
                     End With
 
                     instr = "CREATE TABLE `BSO`.`List_inc_temp` (" & _
-                            "  `id` int(11) NULL AUTO_INCREMENT," & _
+                            "  `id` int(11) NOT NULL AUTO_INCREMENT," & _
                             "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                     Dim mycommand10 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand10
@@ -808,8 +766,10 @@ ok:
                         .ExecuteNonQuery()
                     End With
 
+                    ' This step already makes the changes of 1.14 to 1.17 but Tarjeta, which 1.18
+                    ' adds.
                     UPDATE_CONFIGURACION(versionbd, 4)
-                    tvalor = "1.14"
+                    tvalor = "1.18"
                     GoTo ok
                 Case "1.14"
                     Dim instr As String
@@ -839,7 +799,7 @@ ok:
 
 
                     instr = "CREATE TABLE `BSO`.`Tipos_Incidencia_Temp` (" & _
-                         "  `id` int(11) NULL AUTO_INCREMENT," & _
+                         "  `id` int(11) NOT NULL AUTO_INCREMENT," & _
                          "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                     Dim mycommand50 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand50
@@ -884,7 +844,7 @@ ok:
                 Case "1.16"
                     Dim instr As String
                     instr = "CREATE TABLE `BSO`.`Tipos_Incidencia_Temp` (" & _
-                     "  `id` int(11) NULL AUTO_INCREMENT," & _
+                     "  `id` int(11) NOT NULL AUTO_INCREMENT," & _
                      "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                     Dim mycommand500 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand500
@@ -934,7 +894,7 @@ ok:
                     End With
 
                     instr = "CREATE TABLE `BSO`.`List_inc_temp` (" & _
-                            "  `id` int(11) NULL AUTO_INCREMENT," & _
+                            "  `id` int(11) NOT NULL AUTO_INCREMENT," & _
                             "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                     Dim mycommand110 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand110
@@ -980,14 +940,15 @@ ok:
                         .ExecuteNonQuery()
                     End With
 
+                    ' This step already makes the changes of 1.17 and 1.18.
                     UPDATE_CONFIGURACION(versionbd, 4)
-                    tvalor = "1.17"
+                    tvalor = "1.19"
                     GoTo ok
                 Case "1.17"
                     Dim instr As String
 
                     instr = "CREATE TABLE `BSO`.`List_inc_temp` (" & _
-                            "  `id` int(11) NULL AUTO_INCREMENT," & _
+                            "  `id` int(11) NOT NULL AUTO_INCREMENT," & _
                             "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                     Dim mycommand10 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand10
@@ -1025,7 +986,6 @@ ok:
                         .ExecuteNonQuery()
                     End With
 
-                    UPDATE_CONFIGURACION(versionbd, 4)
 
                     instr = "ALTER TABLE `BSO`.`USUARIOS` ADD COLUMN `Tarjeta` varchar(70);"
                     Dim mycommand15 As New MySql.Data.MySqlClient.MySqlCommand
@@ -1036,8 +996,9 @@ ok:
                         .ExecuteNonQuery()
                     End With
 
-
-                    tvalor = "1.18"
+                    ' This step already makes the change of 1.18.
+                    UPDATE_CONFIGURACION(versionbd, 4)
+                    tvalor = "1.19"
                     GoTo ok
                 Case "1.18"
                     Dim instr As String
@@ -1063,7 +1024,7 @@ ok:
                     Application.DoEvents()
                     Me.Refresh()
                     instr = "CREATE TABLE `BSO`.`empresa` (" & _
-                            "  `id` int(11) NULL AUTO_INCREMENT," & _
+                            "  `id` int(11) NOT NULL AUTO_INCREMENT," & _
                             "  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                     Dim mycommand10 As New MySql.Data.MySqlClient.MySqlCommand
                     With mycommand10

@@ -92,6 +92,33 @@ Public Class ArranqueTests
         Assert.Equal(2L, Convert.ToInt64(Valor("SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'BSO' AND table_name = 'confiterminales' AND column_name IN ('pass', 'port')")))
     End Sub
 
+    <Theory>
+    <InlineData("1.12")>
+    <InlineData("1.13")>
+    <InlineData("1.16")>
+    <InlineData("1.17")>
+    Public Sub An_older_schema_is_upgraded_through_every_later_step(ByVal version As String)
+        Dim antes As Func(Of String, Boolean) = Function(v) Val(version) <= Val(v)
+        EnUI(Sub()
+                 BaseDeDatosNueva()
+                 If antes("1.12") Then Valor("ALTER TABLE secciones DROP COLUMN password")
+                 If antes("1.13") Then Valor("ALTER TABLE horarios DROP COLUMN Alias")
+                 If antes("1.13") Then Valor("ALTER TABLE incidencias DROP COLUMN Estado")
+                 If antes("1.16") Then Valor("DROP TABLE tipos_incidencia_temp")
+                 If Not antes("1.16") Then Valor("ALTER TABLE usuarios ADD COLUMN password varchar(40)")
+                 If antes("1.17") Then Valor("DROP TABLE list_inc_temp")
+                 Valor("ALTER TABLE usuarios DROP COLUMN dni, DROP COLUMN phone, DROP COLUMN info_extra, DROP COLUMN cargo, DROP COLUMN FECHAALTA, DROP COLUMN FECHABAJA, DROP COLUMN Departamento, DROP COLUMN Seccion, DROP COLUMN Horario")
+                 Valor("DROP TABLE empresa")
+                 Valor("ALTER TABLE confiterminales DROP COLUMN pass, DROP COLUMN port")
+                 Valor("UPDATE configuracion SET valor = @p0 WHERE id = 4", version)
+                 Arrancar(Sub(v) PruebaYCodigos(v))
+                 Assert.True(F.Form1.Visible)
+             End Sub)
+        Assert.Equal("1.23", Valor("SELECT valor FROM configuracion WHERE id = 4"))
+        Assert.Equal(22L, Convert.ToInt64(Valor("SELECT COUNT(*) FROM information_schema.columns WHERE table_schema = 'BSO' AND CONCAT(table_name, '.', column_name) IN ('secciones.password', 'horarios.Alias', 'incidencias.Estado', 'tipos_incidencia_temp.descripcion', 'tipos_incidencia_temp.Tiempo', 'list_inc_temp.N_inci', 'list_inc_temp.N_emple', 'list_inc_temp.Hora', 'usuarios.password', 'usuarios.Tarjeta', 'usuarios.dni', 'usuarios.phone', 'usuarios.info_extra', 'usuarios.cargo', 'usuarios.FECHAALTA', 'usuarios.FECHABAJA', 'usuarios.EMAIL', 'usuarios.Departamento', 'usuarios.Seccion', 'usuarios.Horario', 'empresa.file', 'confiterminales.port')")))
+        Assert.Equal(9L, Convert.ToInt64(Valor("SELECT COUNT(*) FROM tipos_incidencia_temp")))
+    End Sub
+
     <Fact>
     Public Sub A_second_start_reads_the_settings_files_back_and_closing_stops_the_timers_and_tray_icon()
         Dim splash As String = ""

@@ -242,4 +242,34 @@ Public Class UsuariosTests
         Assert.Equal("3 Marta Gil 0X0 0x0a0b0c0d card face f|4 Pablo Sanz 0X0  card face f", Valor("SELECT GROUP_CONCAT(CONCAT_WS(' ', id, name, authority, card_num, opendoor_type, check_type, DF) ORDER BY id SEPARATOR '|') FROM usuarios"))
     End Sub
 
+    <Fact>
+    Public Sub Importar_desde_archivo_keeps_the_users_when_cancelled_reads_each_line_once_with_its_own_templates_and_reports_a_failed_insert()
+        Dim linea As Func(Of String, String, String, String) =
+            Function(id, nombre, caras) id & "name=""" & nombre & """ authority=""0X0"" card_num="""" calid=""0"" opendoor_type=""card"" check_type=""face""" & caras & ")"
+        Dim importar As Action(Of String()) = Sub(lineas)
+                                                  File.WriteAllLines("USUARIOS.txt", lineas)
+                                                  Manejar = Sub(v)
+                                                                F.Form1.OpenFileDialog1.FileName = Path.GetFullPath("USUARIOS.txt")
+                                                                v.DialogResult = DialogResult.OK
+                                                            End Sub
+                                                  F.Form1.ImportarDesdeArchivoToolStripMenuItem.PerformClick()
+                                              End Sub
+        EnUI(Sub()
+                 Inicio()
+                 Valor("TRUNCATE TABLE usuarios")
+                 Valor("INSERT INTO usuarios (id, name, DF) VALUES (9, 'Antiguo', 'f')")
+                 Manejar = Sub(v) v.DialogResult = DialogResult.Cancel
+                 F.Form1.ImportarDesdeArchivoToolStripMenuItem.PerformClick()
+                 Assert.Equal("Antiguo", Valor("SELECT GROUP_CONCAT(name) FROM usuarios"))
+                 importar({linea(" id=""7"" ", "Rosa Vidal", ""), "Return(result=""success"" name=""Sin Numero"")",
+                           linea("Return(result=""success"" id=""5"" ", "Ana Roca", " face_data=""A1"" face_data=""A2"""),
+                           linea("Return(result=""success"" id=""6"" ", "Luis Mena", " face_data=""B1""")})
+                 Assert.Equal("5 Ana Roca ""A1 ""A2|6 Luis Mena ""B1|7 Rosa Vidal", Valor("SELECT GROUP_CONCAT(CONCAT_WS(' ', id, name, NULLIF(LEFT(face_data_1, 3), ''), NULLIF(LEFT(face_data_2, 3), '')) ORDER BY id SEPARATOR '|') FROM usuarios"))
+                 importar({linea("Return(result=""success"" id=""5"" ", "Ana Roca", ""), linea("Return(result=""success"" id=""5"" ", "Eva Ruiz", "")})
+             End Sub)
+        Assert.Equal(2, Mensajes.Count)
+        Assert.Equal("Fin de la Importación", Mensajes(0))
+        Assert.StartsWith("Duplicate entry '5'", Mensajes(1))
+    End Sub
+
 End Class
