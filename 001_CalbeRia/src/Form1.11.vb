@@ -364,7 +364,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Fills listacc.DataGrid4 with accesos between the two date texts, for all users or the
-    ''' selected position.
+    ''' selected user.
     ''' </summary>
     Public Sub showgridacc()
         Dim semana As Integer = 1
@@ -380,9 +380,8 @@ Partial Public Class Form1
                 cmd.CommandText = "SELECT * FROM accesos where fecha between @fecha1 And @fecha2"
             Else
                 cmd.CommandText = "SELECT * FROM accesos where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)"
-                ' Here codusuario is the selected position, not the id text before " - ". Position
-                ' 1 is the first user row added by llenarusuarios.
-                cmd.Parameters.AddWithValue("@codusuario", CStr(.usuarioslistados.SelectedIndex))
+                ' codusuario is the id text before " - " in the selected "id - name" item.
+                cmd.Parameters.AddWithValue("@codusuario", Split(.usuarioslistados.SelectedItem.ToString, " - ")(0))
             End If
             cmd.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
             cmd.Parameters.AddWithValue("@fecha2", .fechalistados2.Text)
@@ -413,7 +412,7 @@ Partial Public Class Form1
                 cmd2.CommandText = "SELECT * FROM accesos where fecha between @fecha1 And @fecha2"
             Else
                 cmd2.CommandText = "SELECT * FROM accesos where (codusuario = @codusuario)and (fecha between @fecha1 And @fecha2)"
-                cmd2.Parameters.AddWithValue("@codusuario", CStr(.usuarioslistados.SelectedIndex))
+                cmd2.Parameters.AddWithValue("@codusuario", Split(.usuarioslistados.SelectedItem.ToString, " - ")(0))
             End If
             cmd2.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
             cmd2.Parameters.AddWithValue("@fecha2", .fechalistados2.Text)

@@ -109,8 +109,7 @@ Partial Public Class Form1
             DBCmd.Parameters.AddWithValue("@departamento", CStr(.departamento.SelectedIndex))
             DBCmd.Parameters.AddWithValue("@seccion", If(sin_empresa, ""))
             DBCmd.Parameters.AddWithValue("@horario", CStr(.horario.SelectedIndex))
-            ' The update saves dni with a leading space: "123" becomes " 123".
-            DBCmd.Parameters.AddWithValue("@dni", " " & .dni.Text)
+            DBCmd.Parameters.AddWithValue("@dni", .dni.Text)
             ' The row is matched on cod.Text. If no row has that id, nothing changes and no error
             ' is raised.
             DBCmd.Parameters.AddWithValue("@id", .cod.Text)

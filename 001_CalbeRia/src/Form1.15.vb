@@ -444,7 +444,7 @@ aqui:
 
 
                     hora = readeruser("hora")
-                    If hora.ToShortTimeString < Now.ToShortTimeString Then
+                    If hora.TimeOfDay < Now.TimeOfDay Then
 
                     Else
 

@@ -141,13 +141,15 @@ Public Class alta_usuarios
         Dim ilen As Integer = Len(l) 'longitud del string
         l = l.ToLower() 'convierte a minusculas
         ' Keeps only the last limit_digitos characters. For example, with 10 characters and a
-        ' limit of 8, Mid starts at 10 - 7 = 3 and takes characters 3 to 10.
+        ' limit of 8, it keeps characters 3 to 10; a shorter text is kept whole.
         If (My.Settings.limitar_digitos = "1") Then
-            l = Mid(l, ilen - (Int(My.Settings.limit_digitos) - 1), CInt(My.Settings.limit_digitos))
+            l = Microsoft.VisualBasic.Right(l, CInt(My.Settings.limit_digitos))
         End If
         ' Reverses the order of the last four character pairs. For example, "12345678" becomes
-        ' "0x78563412". The offsets use ilen, the length before any trimming.
+        ' "0x78563412". A text shorter than 8 is first padded with leading zeros, and the offsets
+        ' use the length after any trimming.
         If (My.Settings.invertir_digitos = "1") Then
+            l = l.PadLeft(8, "0"c) : ilen = Len(l)
             Ntarjeta.Text = ("0x") + ((Mid(l, ilen - 1, 2))) + ((Mid(l, ilen - 3, 2))) + ((Mid(l, ilen - 5, 2))) + ((Mid(l, ilen - 7, 2)))
         Else
             Ntarjeta.Text = ("0x") + l

@@ -81,6 +81,10 @@ Public Class confiterminal
             ' The first grid column must hold the terminal ID, because it is the lookup key.
             celda = row.Cells(0).Value
             Dim result As Boolean = True
+            ' Cleared first, as in CellContentClick, so the previous terminal's port and pass are
+            ' not left in place.
+            port_2.Text = ""
+            pass_2.Text = ""
 
             ' The shared connection is closed first, so Open does not fail on a connection left
             ' open by another handler or an earlier early exit.
@@ -119,6 +123,7 @@ Public Class confiterminal
                     End Try
                 End While
             Catch myerror As Exception
+                MessageBox.Show(myerror.Message)
             End Try
 
             Form1.DBCon.Close()
@@ -174,6 +179,7 @@ Public Class confiterminal
                     End Try
                 End While
             Catch myerror As Exception
+                MessageBox.Show(myerror.Message)
             End Try
 
             Form1.DBCon.Close()
@@ -282,6 +288,7 @@ Public Class confiterminal
                     End Try
                 End While
             Catch myerror As Exception
+                MessageBox.Show(myerror.Message)
             End Try
 
             Form1.DBCon.Close()
@@ -327,6 +334,7 @@ Public Class confiterminal
                     End Try
                 End While
             Catch myerror As Exception
+                MessageBox.Show(myerror.Message)
             End Try
 
             Form1.DBCon.Close()

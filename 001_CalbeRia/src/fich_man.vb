@@ -478,8 +478,7 @@ Public Class fich_man
 
     ''' <summary>
     ''' Recomputes usuarios.DF for user idu from its Fichajes rows. The status comes from the es
-    ''' value of the last row the reader returns. The query has no ORDER BY, so which row that is
-    ''' depends on the order the server returns rows in.
+    ''' value of the latest row by date and time; a user with no rows left is out.
     ''' </summary>
     Public Sub revision_Estado_df(ByVal idu)
 
@@ -492,13 +491,12 @@ Public Class fich_man
 
         cmd8 = New MySql.Data.MySqlClient.MySqlCommand
         cmd8.Connection = Form1.DBCon2
-        cmd8.CommandText = "SELECT * FROM `Fichajes` WHERE `Codusuario`=@idu;"
+        cmd8.CommandText = "SELECT * FROM `Fichajes` WHERE `Codusuario`=@idu order by Fecha ASC, Hora ASC;"
         cmd8.Parameters.AddWithValue("@idu", idu)
         cmd8.CommandType = CommandType.Text
         rsData = cmd8.ExecuteReader
-        ' If the user has no entries left, estado stays Nothing. It then matches neither "Salida"
-        ' nor "Output", so DF is set to 'd' or 'i'.
-        Dim estado As String
+        ' If the user has no entries left, estado keeps the exit value, so DF is set to 'f' or 'o'.
+        Dim estado As String = If(My.Settings.idioma = "2", "Output", "Salida")
 
         Do While rsData.Read
 
@@ -647,7 +645,8 @@ Public Class fich_man
     End Sub
 
     ''' <summary>
-    ''' The status is toggled only from the label text. "Dentro" writes 'f' and "Fuera" writes 'd'.
+    ''' The status is toggled only from the label text. "Dentro" or "Inside" writes the out letter
+    ''' ('f', or 'o' under setting "2") and "Fuera" or "Outside" the in letter ('d', or 'i').
     ''' Any other text, such as "---", writes nothing, yet "Cambio Realizado" is still shown.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -675,22 +674,23 @@ Public Class fich_man
 
             ' The label is changed before the update runs, so a failed update leaves the label
             ' showing the new state.
-            If estadoact.Text = "Dentro" Then
-                estadoact.Text = "Fuera"
+            If estadoact.Text = "Dentro" Or estadoact.Text = "Inside" Then
+                estadoact.Text = If(estadoact.Text = "Inside", "Outside", "Fuera")
                 Dim cmd00 As New MySql.Data.MySqlClient.MySqlCommand
-                ' These letters are always the Spanish-setting ones, whatever My.Settings.idioma
-                ' holds. revision_Estado_df writes 'o' or 'i' under setting "2".
-                cmd00.CommandText = "update USUARIOS set DF= 'f' Where ID = @id"
+                ' The letters follow My.Settings.idioma, as in revision_Estado_df.
+                cmd00.CommandText = "update USUARIOS set DF= @df Where ID = @id"
+                cmd00.Parameters.AddWithValue("@df", If(My.Settings.idioma = "2", "o", "f"))
                 cmd00.Parameters.AddWithValue("@id", iduser)
                 cmd00.CommandType = CommandType.Text
                 cmd00.Connection = Form1.DBCon2
                 cmd00.ExecuteNonQuery()
 
             Else
-                If estadoact.Text = "Fuera" Then
-                    estadoact.Text = "Dentro"
+                If estadoact.Text = "Fuera" Or estadoact.Text = "Outside" Then
+                    estadoact.Text = If(estadoact.Text = "Outside", "Inside", "Dentro")
                     Dim cmd00 As New MySql.Data.MySqlClient.MySqlCommand
-                    cmd00.CommandText = "update USUARIOS set DF= 'd' Where ID = @id"
+                    cmd00.CommandText = "update USUARIOS set DF= @df Where ID = @id"
+                    cmd00.Parameters.AddWithValue("@df", If(My.Settings.idioma = "2", "i", "d"))
                     cmd00.Parameters.AddWithValue("@id", iduser)
                     cmd00.CommandType = CommandType.Text
                     cmd00.Connection = Form1.DBCon2

@@ -965,8 +965,8 @@ Public Class listusu
             End If
 
             ' An empty id ends the export at this row. Later rows are not written and the
-            ' completion message does not appear.
-            If DataGrid1.Rows(i).Cells(0).Value.ToString = "" Then Exit Sub
+            ' completion message does not appear; the rows written so far are kept.
+            If DataGrid1.Rows(i).Cells(0).Value.ToString = "" Then sw3.Close() : Exit Sub
 
             ID = DataGrid1.Rows(i).Cells(0).Value
 
@@ -1033,22 +1033,22 @@ SALTO:
 
         Else
             card = Ntarjeta.Text
-            ' len1 holds the length before any trimming, and every Mid call below counts from it.
+            ' len1 holds the length of the text that the Mid calls below read.
             len1 = Len(card)
 
             card = card.ToLower
             If My.Settings.limitar_digitos = "1" Then
 
-                ' Keeps the last limit_digitos characters. With "123456789" and a limit of 8, Mid
-                ' starts at 9 - 7 = 2 and gives "23456789". A text shorter than the limit gives a
-                ' start position below 1, which Mid rejects with an exception.
-                card = Mid(card, len1 - (Int(My.Settings.limit_digitos) - 1), My.Settings.limit_digitos)
+                ' Keeps the last limit_digitos characters. With "123456789" and a limit of 8 it
+                ' gives "23456789". A text shorter than the limit is kept whole.
+                card = Microsoft.VisualBasic.Right(card, CInt(My.Settings.limit_digitos))
             End If
 
             If My.Settings.invertir_digitos = "1" Then
                 ' Writes the last four character pairs in reverse order, so "a1b2c3d4" becomes
                 ' "0xd4c3b2a1". Characters before the last eight are dropped. Fewer than eight
-                ' characters give a start position below 1, which Mid rejects.
+                ' characters are first padded with leading zeros.
+                card = card.PadLeft(8, "0"c) : len1 = Len(card)
                 Ntarjeta.Text = "0x" & Mid(card, len1 - 1, 2) & Mid(card, len1 - 3, 2) & Mid(card, len1 - 5, 2) & Mid(card, len1 - 7, 2)
             Else
                 Ntarjeta.Text = "0x" & card

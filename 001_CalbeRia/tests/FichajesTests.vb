@@ -241,6 +241,8 @@ Public Class FichajesTests
                                    cargado = m.id_fich.Text & " " & m.n_fecha.Text & " " & m.n_hora.Text
                                    m.n_hora.Text = "09:30:00"
                                    m.Button3.PerformClick()
+                                   ' A clock-out of an earlier day, imported after today's clock-in.
+                                   Valor("INSERT INTO fichajes (codusuario, usuario, fecha, hora, es) VALUES ('2', 'Luis Perez', @p0, '18:00:00', 'Salida')", Dia1.AddDays(-1))
                                    Pulsar(m.DataGrid4, 1)
                                    m.Button4.PerformClick()
                                    estados.Add(m.estadoact.Text)
@@ -258,6 +260,42 @@ Public Class FichajesTests
         Assert.Equal(id & " 2025-03-03 09:00:00", cargado)
         Assert.Equal({"09:30:00|Entrada", Valor("SELECT hora FROM fichajes WHERE codusuario = '2' AND fecha = CURDATE()") & "|Entrada"}, rejilla)
         Assert.Equal("d", Valor("SELECT df FROM usuarios WHERE id = 2"))
+    End Sub
+
+    <Fact>
+    Public Sub Fichajes_Manuales_in_English_changes_the_state_with_the_English_letters_and_deleting_the_only_clock_in_leaves_the_user_out()
+        Dim estados As New List(Of String)
+        EnUI(Sub()
+                 Iniciado()
+                 Plantilla(False)
+                 Valor("UPDATE usuarios SET df = 'o' WHERE id = 2")
+                 Valor("INSERT INTO fichajes (codusuario, usuario, fecha, hora, es) VALUES ('2', 'Luis Perez', @p0, '09:00:00', 'Input')", Dia1)
+                 Respuesta = DialogResult.Yes
+                 Manejar = Sub(v)
+                               Puerta(v)
+                               If TypeOf v Is fich_man Then
+                                   Dim m As fich_man = F.fich_man
+                                   m.usuarioslistados.SelectedIndex = m.usuarioslistados.FindStringExact("2 - Luis Perez")
+                                   estados.Add(m.estadoact.Text & " " & CStr(Valor("SELECT df FROM usuarios WHERE id = 2")))
+                                   m.Button2.PerformClick()
+                                   estados.Add(m.estadoact.Text & " " & CStr(Valor("SELECT df FROM usuarios WHERE id = 2")))
+                                   Elegir(m.fechalistados1, m.MC1, Dia1)
+                                   Elegir(m.fechalistados2, m.MC2, Dia2)
+                                   m.Button6.PerformClick()
+                                   Pulsar(m.DataGrid4, 0)
+                                   m.Button4.PerformClick()
+                                   estados.Add(m.estadoact.Text & " " & CStr(Valor("SELECT df FROM usuarios WHERE id = 2")))
+                                   m.Button5.PerformClick()
+                               End If
+                           End Sub
+                 F.Form1.EnglishToolStripMenuItem.PerformClick()
+                 Try
+                     F.Form1.FichajesEIncidenciasManualesToolStripMenuItem.PerformClick()
+                 Finally
+                     F.Form1.EspañolToolStripMenuItem.PerformClick()
+                 End Try
+             End Sub)
+        Assert.Equal({"Outside o", "Inside i", "Outside o"}, estados)
     End Sub
 
     <Fact>
@@ -289,11 +327,13 @@ Public Class FichajesTests
 
     <Fact>
     Public Sub Listado_de_Accesos_from_its_unwired_handler_lists_door_accesses_between_two_dates()
-        Dim todos As String() = {}, uno As String() = {}
+        Dim todos As String() = {}, uno As String() = {}, otro As String() = {}
         EnUI(Sub()
                  Iniciado()
                  Plantilla(False)
                  Valor("INSERT INTO accesos (codusuario, usuario, fecha, hora, puerta, resultado) VALUES ('1', 'Ana Garcia', @p0, '08:00:00', '1', 'Abierta'), ('2', 'Luis Perez', @p1, '09:00:00', '1', 'Abierta'), ('1', 'Ana Garcia', @p2, '08:00:00', '1', 'Abierta')", Dia1, Dia2, Dia2.AddDays(1))
+                 Valor("INSERT INTO usuarios (id, name, df) VALUES (7, 'Eva Ruiz', 'f')")
+                 Valor("INSERT INTO accesos (codusuario, usuario, fecha, hora, puerta, resultado) VALUES ('7', 'Eva Ruiz', @p0, '10:00:00', '2', 'Abierta')", Dia2)
                  Manejar = Sub(v)
                                Puerta(v)
                                If TypeOf v Is listacc Then
@@ -305,14 +345,18 @@ Public Class FichajesTests
                                    a.usuarioslistados.SelectedIndex = 1
                                    a.Button1.PerformClick()
                                    uno = Filas(a.DataGrid4, "usuario", "hora")
+                                   a.usuarioslistados.SelectedIndex = a.usuarioslistados.FindStringExact("7 - Eva Ruiz")
+                                   a.Button1.PerformClick()
+                                   otro = Filas(a.DataGrid4, "usuario", "hora")
                                    a.Button4.PerformClick()
                                End If
                            End Sub
                  Manejador("ListadoDeAccesosToolStripMenuItem_Click")
                  Assert.True(F.Form1.Enabled)
              End Sub)
-        Assert.Equal({"Ana Garcia|08:00:00|1|Abierta", "Luis Perez|09:00:00|1|Abierta"}, todos)
+        Assert.Equal({"Ana Garcia|08:00:00|1|Abierta", "Luis Perez|09:00:00|1|Abierta", "Eva Ruiz|10:00:00|2|Abierta"}, todos)
         Assert.Equal({"Ana Garcia|08:00:00"}, uno)
+        Assert.Equal({"Eva Ruiz|10:00:00"}, otro)
     End Sub
 
     <Fact>
@@ -363,6 +407,30 @@ Public Class FichajesTests
              End Sub)
         Assert.Equal({"Ana Garcia" & vbTab & "Incidencia"}, enIncidencia)
         Assert.Equal({"Luis Perez" & vbTab & "Incidencia" & vbTab & #11:59:59 PM#.ToShortTimeString()}, temporizadas)
+    End Sub
+
+    <Fact>
+    Public Sub Empleados_en_Incidencia_in_Spanish_hours_compares_the_timed_incidents_hours_as_times()
+        Dim horas As String() = {"09:00:00", "10:00:00", "23:59:59"}, temporizadas As String() = {}
+        EnUI(Sub()
+                 Iniciado()
+                 Plantilla(False)
+                 For Each hora As String In horas
+                     Valor("INSERT INTO list_inc_temp (n_inci, n_emple, hora) VALUES ('1', @p0, @p0)", hora)
+                 Next
+                 Manejar = Sub(v)
+                               temporizadas = F.empleinci.ListBox2.Items.Cast(Of String).Select(Function(t) t.Split(CChar(vbTab))(0)).ToArray()
+                               F.empleinci.Button2.PerformClick()
+                           End Sub
+                 Dim cultura As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                 Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+                 Try
+                     Manejador("EmpleadosEnIncidenciaActualementeToolStripMenuItem_Click")
+                 Finally
+                     Threading.Thread.CurrentThread.CurrentCulture = cultura
+                 End Try
+             End Sub)
+        Assert.Equal(horas.Where(Function(h) TimeSpan.Parse(h) >= Now.TimeOfDay).ToArray(), temporizadas)
     End Sub
 
     <Fact>

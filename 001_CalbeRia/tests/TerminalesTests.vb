@@ -45,8 +45,12 @@ Public Class TerminalesTests
                                            GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.DataGrid2, {New DataGridViewCellEventArgs(1, 0)})
                                            tras.Add(c.coddepartamenton.Text & " " & c.TextBox2.Text & " " & c.pass_2.Text & " " & c.port_2.Text)
                                            c.descdepartamenton.Text = "Entrada Norte"
+                                           ' A terminal kept from before the pass and port columns, shown by the save's refresh.
+                                           Valor("INSERT INTO confiterminales (ip, descripcion) VALUES ('127.0.0.2', 'Almacen')")
                                            c.guardep.PerformClick()
                                            tras.Add(F.Form1.desc1.Text)
+                                           GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c.DataGrid2, {New DataGridViewCellEventArgs(1, 1)})
+                                           tras.Add(c.TextBox2.Text & " [" & c.pass_2.Text & c.port_2.Text & "]")
                                            c.Button2.PerformClick()
                                        End Sub)
                  F.Form1.TerminalBiometricoToolStripMenuItem.PerformClick()
@@ -54,7 +58,7 @@ Public Class TerminalesTests
                  Assert.True(F.Form1.Enabled)
                  Assert.True(F.msgseg.Enabled)
              End Sub)
-        Assert.Equal({"Entrada 127.0.0.1", "1 127.0.0.1 0 5005", "Entrada Norte"}, tras)
+        Assert.Equal({"Entrada 127.0.0.1", "1 127.0.0.1 0 5005", "Entrada Norte", "127.0.0.2 []"}, tras)
         Assert.Equal("Entrada Norte 0 5005", Valor("SELECT CONCAT_WS(' ', descripcion, pass, port) FROM confiterminales WHERE id = 1"))
     End Sub
 

@@ -113,6 +113,20 @@ Public Class UsuariosTests
                                Pulsar(u.DataGrid1, 0)
                                visto.Add(u.cod.Text & " " & u.nombre.Text & " " & u.telefono.Text & " | " & CStr(u.departamento.SelectedItem) & " | " & CStr(u.seccion.SelectedItem) & " | " & u.horario.SelectedIndex)
                                u.modi.PerformClick()
+                               Ajustes.invertir_digitos = "1" : Ajustes.limit_digitos = "8"
+                               For Each tarjeta As String In {"1:00A1B2C3D4", "1:123456", "0:123456"}
+                                   Ajustes.limitar_digitos = tarjeta.Substring(0, 1)
+                                   u.Ntarjeta.Text = tarjeta.Substring(2)
+                                   Try
+                                       u.Button10.PerformClick()
+                                   Catch ex As Exception
+                                       u.Ntarjeta.Text = ex.Message
+                                   End Try
+                                   visto.Add(u.Ntarjeta.Text)
+                               Next
+                               Ajustes.invertir_digitos = "0" : Ajustes.limitar_digitos = "0"
+                               u.Ntarjeta.Text = "0x12345678"
+                               u.dni.Text = "12345678Z"
                                u.telefono.Text = "611000111"
                                u.departamento.SelectedIndex = 1
                                visto.Add(String.Join(",", u.seccion.Items.Cast(Of String)))
@@ -138,8 +152,8 @@ Public Class UsuariosTests
                  F.Form1.ListadoDeUsuariosToolStripMenuItem1.PerformClick()
                  Assert.True(F.Form1.Enabled)
              End Sub)
-        Assert.Equal({"2", "1 Ana Garcia 600111222 | 2 - Almacen | 3 - Expedicion | 1", "Escoja Sección,1 - Caja", "1 Luis Perez", "1"}, visto)
-        Assert.Equal("611000111 1 1", Valor("SELECT CONCAT_WS(' ', phone, departamento, seccion) FROM usuarios WHERE id = 1"))
+        Assert.Equal({"2", "1 Ana Garcia 600111222 | 2 - Almacen | 3 - Expedicion | 1", "0xd4c3b2a1", "0x56341200", "0x56341200", "Escoja Sección,1 - Caja", "1 Luis Perez", "1"}, visto)
+        Assert.Equal("611000111 1 1 12345678Z", Valor("SELECT CONCAT_WS(' ', phone, departamento, seccion, dni) FROM usuarios WHERE id = 1"))
         Assert.Equal(0L, Convert.ToInt64(Valor("SELECT COUNT(*) FROM usuarios WHERE id = 2")))
         Assert.Contains("¿Desea eliminar al usuario Luis Perez con ID 2 ?", Mensajes)
         Dim csv As String() = File.ReadAllLines(Informes().Single())
@@ -179,6 +193,18 @@ Public Class UsuariosTests
                                    a.guar.PerformClick()
                                    a.fecha_hasta.Text = "2099-12-31"
                                    a.seccion.SelectedIndex = 2
+                                   Ajustes.invertir_digitos = "1" : Ajustes.limit_digitos = "8"
+                                   For Each tarjeta As String In {"1:00A1B2C3D4", "1:123456", "0:123456"}
+                                       Ajustes.limitar_digitos = tarjeta.Substring(0, 1)
+                                       a.Ntarjeta.Text = tarjeta.Substring(2)
+                                       Try
+                                           a.Button10.PerformClick()
+                                       Catch ex As Exception
+                                           a.Ntarjeta.Text = ex.Message
+                                       End Try
+                                       visto.Add(a.Ntarjeta.Text)
+                                   Next
+                                   Ajustes.invertir_digitos = "0" : Ajustes.limitar_digitos = "0"
                                    a.Ntarjeta.Text = "A1B2C3D4"
                                    a.Button10.PerformClick()
                                    visto.Add(a.Ntarjeta.Text)
@@ -189,7 +215,7 @@ Public Class UsuariosTests
                            End Sub
                  F.Form1.ListadoDeUsuariosToolStripMenuItem1.PerformClick()
              End Sub)
-        Assert.Equal({"2 3 Escoja Departamento Primero 1", "Escoja Sección,2 - Recepcion,3 - Expedicion", "0xa1b2c3d4", "3", "2"}, visto)
+        Assert.Equal({"2 3 Escoja Departamento Primero 1", "Escoja Sección,2 - Recepcion,3 - Expedicion", "0xd4c3b2a1", "0x56341200", "0x56341200", "0xa1b2c3d4", "3", "2"}, visto)
         Assert.Equal({"Introduzca Nombre", "Seleccione Departamento", "Seleccione Horario", "Introduzca fecha de baja simbolica, por ejemplo 31-12-2099", "Datos Guardados"}, Mensajes)
         Assert.Equal("Eva Ruiz 2 3 1 0xa1b2c3d4 2099-12-31", Valor("SELECT CONCAT_WS(' ', name, departamento, seccion, horario, card_num, fechabaja) FROM usuarios WHERE id = 2"))
     End Sub
