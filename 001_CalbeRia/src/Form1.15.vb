@@ -125,9 +125,9 @@ Partial Public Class Form1
             cmdincidencia.Connection = DBCon
             cmdincidencia.CommandText _
             = "SELECT * FROM incidencias where codusuario = @codusuario and fecha between @fecha1 And @fecha2"
-            ' The user code sent is the picker's position, so the order of the picker's entries
-            ' must match the codusuario values. The same value is written into every inserted row.
-            cmdincidencia.Parameters.AddWithValue("@codusuario", CStr(.usuariosempa.SelectedIndex))
+            ' The user code sent is the id text before " - " in the picker's "id - name" entry. The
+            ' same value is written into every inserted row.
+            cmdincidencia.Parameters.AddWithValue("@codusuario", Split(.usuariosempa.SelectedItem.ToString, " - ")(0))
             ' Both bounds come straight from the pickers' text, and BETWEEN includes both ends of
             ' the range.
             cmdincidencia.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
@@ -194,7 +194,7 @@ Partial Public Class Form1
 
                 Dim cmdh As New MySqlCommand
                 cmdh.CommandText = queryh
-                cmdh.Parameters.AddWithValue("@codusuario", CStr(.usuariosempa.SelectedIndex))
+                cmdh.Parameters.AddWithValue("@codusuario", Split(.usuariosempa.SelectedItem.ToString, " - ")(0))
                 cmdh.Parameters.AddWithValue("@usuario", usuario)
                 cmdh.Parameters.AddWithValue("@fecha", CStr(fecha))
                 cmdh.Parameters.AddWithValue("@incidencia", incidencia)

@@ -149,7 +149,7 @@ Partial Public Class Form1
                 COMMAND2.CommandText = "SELECT * FROM fichajes where fecha between @fecha1 And @fecha2"
             Else
                 COMMAND2.CommandText = "SELECT usuario,fecha,hora,ES FROM fichajes where (codusuario = @codusuario)and (fecha between @fecha1 And @fecha2)"
-                COMMAND2.Parameters.AddWithValue("@codusuario", CStr(.usuarioslistados.SelectedIndex))
+                COMMAND2.Parameters.AddWithValue("@codusuario", Split(.usuarioslistados.SelectedItem.ToString, " - ")(0))
             End If
             COMMAND2.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
             COMMAND2.Parameters.AddWithValue("@fecha2", .fechalistados2.Text)

@@ -401,13 +401,14 @@ Public Class FichajesTests
         EnUI(Sub()
                  Iniciado()
                  Plantilla(False)
-                 Valor("INSERT INTO incidencias (codusuario, usuario, fecha, hora_inicio, hora_final, incidencia, estado) VALUES ('1', 'Ana Garcia', @p0, '10:00:00', '11:30:00', '1', 'Finalizada'), ('1', 'Ana Garcia', @p1, '12:00:00', '12:45:00', '2', 'Finalizada'), ('2', 'Luis Perez', @p0, '10:00:00', '10:30:00', '1', 'Finalizada')", Dia1, Dia2)
+                 Valor("UPDATE usuarios SET id = 7 WHERE id = 1")
+                 Valor("INSERT INTO incidencias (codusuario, usuario, fecha, hora_inicio, hora_final, incidencia, estado) VALUES ('7', 'Ana Garcia', @p0, '10:00:00', '11:30:00', '1', 'Finalizada'), ('7', 'Ana Garcia', @p1, '12:00:00', '12:45:00', '2', 'Finalizada'), ('2', 'Luis Perez', @p0, '10:00:00', '10:30:00', '1', 'Finalizada')", Dia1, Dia2)
                  Manejar = Sub(v)
                                Puerta(v)
                                If TypeOf v Is Listadoinci Then
                                    Dim l As Listadoinci = F.Listadoinci
                                    l.Button1.PerformClick()
-                                   l.usuariosempa.SelectedIndex = l.usuariosempa.FindStringExact("1 - Ana Garcia")
+                                   l.usuariosempa.SelectedIndex = l.usuariosempa.FindStringExact("7 - Ana Garcia")
                                    Elegir(l.fechalistadosemp1, l.MC1, Dia1)
                                    Elegir(l.fechalistadosemp2, l.MC2, Dia2)
                                    l.Button1.PerformClick()
