@@ -899,9 +899,9 @@ Partial Public Class Form1
                             s = reader2("anticipo")
                         Catch : s = Nothing : End Try
 
-                        ' In this branch only the Spanish "Entrada" marks an entry, whatever the
-                        ' language setting. Any other ES value is treated as an exit.
-                        If h = "Entrada" Then
+                        ' In this branch "Entrada" or the English "Input" marks an entry, whatever
+                        ' the language setting. Any other ES value is treated as an exit.
+                        If h = "Entrada" Or h = "Input" Then
                             hora = reader2("hora")
                             Try
                                 fechaa = reader2("fecha")
@@ -1276,9 +1276,9 @@ Partial Public Class Form1
                             s = reader2("anticipo")
                         Catch : s = Nothing : End Try
 
-                        ' Only "Entrada" counts as an entry here as well; any other ES value is an
-                        ' exit.
-                        If h = "Entrada" Then
+                        ' "Entrada" or "Input" counts as an entry here as well; any other ES value
+                        ' is an exit.
+                        If h = "Entrada" Or h = "Input" Then
                             hora = reader2("hora")
                             Try
                                 fechaa = reader2("fecha")
@@ -1637,7 +1637,7 @@ Partial Public Class Form1
                         Try
                             s = reader2("anticipo")
                         Catch : s = Nothing : End Try
-                        If h = "Entrada" Then
+                        If h = "Entrada" Or h = "Input" Then
                             hora = reader2("hora")
                             Try
                                 fechaa = reader2("fecha")

@@ -196,6 +196,7 @@ Public Class FichajesTests
                            End Sub
                  F.Form1.ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick()
                  F.Form1.EnglishToolStripMenuItem.PerformClick()
+                 Valor("UPDATE fichajes SET es = IF(es = 'Entrada', 'Input', 'Output')")
                  Try
                      F.Form1.ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick()
                  Finally
