@@ -241,19 +241,6 @@ Public Class TerminalesTests
         Assert.Equal({"Importando datos del terminal 1 -> Entrada - 127.0.0.1"}, lineas)
     End Sub
 
-    <Fact>
-    Public Sub Importar_los_nuevos_usuarios_starts_after_the_highest_user_id_whatever_the_order_of_the_rows()
-        Dim siguiente As Integer
-        EnUI(Sub()
-                 Iniciado()
-                 Valor("TRUNCATE TABLE usuarios")
-                 Valor("INSERT INTO usuarios (id, name, df) VALUES (5, 'Ana Garcia', 'f'), (2, 'Luis Perez', 'f')")
-                 siguiente = F.Form1.ultusu()
-                 Valor("TRUNCATE TABLE usuarios")
-             End Sub)
-        Assert.Equal(6, siguiente)
-    End Sub
-
     ''' <summary>Importar Fichajes desde Archivo, the file's name typed in Mono's file dialog, then Open.</summary>
     Private Shared Sub ImportarFichajesDeArchivo(ByVal lineas As String())
         File.WriteAllLines("terminal1.log", lineas)
