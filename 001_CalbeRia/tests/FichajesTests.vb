@@ -36,6 +36,16 @@ Public Class FichajesTests
         F.Form1.NotifyIcon1.Visible = False
     End Sub
 
+    ''' <summary>The program switched to English for accion, and back to Spanish after it.</summary>
+    Private Shared Sub EnIngles(ByVal accion As Action)
+        F.Form1.EnglishToolStripMenuItem.PerformClick()
+        Try
+            accion()
+        Finally
+            F.Form1.EspañolToolStripMenuItem.PerformClick()
+        End Try
+    End Sub
+
     ''' <summary>A grid's rows, each as its cells joined by "|".</summary>
     Private Shared Function Filas(ByVal rejilla As DataGridView, ParamArray columnas() As String) As String()
         Return rejilla.Rows.Cast(Of DataGridViewRow).Select(Function(v) String.Join("|", columnas.Select(Function(c) Convert.ToString(v.Cells(c).Value)))).ToArray()
@@ -68,13 +78,28 @@ Public Class FichajesTests
         Next
     End Sub
 
+    ''' <summary>Importar Fichajes desde Archivo, the file's name typed in Mono's file dialog, then Open.</summary>
+    Private Shared Sub ImportarFichajesDeArchivo(ByVal lineas As String())
+        File.WriteAllLines("terminal1.log", lineas)
+        Manejar = Sub(v)
+                      Dim campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F.Form1.OpenFileDialog1)
+                      CType(campo("fileNameComboBox"), ComboBox).Text = Path.GetFullPath("terminal1.log")
+                      CType(campo("openSaveButton"), Button).PerformClick()
+                  End Sub
+        Try
+            F.Form1.ImportarFichajesDesdeArchivoToolStripMenuItem.PerformClick()
+        Finally
+            SinGlobo()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Importar_Fichajes_desde_Archivo_records_each_user_s_punches_alternating_Entrada_and_Salida()
         EnUI(Sub()
                  Iniciado()
                  Plantilla(False)
                  Valor("UPDATE usuarios SET df = 'f'")
-                 File.WriteAllLines("terminal1.log", {
+                 ImportarFichajesDeArchivo({
                      "time=""2025-03-03 07:58:10"" id=""1"" name=""Ana Garcia"" status=""0""",
                      "time=""2025-03-03 08:05:00"" id=""2"" name=""Luis Perez"" status=""0""",
                      "time=""2025-03-03 13:01:00"" id=""1"" name=""Ana Garcia"" status=""0""",
@@ -83,20 +108,39 @@ Public Class FichajesTests
                      "time=""2025-03-04 08:20:00"" id=""1"" name=""Ana Garcia"" status=""0""",
                      "time=""2025-03-04 16:30:00"" id=""1"" name=""Ana Garcia"" status=""0""",
                      "time=""2025-03-04 17:15:00"" id=""2"" name=""Luis Perez"" status=""0"""})
-                 ' Mono's file dialog: the file name typed in its box, then Open.
-                 Manejar = Sub(v)
-                               Dim campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F.Form1.OpenFileDialog1)
-                               CType(campo("fileNameComboBox"), ComboBox).Text = Path.GetFullPath("terminal1.log")
-                               CType(campo("openSaveButton"), Button).PerformClick()
-                           End Sub
-                 F.Form1.ImportarFichajesDesdeArchivoToolStripMenuItem.PerformClick()
-                 SinGlobo()
              End Sub)
         Assert.Equal({"Fin de la Importación"}, Mensajes)
         Dim fichajes As String = "SELECT GROUP_CONCAT(CONCAT_WS(' ', fecha, hora, es, usuario) ORDER BY id SEPARATOR '|') FROM fichajes WHERE codusuario = @p0"
         Assert.Equal("2025-03-03 07:58:10 Entrada Ana Garcia|2025-03-03 13:01:00 Salida Ana Garcia|2025-03-04 08:20:00 Entrada Ana Garcia|2025-03-04 16:30:00 Salida Ana Garcia", Valor(fichajes, "1"))
         Assert.Equal("2025-03-03 08:05:00 Entrada Luis Perez|2025-03-03 17:00:00 Salida Luis Perez|2025-03-04 08:00:00 Entrada Luis Perez|2025-03-04 17:15:00 Salida Luis Perez", Valor(fichajes, "2"))
         Assert.Equal("f f", Valor("SELECT GROUP_CONCAT(df ORDER BY id SEPARATOR ' ') FROM usuarios WHERE id IN (1, 2)"))
+    End Sub
+
+    <Fact>
+    Public Sub Importar_Fichajes_desde_Archivo_records_every_short_record_of_a_line()
+        EnUI(Sub()
+                 Iniciado()
+                 Valor("DELETE FROM fichajes WHERE fecha = '2025-05-05'")
+                 ImportarFichajesDeArchivo({"time=""2025-05-05 08:00:00"" id=""7"" name=""Ana"" time=""2025-05-05 08:01:00"" id=""8"" name=""Luis"" time=""2025-05-05 08:02:00"" id=""9"" name=""Eva"" "})
+             End Sub)
+        Assert.Equal({"Fin de la Importación"}, Mensajes)
+        Assert.Equal("7 Ana 08:00:00|8 Luis 08:01:00|9 Eva 08:02:00", Valor("SELECT GROUP_CONCAT(CONCAT_WS(' ', codusuario, usuario, hora) ORDER BY id SEPARATOR '|') FROM fichajes WHERE fecha = '2025-05-05'"))
+    End Sub
+
+    <Fact>
+    Public Sub Importar_Fichajes_desde_Archivo_does_not_report_success_when_a_clock_in_cannot_be_recorded()
+        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(
+            Sub() EnUI(Sub()
+                           Iniciado()
+                           Valor("RENAME TABLE fichajes TO fichajes_aparte")
+                           Try
+                               ImportarFichajesDeArchivo({"time=""2025-05-06 08:00:00"" id=""7"" name=""Ana"" "})
+                           Finally
+                               Valor("RENAME TABLE fichajes_aparte TO fichajes")
+                           End Try
+                       End Sub))
+        Assert.Contains("fichajes' doesn't exist", ex.InnerException.Message)
+        Assert.Empty(Mensajes)
     End Sub
 
     <Fact>
@@ -195,13 +239,10 @@ Public Class FichajesTests
                                End If
                            End Sub
                  F.Form1.ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick()
-                 F.Form1.EnglishToolStripMenuItem.PerformClick()
-                 Valor("UPDATE fichajes SET es = IF(es = 'Entrada', 'Input', 'Output')")
-                 Try
-                     F.Form1.ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick()
-                 Finally
-                     F.Form1.EspañolToolStripMenuItem.PerformClick()
-                 End Try
+                 EnIngles(Sub()
+                              Valor("UPDATE fichajes SET es = IF(es = 'Entrada', 'Input', 'Output')")
+                              F.Form1.ListadoDeFichajesEmparejadosToolStripMenuItem1.PerformClick()
+                          End Sub)
              End Sub)
         Assert.Equal({"Total Horas Trabajadas : 24:15:00 | Total Horas Perdidas del Horario: 00:15:00 | Total Horas Añadidas al Horario: 01:00:00",
                       "Total Hours Worked: 24:15:00 | Total Hours Hours losses: 00:15:00 | Total Hours Added to Schedule: 01:00:00"}, totales)
@@ -325,12 +366,7 @@ Public Class FichajesTests
                                    m.Button5.PerformClick()
                                End If
                            End Sub
-                 F.Form1.EnglishToolStripMenuItem.PerformClick()
-                 Try
-                     F.Form1.FichajesEIncidenciasManualesToolStripMenuItem.PerformClick()
-                 Finally
-                     F.Form1.EspañolToolStripMenuItem.PerformClick()
-                 End Try
+                 EnIngles(AddressOf F.Form1.FichajesEIncidenciasManualesToolStripMenuItem.PerformClick)
              End Sub)
         Assert.Equal({"Outside o", "Inside i", "Outside o"}, estados)
     End Sub

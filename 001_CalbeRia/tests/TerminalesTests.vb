@@ -241,46 +241,4 @@ Public Class TerminalesTests
         Assert.Equal({"Importando datos del terminal 1 -> Entrada - 127.0.0.1"}, lineas)
     End Sub
 
-    ''' <summary>Importar Fichajes desde Archivo, the file's name typed in Mono's file dialog, then Open.</summary>
-    Private Shared Sub ImportarFichajesDeArchivo(ByVal lineas As String())
-        File.WriteAllLines("terminal1.log", lineas)
-        Manejar = Sub(v)
-                      Dim campo As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F.Form1.OpenFileDialog1)
-                      CType(campo("fileNameComboBox"), ComboBox).Text = Path.GetFullPath("terminal1.log")
-                      CType(campo("openSaveButton"), Button).PerformClick()
-                  End Sub
-        Try
-            F.Form1.ImportarFichajesDesdeArchivoToolStripMenuItem.PerformClick()
-        Finally
-            F.Form1.NotifyIcon1.Visible = False
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub Importar_Fichajes_desde_Archivo_records_every_short_record_of_a_line()
-        EnUI(Sub()
-                 Iniciado()
-                 Valor("DELETE FROM fichajes WHERE fecha = '2025-05-05'")
-                 ImportarFichajesDeArchivo({"time=""2025-05-05 08:00:00"" id=""7"" name=""Ana"" time=""2025-05-05 08:01:00"" id=""8"" name=""Luis"" time=""2025-05-05 08:02:00"" id=""9"" name=""Eva"" "})
-             End Sub)
-        Assert.Equal({"Fin de la Importación"}, Mensajes)
-        Assert.Equal("7 Ana 08:00:00|8 Luis 08:01:00|9 Eva 08:02:00", Valor("SELECT GROUP_CONCAT(CONCAT_WS(' ', codusuario, usuario, hora) ORDER BY id SEPARATOR '|') FROM fichajes WHERE fecha = '2025-05-05'"))
-    End Sub
-
-    <Fact>
-    Public Sub Importar_Fichajes_desde_Archivo_does_not_report_success_when_a_clock_in_cannot_be_recorded()
-        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(
-            Sub() EnUI(Sub()
-                           Iniciado()
-                           Valor("RENAME TABLE fichajes TO fichajes_aparte")
-                           Try
-                               ImportarFichajesDeArchivo({"time=""2025-05-06 08:00:00"" id=""7"" name=""Ana"" "})
-                           Finally
-                               Valor("RENAME TABLE fichajes_aparte TO fichajes")
-                           End Try
-                       End Sub))
-        Assert.Contains("fichajes' doesn't exist", ex.InnerException.Message)
-        Assert.Empty(Mensajes)
-    End Sub
-
 End Class

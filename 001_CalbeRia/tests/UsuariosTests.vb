@@ -33,6 +33,37 @@ Public Class UsuariosTests
         Return Directory.GetFiles(".").Where(Function(v) Path.GetFileName(v).StartsWith("c:\Informes\Informe - ")).ToArray()
     End Function
 
+    ''' <summary>
+    ''' Convertir (boton) on three card numbers typed in numero, with reversal on and the 8-digit limit
+    ''' on, on and off; each result, or the message of a click that failed. Both settings are off after.
+    ''' </summary>
+    Private Shared Function Tarjetas(ByVal numero As TextBox, ByVal boton As Button) As List(Of String)
+        Dim vistas As New List(Of String)
+        Ajustes.invertir_digitos = "1" : Ajustes.limit_digitos = "8"
+        For Each tarjeta As String In {"1:00A1B2C3D4", "1:123456", "0:123456"}
+            Ajustes.limitar_digitos = tarjeta.Substring(0, 1)
+            numero.Text = tarjeta.Substring(2)
+            Try
+                boton.PerformClick()
+            Catch ex As Exception
+                numero.Text = ex.Message
+            End Try
+            vistas.Add(numero.Text)
+        Next
+        Ajustes.invertir_digitos = "0" : Ajustes.limitar_digitos = "0"
+        Return vistas
+    End Function
+
+    ''' <summary>Importar desde Archivo on a file holding texto, chosen in the file dialog.</summary>
+    Private Shared Sub ImportarUsuarios(ByVal texto As String)
+        File.WriteAllText("USUARIOS.txt", texto)
+        Manejar = Sub(v)
+                      F.Form1.OpenFileDialog1.FileName = Path.GetFullPath("USUARIOS.txt")
+                      v.DialogResult = DialogResult.OK
+                  End Sub
+        F.Form1.ImportarDesdeArchivoToolStripMenuItem.PerformClick()
+    End Sub
+
     <Fact>
     Public Sub Departamento_lists_adds_refuses_an_empty_description_and_renames_in_every_department_list()
         Dim visto As New List(Of String)
@@ -113,18 +144,7 @@ Public Class UsuariosTests
                                Pulsar(u.DataGrid1, 0)
                                visto.Add(u.cod.Text & " " & u.nombre.Text & " " & u.telefono.Text & " | " & CStr(u.departamento.SelectedItem) & " | " & CStr(u.seccion.SelectedItem) & " | " & u.horario.SelectedIndex)
                                u.modi.PerformClick()
-                               Ajustes.invertir_digitos = "1" : Ajustes.limit_digitos = "8"
-                               For Each tarjeta As String In {"1:00A1B2C3D4", "1:123456", "0:123456"}
-                                   Ajustes.limitar_digitos = tarjeta.Substring(0, 1)
-                                   u.Ntarjeta.Text = tarjeta.Substring(2)
-                                   Try
-                                       u.Button10.PerformClick()
-                                   Catch ex As Exception
-                                       u.Ntarjeta.Text = ex.Message
-                                   End Try
-                                   visto.Add(u.Ntarjeta.Text)
-                               Next
-                               Ajustes.invertir_digitos = "0" : Ajustes.limitar_digitos = "0"
+                               visto.AddRange(Tarjetas(u.Ntarjeta, u.Button10))
                                u.Ntarjeta.Text = "0x12345678"
                                u.dni.Text = "12345678Z"
                                u.telefono.Text = "611000111"
@@ -193,18 +213,7 @@ Public Class UsuariosTests
                                    a.guar.PerformClick()
                                    a.fecha_hasta.Text = "2099-12-31"
                                    a.seccion.SelectedIndex = 2
-                                   Ajustes.invertir_digitos = "1" : Ajustes.limit_digitos = "8"
-                                   For Each tarjeta As String In {"1:00A1B2C3D4", "1:123456", "0:123456"}
-                                       Ajustes.limitar_digitos = tarjeta.Substring(0, 1)
-                                       a.Ntarjeta.Text = tarjeta.Substring(2)
-                                       Try
-                                           a.Button10.PerformClick()
-                                       Catch ex As Exception
-                                           a.Ntarjeta.Text = ex.Message
-                                       End Try
-                                       visto.Add(a.Ntarjeta.Text)
-                                   Next
-                                   Ajustes.invertir_digitos = "0" : Ajustes.limitar_digitos = "0"
+                                   visto.AddRange(Tarjetas(a.Ntarjeta, a.Button10))
                                    a.Ntarjeta.Text = "A1B2C3D4"
                                    a.Button10.PerformClick()
                                    visto.Add(a.Ntarjeta.Text)
@@ -256,12 +265,7 @@ Public Class UsuariosTests
                  Inicio()
                  Valor("TRUNCATE TABLE usuarios")
                  Valor("INSERT INTO usuarios (id, name, DF) VALUES (9, 'Antiguo', 'f')")
-                 File.WriteAllText("USERALL.txt", registro(3, "Marta Gil", "0x0a0b0c0d") & registro(4, "Pablo Sanz", ""))
-                 Manejar = Sub(v)
-                               F.Form1.OpenFileDialog1.FileName = Path.GetFullPath("USERALL.txt")
-                               v.DialogResult = DialogResult.OK
-                           End Sub
-                 F.Form1.ImportarDesdeArchivoToolStripMenuItem.PerformClick()
+                 ImportarUsuarios(registro(3, "Marta Gil", "0x0a0b0c0d") & registro(4, "Pablo Sanz", ""))
                  Assert.True(F.Form1.Enabled)
              End Sub)
         Assert.Equal({"Fin de la Importación"}, Mensajes)
@@ -272,14 +276,7 @@ Public Class UsuariosTests
     Public Sub Importar_desde_archivo_keeps_the_users_when_cancelled_reads_each_line_once_with_its_own_templates_and_reports_a_failed_insert()
         Dim linea As Func(Of String, String, String, String) =
             Function(id, nombre, caras) id & "name=""" & nombre & """ authority=""0X0"" card_num="""" calid=""0"" opendoor_type=""card"" check_type=""face""" & caras & ")"
-        Dim importar As Action(Of String()) = Sub(lineas)
-                                                  File.WriteAllLines("USUARIOS.txt", lineas)
-                                                  Manejar = Sub(v)
-                                                                F.Form1.OpenFileDialog1.FileName = Path.GetFullPath("USUARIOS.txt")
-                                                                v.DialogResult = DialogResult.OK
-                                                            End Sub
-                                                  F.Form1.ImportarDesdeArchivoToolStripMenuItem.PerformClick()
-                                              End Sub
+        Dim importar As Action(Of String()) = Sub(lineas) ImportarUsuarios(String.Join(Environment.NewLine, lineas) & Environment.NewLine)
         EnUI(Sub()
                  Inicio()
                  Valor("TRUNCATE TABLE usuarios")

@@ -47,10 +47,7 @@ Public Class InstaladorTests
         EnUI(Sub()
                  Dim f = Nuevo()
                  CopiarDatos()
-                 destino = Path.Combine(Directory.GetCurrentDirectory(), "D")
-                 Directory.CreateDirectory(Path.Combine(destino, "windows", "system32"))
-                 f.ComboBox1.Text = destino
-                 f.Button11.PerformClick()
+                 destino = Unidad(f)
                  Assert.Equal(destino, f.un_d.Text)
                  f.RadioButton1.Checked = True
                  f.Button1.PerformClick()
@@ -78,11 +75,7 @@ Public Class InstaladorTests
             EnUI(Sub()
                      Dim f = Nuevo()
                      CopiarDatos()
-                     destino = Path.Combine(Directory.GetCurrentDirectory(), "D")
-                     Directory.CreateDirectory(Path.Combine(destino, "windows", "system32"))
-                     Directory.CreateDirectory(Path.Combine(destino, "windows", "syswow64"))
-                     f.ComboBox1.Text = destino
-                     f.Button11.PerformClick()
+                     destino = Unidad(f)
                      f.RadioButton2.Checked = True
                      f.Button1.PerformClick()
                      f.Button5.PerformClick()
@@ -108,10 +101,7 @@ Public Class InstaladorTests
                  Dim f = Nuevo()
                  CopiarDatos()
                  File.Delete(Path.Combine("data", "adodb.dll"))
-                 Dim destino As String = Path.Combine(Directory.GetCurrentDirectory(), "D")
-                 Directory.CreateDirectory(Path.Combine(destino, "windows", "system32"))
-                 f.ComboBox1.Text = destino
-                 f.Button11.PerformClick()
+                 Unidad(f)
                  f.RadioButton1.Checked = True
                  f.Button1.PerformClick()
                  f.Button5.PerformClick()
@@ -121,6 +111,19 @@ Public Class InstaladorTests
         Assert.Equal(2, Mensajes.Count)
         Assert.StartsWith("Error Copiando drivers.", Mensajes(1))
     End Sub
+
+    ''' <summary>
+    ''' A drive folder D with windows\system32 and windows\syswow64, typed in the drive box and set
+    ''' with Establecer; returns its path.
+    ''' </summary>
+    Private Shared Function Unidad(ByVal f As InstaladorBSOF.Form1) As String
+        Dim destino As String = Path.Combine(Directory.GetCurrentDirectory(), "D")
+        Directory.CreateDirectory(Path.Combine(destino, "windows", "system32"))
+        Directory.CreateDirectory(Path.Combine(destino, "windows", "syswow64"))
+        f.ComboBox1.Text = destino
+        f.Button11.PerformClick()
+        Return destino
+    End Function
 
     ''' <summary>The placeholder data folder of stubs/, as the README lays it beside the installer.</summary>
     Private Shared Sub CopiarDatos()
