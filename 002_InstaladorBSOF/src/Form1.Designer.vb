@@ -31,7 +31,7 @@ Partial Class Form1
         Me.Button6 = New System.Windows.Forms.Button()
         Me.Button7 = New System.Windows.Forms.Button()
         Me.Button8 = New System.Windows.Forms.Button()
-        Me.un_d = New System.Windows.Forms.Label()
+        Me.unidad = New System.Windows.Forms.Label()
         Me.Button11 = New System.Windows.Forms.Button()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
@@ -171,17 +171,17 @@ Partial Class Form1
         Me.Button8.Text = "Cerrar"
         Me.Button8.UseVisualStyleBackColor = True
         '
-        'un_d
+        'unidad
         '
-        Me.un_d.AutoSize = True
-        Me.un_d.BackColor = System.Drawing.Color.Transparent
-        Me.un_d.ForeColor = System.Drawing.Color.White
-        Me.un_d.Location = New System.Drawing.Point(574, 119)
-        Me.un_d.Name = "un_d"
-        Me.un_d.Size = New System.Drawing.Size(17, 13)
-        Me.un_d.TabIndex = 32
-        Me.un_d.Text = "C:"
-        Me.un_d.Visible = False
+        Me.unidad.AutoSize = True
+        Me.unidad.BackColor = System.Drawing.Color.Transparent
+        Me.unidad.ForeColor = System.Drawing.Color.White
+        Me.unidad.Location = New System.Drawing.Point(574, 119)
+        Me.unidad.Name = "unidad"
+        Me.unidad.Size = New System.Drawing.Size(17, 13)
+        Me.unidad.TabIndex = 32
+        Me.unidad.Text = "C:"
+        Me.unidad.Visible = False
         '
         'Button11
         '
@@ -408,7 +408,7 @@ Partial Class Form1
         Me.Controls.Add(Me.Label13)
         Me.Controls.Add(Me.Label12)
         Me.Controls.Add(Me.Label11)
-        Me.Controls.Add(Me.un_d)
+        Me.Controls.Add(Me.unidad)
         Me.Controls.Add(Me.Button11)
         Me.Controls.Add(Me.Label10)
         Me.Controls.Add(Me.ComboBox1)
@@ -448,7 +448,7 @@ Partial Class Form1
     Friend WithEvents Button6 As System.Windows.Forms.Button
     Friend WithEvents Button7 As System.Windows.Forms.Button
     Friend WithEvents Button8 As System.Windows.Forms.Button
-    Friend WithEvents un_d As System.Windows.Forms.Label
+    Friend WithEvents unidad As System.Windows.Forms.Label
     Friend WithEvents Button11 As System.Windows.Forms.Button
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox

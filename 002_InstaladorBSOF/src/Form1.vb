@@ -80,41 +80,41 @@ Public Class Form1
 
 
                 Try
-                    ' un_d.Text is the drive prefix, "C:" by default or whatever Button11 set. For
+                    ' unidad.Text is the drive prefix, "C:" by default or whatever Button11 set. For
                     ' example, "C:" gives "C:\windows\system32\HDCP_Utils.dll".
-                    FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\system32\HDCP_Utils.dll")
+                    FileCopy(AppPath & "\data\HDCP_Utils.dll", unidad.Text & "\windows\system32\HDCP_Utils.dll")
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
+                    FileCopy(AppPath & "\data\HwDevComm.dll", unidad.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\MSADODC.DEP", "" & un_d.Text & "\windows\system32\MSADODC.DEP") 'copiar las dependencias de adodc
+                    FileCopy(AppPath & "\data\MSADODC.DEP", unidad.Text & "\windows\system32\MSADODC.DEP") 'copiar las dependencias de adodc
                 Catch fallo
                 End Try
 
 
                 Try
-                    FileCopy(AppPath & "\data\msadodc.ocx", "" & un_d.Text & "\windows\system32\msadodc.ocx")
+                    FileCopy(AppPath & "\data\msadodc.ocx", unidad.Text & "\windows\system32\msadodc.ocx")
                 Catch fallo : End Try
 
                 Try
-                    FileCopy(AppPath & "\data\adodb.dll", "" & un_d.Text & "\windows\system32\adodb.dll")
+                    FileCopy(AppPath & "\data\adodb.dll", unidad.Text & "\windows\system32\adodb.dll")
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\MySql.Data.dll", "" & un_d.Text & "\windows\system32\MySql.Data.dll")
+                    FileCopy(AppPath & "\data\MySql.Data.dll", unidad.Text & "\windows\system32\MySql.Data.dll")
                 Catch fallo
                 End Try
 
                 Try
                     ' The path is wrapped in quotes so a path with spaces reaches regsvr32 as one
                     ' argument. Shell returns without waiting for the registration to finish.
-                    Shell("regsvr32 """ + un_d.Text + "\windows\system32\msadodc.ocx""")
+                    Shell("regsvr32 """ + unidad.Text + "\windows\system32\msadodc.ocx""")
                 Catch
                 End Try
 
@@ -122,58 +122,58 @@ Public Class Form1
 
                 '1° Copiar a system32 de windows
                 Try
-                    FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\system32\HDCP_Utils.dll")
+                    FileCopy(AppPath & "\data\HDCP_Utils.dll", unidad.Text & "\windows\system32\HDCP_Utils.dll")
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
+                    FileCopy(AppPath & "\data\HwDevComm.dll", unidad.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\system32\HDCP_Utils.dll")
+                    FileCopy(AppPath & "\data\HDCP_Utils.dll", unidad.Text & "\windows\system32\HDCP_Utils.dll")
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
+                    FileCopy(AppPath & "\data\HwDevComm.dll", unidad.Text & "\windows\system32\HwDevComm.dll") ' copiar los drivers
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\HDCP_Utils.dll", "" & un_d.Text & "\windows\syswow64\HDCP_Utils.dll")
+                    FileCopy(AppPath & "\data\HDCP_Utils.dll", unidad.Text & "\windows\syswow64\HDCP_Utils.dll")
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\HwDevComm.dll", "" & un_d.Text & "\windows\syswow64\HwDevComm.dll") ' copiar los drivers
+                    FileCopy(AppPath & "\data\HwDevComm.dll", unidad.Text & "\windows\syswow64\HwDevComm.dll") ' copiar los drivers
                 Catch fallo
                 End Try
 
                 '64 bits
                 Try
-                    FileCopy(AppPath & "\data\MSADODC.DEP", "" & un_d.Text & "\windows\system32\MSADODC.DEP") 'copiar las dependencias de adodc
+                    FileCopy(AppPath & "\data\MSADODC.DEP", unidad.Text & "\windows\system32\MSADODC.DEP") 'copiar las dependencias de adodc
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\msadodc.ocx", "" & un_d.Text & "\windows\system32\msadodc.ocx")
+                    FileCopy(AppPath & "\data\msadodc.ocx", unidad.Text & "\windows\system32\msadodc.ocx")
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\adodb.dll", "" & un_d.Text & "\windows\system32\adodb.dll")
+                    FileCopy(AppPath & "\data\adodb.dll", unidad.Text & "\windows\system32\adodb.dll")
                 Catch fallo
                 End Try
 
                 Try
-                    FileCopy(AppPath & "\data\MySql.Data.dll", "" & un_d.Text & "\windows\system32\MySql.Data.dll")
+                    FileCopy(AppPath & "\data\MySql.Data.dll", unidad.Text & "\windows\system32\MySql.Data.dll")
                 Catch fallo
                 End Try
 
                 Try
-                    Shell("regsvr32 """ + un_d.Text + "\windows\system32\msadodc.ocx""")
+                    Shell("regsvr32 """ + unidad.Text + "\windows\system32\msadodc.ocx""")
                 Catch
                 End Try
 
@@ -207,7 +207,7 @@ Public Class Form1
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
         ' The combo box accepts typed text, so any text entered becomes the drive prefix used by
         ' Button5.
-        un_d.Text = ComboBox1.Text.ToString()
+        unidad.Text = ComboBox1.Text
 
 
     End Sub

@@ -48,7 +48,7 @@ Public Class InstaladorTests
                  Dim f = Nuevo()
                  CopiarDatos()
                  destino = Unidad(f)
-                 Assert.Equal(destino, f.un_d.Text)
+                 Assert.Equal(destino, f.unidad.Text)
                  f.RadioButton1.Checked = True
                  f.Button1.PerformClick()
                  Assert.True(f.Button5.Enabled)
