@@ -334,7 +334,6 @@ Public Class Form1
     ''' drive was chosen. For example, "idioma.dp" becomes "c:\infobso\configuracion\idioma.dp".
     ''' </summary>
     Public Sub insertar_Configuracion(ByVal archivo As String, ByVal valor As String, Optional ByVal encriptar As Boolean = True)
-        Dim encriptado As Boolean = True
 
         ' MkDir throws when the folder already exists, so the error is ignored to allow repeated
         ' runs.
@@ -357,10 +356,9 @@ Public Class Form1
         Dim Path As String = "c:\infobso\configuracion\" + (archivo)
         Dim contenido As String
 
-        ' encriptado is always True, so True encrypts and False writes plain text.
         If encriptar = False Then
             contenido = (valor)
-        ElseIf encriptar = encriptado Then
+        ElseIf encriptar = True Then
             contenido = cripto.EncriptarCadena(valor)
         End If
 
