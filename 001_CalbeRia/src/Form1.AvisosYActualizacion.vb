@@ -373,7 +373,7 @@ Partial Public Class Form1
         End Try
         Dim Versio_actual As String = ""
         Dim que_es As String = ""
-        Dim aDutalizadoString As String = ""
+        Dim softwareActualizado As String = ""
 
         Dim Command_vers As New MySqlCommand
         Dim myRdr_vers As IDataReader
@@ -395,7 +395,7 @@ Partial Public Class Form1
 
 
             Try
-                aDutalizadoString = myRdr_vers("software")
+                softwareActualizado = myRdr_vers("software")
                 Versio_actual = myRdr_vers("version")
                 que_es = myRdr_vers("mejoras")
                 quefecha = CDate(myRdr_vers("fecha"))
@@ -415,7 +415,7 @@ Partial Public Class Form1
         ' empty, which Val reads as 0, so no update is shown.
         If CInt(versionDCP) < CInt(Val(Versio_actual)) Then
             P_Act.Visible = True
-            Actualizacion.soft.Text = aDutalizadoString
+            Actualizacion.soft.Text = softwareActualizado
             Actualizacion.ver.Text = Versio_actual
 
             Actualizacion.mej.Text = que_es

@@ -14,12 +14,12 @@ Partial Public Class Form1
     ''' a reactivation is logged only when a terminal answers after a failed or skipped check.
     ''' </summary>
     Public Sub reconexionterminales()
-        Dim x As Boolean
-        x = usando_t1
+        Dim estado_t1 As Boolean
+        estado_t1 = usando_t1
 
         ' A terminal not in use is not tested but is still marked disconnected, so once it is put
         ' in use and answers, its first check logs a reactivation.
-        If x = True Then
+        If estado_t1 = True Then
             Dim y As Boolean
             y = reconexion.test(ip1.Text)
             If y = True Then
@@ -57,18 +57,18 @@ Partial Public Class Form1
             desconex_t1 = True
         End If
 
-        Dim z As Boolean
-        z = usando_t2
+        Dim estado_t2 As Boolean
+        estado_t2 = usando_t2
 
         ' The same steps as terminal 1, using the t2 fields. The six blocks that follow repeat
         ' this pattern for terminals 3 to 8.
-        If z = True Then
+        If estado_t2 = True Then
             Dim y As Boolean
             y = reconexion.test(ip2.Text)
             If y = True Then
                 e_p2.BackColor = Color.Green
-                z = desconex_t2
-                If z Then
+                estado_t2 = desconex_t2
+                If estado_t2 Then
                     Select Case My.Settings.idioma
                         Case "1"
                             dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc2.Text)
@@ -98,16 +98,16 @@ Partial Public Class Form1
             desconex_t2 = True
         End If
 
-        Dim t3 As Boolean
-        t3 = usando_t3
+        Dim estado_t3 As Boolean
+        estado_t3 = usando_t3
 
-        If t3 = True Then
+        If estado_t3 = True Then
             Dim y As Boolean
             y = reconexion.test(ip3.Text)
             If y = True Then
                 e_p3.BackColor = Color.Green
-                t3 = desconex_t3
-                If t3 Then
+                estado_t3 = desconex_t3
+                If estado_t3 Then
                     Select Case My.Settings.idioma
                         Case "1"
                             dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc3.Text)
@@ -136,16 +136,16 @@ Partial Public Class Form1
             desconex_t3 = True
         End If
 
-        Dim t5 As Boolean
-        t5 = usando_t4
+        Dim estado_t4 As Boolean
+        estado_t4 = usando_t4
 
-        If t5 = True Then
+        If estado_t4 = True Then
             Dim y As Boolean
             y = reconexion.test(ip4.Text)
             If y = True Then
                 e_p4.BackColor = Color.Green
-                t5 = desconex_t4
-                If t5 Then
+                estado_t4 = desconex_t4
+                If estado_t4 Then
                     Select Case My.Settings.idioma
                         Case "1"
                             dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc4.Text)
@@ -174,16 +174,16 @@ Partial Public Class Form1
             desconex_t4 = True
         End If
 
-        Dim t6 As Boolean
-        t6 = usando_t5
+        Dim estado_t5 As Boolean
+        estado_t5 = usando_t5
 
-        If t6 = True Then
+        If estado_t5 = True Then
             Dim y As Boolean
             y = reconexion.test(ip5.Text)
             If y = True Then
                 e_p5.BackColor = Color.Green
-                t6 = desconex_t5
-                If t6 Then
+                estado_t5 = desconex_t5
+                If estado_t5 Then
                     Select Case My.Settings.idioma
                         Case "1"
                             dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc5.Text)
@@ -211,17 +211,17 @@ Partial Public Class Form1
             desconex_t5 = True
         End If
 
-        Dim t7 As Boolean
-        t7 = usando_t6
+        Dim estado_t6 As Boolean
+        estado_t6 = usando_t6
 
-        If t7 = True Then
+        If estado_t6 = True Then
             Dim y As Boolean
             y = reconexion.test(ip6.Text)
             If y = True Then
 
                 e_p6.BackColor = Color.Green
-                t7 = desconex_t6
-                If t7 Then
+                estado_t6 = desconex_t6
+                If estado_t6 Then
                     Select Case My.Settings.idioma
                         Case "1"
                             dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc6.Text)
@@ -249,16 +249,16 @@ Partial Public Class Form1
             desconex_t6 = True
         End If
 
-        Dim t8 As Boolean
-        t8 = usando_t7
+        Dim estado_t7 As Boolean
+        estado_t7 = usando_t7
 
-        If t8 = True Then
+        If estado_t7 = True Then
             Dim y As Boolean
             y = reconexion.test(ip7.Text)
             If y = True Then
                 e_p7.BackColor = Color.Green
-                t8 = desconex_t7
-                If t8 Then
+                estado_t7 = desconex_t7
+                If estado_t7 Then
                     Select Case My.Settings.idioma
                         Case "1"
                             dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc7.Text)
@@ -286,16 +286,16 @@ Partial Public Class Form1
             desconex_t7 = True
         End If
 
-        Dim t9 As Boolean
-        t9 = usando_t8
+        Dim estado_t8 As Boolean
+        estado_t8 = usando_t8
 
-        If t9 = True Then
+        If estado_t8 = True Then
             Dim y As Boolean
             y = reconexion.test(ip8.Text)
             If y = True Then
                 e_p8.BackColor = Color.Green
-                t9 = desconex_t8
-                If t9 Then
+                estado_t8 = desconex_t8
+                If estado_t8 Then
                     Select Case My.Settings.idioma
                         Case "1"
                             dat.ListBox1.Items.Add("Reactivando Dispositivo " & desc8.Text)
@@ -338,8 +338,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ImportarDesdeArchivoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImportarDesdeArchivoToolStripMenuItem.Click
-        Dim usuario, NOMBRE, apellidos, NUMCHIP, SITUACION As String
-        Dim EXENTO, OTROS, RFID, PWD_NUM, PRIVILEGIO, CHIPASIGN, SYNC As String
+        Dim usuario, NOMBRE, AUTORIDAD, NUMCHIP, SITUACION As String
+        Dim EXENTO, OTROS, RFID, OPENDOOR, PRIVILEGIO, CHEQUEO, SYNC As String
         Dim BORRADO, ULTHORA, DOCID, FECHANAC, DOMICILIO, NSS, TELEF, MAIL As String
         Dim FECHACAD, ACCESOS, ULTBASE, PRIMBASE, WEBSERVICE, ID_PDA, IMEI, ID_ANTERIOR As String
         Dim VERERROR, ID_ULTPDA, NACIONALIDAD, TORNOS, ID_RIESGO As String
@@ -360,8 +360,6 @@ Partial Public Class Form1
         DBCon.Close()
         Dim r As Integer
         r = 1
-        Dim pcs As String
-        pcs = r
         ' ci is cleared for each line, so slots not reached on a line stay empty. ci(0) is unused;
         ' slots 1 to 18 feed face_data_1 to face_data_18.
         Dim ci(18) As String
@@ -445,7 +443,7 @@ Partial Public Class Form1
                     temp_dat = Mid(s, t, 1)
                     If temp_dat = """" Then
                         l1 = t - r
-                        apellidos = Mid(s, r, l1)
+                        AUTORIDAD = Mid(s, r, l1)
                         Exit For
                     End If
                 Next t
@@ -466,7 +464,7 @@ Partial Public Class Form1
                     temp_dat = Mid(s, t, 1)
                     If temp_dat = """" Then
                         l1 = t - r
-                        PWD_NUM = Mid(s, r, l1)
+                        OPENDOOR = Mid(s, r, l1)
                         Exit For
                     End If
                 Next t
@@ -476,7 +474,7 @@ Partial Public Class Form1
                     temp_dat = Mid(s, t, 1)
                     If temp_dat = """" Then
                         l1 = t - r
-                        CHIPASIGN = Mid(s, r, l1)
+                        CHEQUEO = Mid(s, r, l1)
                         Exit For
                     End If
                 Next t
@@ -524,10 +522,10 @@ Partial Public Class Form1
             ' If(x, "") turns a field that was never set into an empty string instead of NULL.
             cmd1.Parameters.AddWithValue("@id", If(usuario, ""))
             cmd1.Parameters.AddWithValue("@name", If(NOMBRE, ""))
-            cmd1.Parameters.AddWithValue("@authority", If(apellidos, ""))
+            cmd1.Parameters.AddWithValue("@authority", If(AUTORIDAD, ""))
             cmd1.Parameters.AddWithValue("@card_num", If(NUMCHIP, ""))
-            cmd1.Parameters.AddWithValue("@opendoor_type", If(PWD_NUM, ""))
-            cmd1.Parameters.AddWithValue("@check_type", If(CHIPASIGN, ""))
+            cmd1.Parameters.AddWithValue("@opendoor_type", If(OPENDOOR, ""))
+            cmd1.Parameters.AddWithValue("@check_type", If(CHEQUEO, ""))
             Dim n As Integer
             For n = 1 To 18
                 cmd1.Parameters.AddWithValue("@face_data_" & n, If(ci(n), ""))

@@ -50,7 +50,7 @@ Partial Public Class Form1
 
         Dim myCMD As MySqlCommand ' Representa un sentencia SQL Correcto
 
-        Dim sUserInfo As String
+        Dim DeviceInfo_str As String
 
 
 
@@ -66,9 +66,9 @@ Partial Public Class Form1
 
         If My.Settings.modo_pass_port = True Then
             ' The comm key and port go into the device string only when modo_pass_port is set.
-            sUserInfo = "DeviceInfo(dev_id = """ & sDevID & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip1.Text & """ commukey = """ & pass_1.Text & """ port_number = """ & port_1.Text & """)"
+            DeviceInfo_str = "DeviceInfo(dev_id = """ & sDevID & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip1.Text & """ commukey = """ & pass_1.Text & """ port_number = """ & port_1.Text & """)"
         Else
-            sUserInfo = "DeviceInfo(dev_id = """ & sDevID & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip1.Text & """)"
+            DeviceInfo_str = "DeviceInfo(dev_id = """ & sDevID & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip1.Text & """)"
         End If
 
 
@@ -85,7 +85,7 @@ Partial Public Class Form1
 
         Dim Username As String
         Dim CardNumx As String
-        Dim Password As String
+        Dim Autoridad As String
         Dim Opends As String
         Dim Chec As String
         Dim inicio As Integer
@@ -100,13 +100,13 @@ Partial Public Class Form1
         Do ' verificar si existen usuarios en el texto
             ' Each id starts empty: nothing carries over from the previous user.
             ReDim Face_data(18)
-            Username = Nothing : Password = Nothing : CardNumx = Nothing : Opends = Nothing : Chec = Nothing
+            Username = Nothing : Autoridad = Nothing : CardNumx = Nothing : Opends = Nothing : Chec = Nothing
 
             sCMD = "GetEmployee(id=" & """" & numero_usuario & """" & ")"
 
 
             Try
-                iRet = HwDev_Execute(sUserInfo, Len(sUserInfo), sCMD, Len(sCMD), sRetBuff, iRetBufLen, iTimeout)
+                iRet = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), sCMD, Len(sCMD), sRetBuff, iRetBufLen, iTimeout)
             Catch ex As Exception
                 ADD_aVISO(ex.ToString()) ' registro en el log de Aviso
                 Exit Sub
@@ -157,7 +157,7 @@ Partial Public Class Form1
                     dato = Mid(sRetBuff, L, 1)
                     If dato = Chr(34) Then ' ver si el caracter es comillado 
 
-                        Password = Mid(sRetBuff, inicio, L - inicio)
+                        Autoridad = Mid(sRetBuff, inicio, L - inicio)
 
 
                         Exit For
@@ -271,8 +271,7 @@ Partial Public Class Form1
                 myCMD.Parameters.AddWithValue("@id", CStr(numero_usuario))
                 ' If(..., "") sends an empty string instead of Nothing for fields never parsed.
                 myCMD.Parameters.AddWithValue("@name", If(Username, ""))
-                ' The authority value parsed into Password fills the authority column.
-                myCMD.Parameters.AddWithValue("@authority", If(Password, ""))
+                myCMD.Parameters.AddWithValue("@authority", If(Autoridad, ""))
                 myCMD.Parameters.AddWithValue("@card_num", If(CardNumx, ""))
                 myCMD.Parameters.AddWithValue("@opendoor_type", If(Opends, ""))
                 myCMD.Parameters.AddWithValue("@check_type", If(Chec, ""))

@@ -12,7 +12,7 @@ Partial Public Class Form1
         Dim outParam1 As String
         Dim outParam2 As Integer
         Dim outParamsize1 As Integer
-        Dim usersize As Short
+        Dim resultado As Short
         Dim outParmuser As String
         ' Clears Text1 before the prompt is shown.
         Text1.Text = ""
@@ -66,7 +66,7 @@ Partial Public Class Form1
 
                         ' A return of zero is taken as success, with outParam1 holding the reply
                         ' text. Any other value ends the import.
-                        usersize = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), str, Len(str), outParam1, outParam2, 0)
+                        resultado = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), str, Len(str), outParam1, outParam2, 0)
 
                     Catch ex As Exception
                         ' Any exception from the call ends the import. Rows already inserted stay
@@ -75,7 +75,7 @@ Partial Public Class Form1
                         Exit Sub
                     End Try
 
-                    If usersize = 0 Then
+                    If resultado = 0 Then
 
                         Dim namei As Integer
                         ' The offset of 6 skips the four letters of "name" plus the equals sign
@@ -190,7 +190,7 @@ Partial Public Class Form1
                         End While
                     Else
                         ' An error code ends the import; the rows already inserted stay.
-                        ADD_aVISO("Error:" & usersize)
+                        ADD_aVISO("Error:" & resultado)
                         Exit While
                     End If
                     ' The connection is closed and reopened for every record.
@@ -259,8 +259,8 @@ Partial Public Class Form1
                     str = "GetEmployee(id=" & Chr(34) & i & Chr(34) & ")"
                     ' There is no Try around this call, unlike the Spanish branch, so an exception
                     ' here propagates to the caller. Nothing is logged in this branch.
-                    usersize = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), str, Len(str), outParam1, outParam2, 0)
-                    If usersize = 0 Then
+                    resultado = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), str, Len(str), outParam1, outParam2, 0)
+                    If resultado = 0 Then
 
                         Dim namei As Integer
                         namei = InStr(outParam1, "name", CompareMethod.Binary) + 6
@@ -342,7 +342,7 @@ Partial Public Class Form1
                             End If
                         End While
                     Else
-                        ADD_aVISO("Error:" & usersize)
+                        ADD_aVISO("Error:" & resultado)
                         Exit While
                     End If
                     If DBCon IsNot Nothing Then DBCon.Close()
@@ -408,9 +408,9 @@ Partial Public Class Form1
                     str = "GetEmployee(id=" & Chr(34) & i & Chr(34) & ")"
 
 
-                    usersize = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), str, Len(str), outParam1, outParam2, 0)
+                    resultado = HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), str, Len(str), outParam1, outParam2, 0)
 
-                    If usersize = 0 Then
+                    If resultado = 0 Then
 
                         Dim namei As Integer
                         namei = InStr(outParam1, "name", CompareMethod.Binary) + 6
@@ -494,7 +494,7 @@ Partial Public Class Form1
                             End If
                         End While
                     Else
-                        ADD_aVISO("Error:" & usersize)
+                        ADD_aVISO("Error:" & resultado)
                         Exit While
                     End If
                     If DBCon IsNot Nothing Then DBCon.Close()

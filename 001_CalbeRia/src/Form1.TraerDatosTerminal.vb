@@ -13,10 +13,10 @@ Partial Public Class Form1
     Sub traer_Datos_de_terminal(ByVal id As String, ByVal ip As String, ByVal pass As String, ByVal port As String)
 
 
-        Dim tmoc As String, tmo As String, buf As String
+        Dim DeviceInfo_str As String, comando As String, buf As String
 
 
-        Dim ubigeo As Integer, dia As Integer, com As String, mes_nro As String, mes As Integer
+        Dim ubigeo As Integer, dia As Integer, com As String, fecha_inicio As String, mes As Integer
         Dim c_dia As String, c_mes_nro As String, lo As Integer, con_1 As String, bio As String
 
         Dim aBio1 As Double, dd As Integer, p As Integer
@@ -24,7 +24,7 @@ Partial Public Class Form1
         Dim k As Integer, ult_pos As Integer, pri_pos As Integer, abcd As String
         Dim org As String, abc As String, dev_name As String, tmco As String, bufs As String
 
-        Dim time As String, hora As Integer, data As String, flag As String, horap() As String, uno As String, flag_real As String
+        Dim fecha As String, longitud As Integer, codusuario As String, hora As String, horap() As String, uno As String, flag_real As String
         Dim name As String, a As Integer, i As Integer, o As Integer, rv As Short, db As Integer, dbname As String, empname As String, pl_sn As String
         Text1.Text = ""
 
@@ -47,13 +47,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t1, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t1) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t1, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t1) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t1, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t1) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t1, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t1) - 2) & hfc
 
                 End If
 
@@ -64,13 +64,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t2, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t2) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t2, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t2) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t2, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t2) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t2, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t2) - 2) & hfc
 
                 End If
 
@@ -81,13 +81,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t3, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t3) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t3, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t3) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t3, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t3) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t3, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t3) - 2) & hfc
 
                 End If
 
@@ -98,13 +98,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t4, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t4) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t4, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t4) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t4, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t4) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_t4, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_t4) - 2) & hfc
 
                 End If
 
@@ -115,13 +115,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T5, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T5) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T5, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T5) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T5, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T5) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T5, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T5) - 2) & hfc
 
                 End If
 
@@ -132,13 +132,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T6, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T6) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T6, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T6) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T6, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T6) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T6, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T6) - 2) & hfc
 
                 End If
 
@@ -149,13 +149,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T7, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T7) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T7, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T7) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T7, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T7) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T7, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T7) - 2) & hfc
 
                 End If
 
@@ -166,13 +166,13 @@ Partial Public Class Form1
                     If Len(ff) = 1 Then
                         ff = "0" & ff
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T8, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T8) - 5) & ff & ":00"
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T8, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T8) - 5) & ff & ":00"
 
                 Else
                     If Len(hfc) = 1 Then
                         hfc = "0" & hfc
                     End If
-                    mes_nro = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T8, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T8) - 2) & hfc
+                    fecha_inicio = Mid(My.Settings.ULT_FICHAJA_TRAIDO_T8, 1, Len(My.Settings.ULT_FICHAJA_TRAIDO_T8) - 2) & hfc
 
                 End If
 
@@ -184,14 +184,14 @@ Partial Public Class Form1
         ' With modo_pass_port on, the communication key and port are sent as well; the same string
         ' is rebuilt before the delete call below.
         If My.Settings.modo_pass_port = True Then
-            tmoc = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """ commukey = """ & pass & """ port_number = """ & port & """)"
+            DeviceInfo_str = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """ commukey = """ & pass & """ port_number = """ & port & """)"
         Else
-            tmoc = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """)"
+            DeviceInfo_str = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """)"
         End If
 
-        ' The far-future end time makes the request return every punch from mes_nro onward.
-        tmo = "GetRecord(start_time= """ & mes_nro & """ end_time= """ & "2099-12-31 24:00:00""" & ")"
-        rv = HwDevComm_h.HwDev_Execute(tmoc, Len(tmoc), tmo, Len(tmo), bufs, a, 0)
+        ' The far-future end time makes the request return every punch from fecha_inicio onward.
+        comando = "GetRecord(start_time= """ & fecha_inicio & """ end_time= """ & "2099-12-31 24:00:00""" & ")"
+        rv = HwDevComm_h.HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), comando, Len(comando), bufs, a, 0)
 
         ' The buffer is parsed, and the log cleared, only when the call returns 0.
         If rv = 0 Then
@@ -268,66 +268,66 @@ salir_largo:
                     End If
                 Next
 
-                ' The offset 6 skips `time="`. hora becomes the length of the quoted value.
+                ' The offset 6 skips `time="`. longitud becomes the length of the quoted value.
                 ini = InStr(timex(o), "time") + 6
                 For i = ini To Len(timex(o))
                     con_1 = Mid(timex(o), i, 1)
                     If con_1 = """" Then
-                        hora = i - ini
+                        longitud = i - ini
 
                         ' The setting is overwritten on every record, so after the loop it holds
                         ' the time of the last record parsed.
                         Select Case id
                             Case 1
-                                My.Settings.ULT_FICHAJA_TRAIDO_t1 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_t1 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft1.dp", My.Settings.ULT_FICHAJA_TRAIDO_t1, True)
 
                             Case 2
-                                My.Settings.ULT_FICHAJA_TRAIDO_t2 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_t2 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft2.dp", My.Settings.ULT_FICHAJA_TRAIDO_t2, True)
 
 
                             Case 3
-                                My.Settings.ULT_FICHAJA_TRAIDO_t3 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_t3 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft3.dp", My.Settings.ULT_FICHAJA_TRAIDO_t3, True)
 
                             Case 4
-                                My.Settings.ULT_FICHAJA_TRAIDO_t4 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_t4 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft4.dp", My.Settings.ULT_FICHAJA_TRAIDO_t4, True)
 
 
                             Case 5
-                                My.Settings.ULT_FICHAJA_TRAIDO_T5 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_T5 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft5.dp", My.Settings.ULT_FICHAJA_TRAIDO_T5, True)
 
 
                             Case 6
-                                My.Settings.ULT_FICHAJA_TRAIDO_T6 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_T6 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft6.dp", My.Settings.ULT_FICHAJA_TRAIDO_T6, True)
 
 
                             Case 7
-                                My.Settings.ULT_FICHAJA_TRAIDO_T7 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_T7 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft7.dp", My.Settings.ULT_FICHAJA_TRAIDO_T7, True)
 
                             Case 8
-                                My.Settings.ULT_FICHAJA_TRAIDO_T8 = Mid(timex(o), ini, hora)
+                                My.Settings.ULT_FICHAJA_TRAIDO_T8 = Mid(timex(o), ini, longitud)
                                 insertar_Configuracion("uft8.dp", My.Settings.ULT_FICHAJA_TRAIDO_T8, True)
 
                         End Select
 
                         '-----ACA CONTROLO QUE NO SE PASE LO ESPACIO Y AJASE EL DATO
-                        For k = ini To hora
+                        For k = ini To longitud
                             ' pri_pos ends at the last space found. The text before it becomes
-                            ' time and the text after it becomes flag.
+                            ' fecha and the text after it becomes hora.
                             If Mid(timex(o), k, 1) = " " Then
                                 pri_pos = k
                             End If
                         Next
 
 
-                        time = Mid(timex(o), ini, pri_pos - ini)
-                        flag = Mid(timex(o), pri_pos + 1, ini + hora - pri_pos - 1)
+                        fecha = Mid(timex(o), ini, pri_pos - ini)
+                        hora = Mid(timex(o), pri_pos + 1, ini + longitud - pri_pos - 1)
                         Exit For
 
 
@@ -340,23 +340,23 @@ salir_largo:
                 For i = ini To Len(timex(o))
                     con_1 = Mid(timex(o), i, 1)
                     If con_1 = """" Then
-                        data = Mid(timex(o), ini, i - ini)
+                        codusuario = Mid(timex(o), ini, i - ini)
                         Exit For
                     End If
                 Next
 
-                ' One screen line per punch: name, id, time, flag.
-                Text1.Text = Text1.Text & vbCrLf & name & " " & data & " " & time & " " & flag
+                ' One screen line per punch: name, id, date, time.
+                Text1.Text = Text1.Text & vbCrLf & name & " " & codusuario & " " & fecha & " " & hora
 
                 ' A failure while recording is logged, the saved time goes back to one second before
                 ' this punch and the log is not cleared, so the next run fetches it again.
                 Try
-                    anotar_fichaje(data, time, flag, name)
+                    anotar_fichaje(codusuario, fecha, hora, name)
 
                 Catch ex As Exception
                     ADD_aVISO("Error - " & ex.ToString)
                     If id <= 8 Then
-                        My.Settings("ULT_FICHAJA_TRAIDO_t" & id) = Format(CDate(time & " " & flag).AddSeconds(-1), "yyyy-MM-dd HH:mm:ss")
+                        My.Settings("ULT_FICHAJA_TRAIDO_t" & id) = Format(CDate(fecha & " " & hora).AddSeconds(-1), "yyyy-MM-dd HH:mm:ss")
                         insertar_Configuracion("uft" & id & ".dp", My.Settings("ULT_FICHAJA_TRAIDO_t" & id), True)
                     End If
                     My.Settings.Save()
@@ -375,12 +375,12 @@ salir_largo:
             If My.Settings.Borrar_dato_al_traer = "1" Then
 
                 If My.Settings.modo_pass_port = True Then
-                    tmoc = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """ commukey = """ & pass & """ port_number = """ & port & """)"
+                    DeviceInfo_str = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """ commukey = """ & pass & """ port_number = """ & port & """)"
                 Else
-                    tmoc = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """)"
+                    DeviceInfo_str = "DeviceInfo(dev_id = """ & id & """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = """ & ip & """)"
                 End If
-                tmo = "DeleteAllRecord()"
-                rv = HwDevComm_h.HwDev_Execute(tmoc, Len(tmoc), tmo, Len(tmo), bufs, a, 0)
+                comando = "DeleteAllRecord()"
+                rv = HwDevComm_h.HwDev_Execute(DeviceInfo_str, Len(DeviceInfo_str), comando, Len(comando), bufs, a, 0)
 
 
             Else

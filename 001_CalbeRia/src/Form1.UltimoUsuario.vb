@@ -6,23 +6,23 @@ Partial Public Class Form1
 #Region "Functions"
     Public Function ultusu() As Integer
         Dim v As Integer
-        Dim PaC As New MySqlCommand
-        Dim ReD As IDataReader
+        Dim cmd As New MySqlCommand
+        Dim reader As IDataReader
 
         If DBCon IsNot Nothing Then DBCon.Close()
         DBCon.Open()
-        PaC.Connection = DBCon
-        PaC.CommandText = "select * from usuarios"
-        PaC.CommandType = CommandType.Text
-        ReD = PaC.ExecuteReader
+        cmd.Connection = DBCon
+        cmd.CommandText = "select * from usuarios"
+        cmd.CommandType = CommandType.Text
+        reader = cmd.ExecuteReader
 
         ' v ends holding the highest id read, whatever the order of the rows.
-        While ReD.Read()
-            v = Math.Max(v, CInt(Val(ReD.Item("id"))))
+        While reader.Read()
+            v = Math.Max(v, CInt(Val(reader.Item("id"))))
         End While
 
-        ReD.Close()
-        ReD = Nothing
+        reader.Close()
+        reader = Nothing
         DBCon.Close()
 
         ' With no rows v stays 0, so the first user gets 1.
