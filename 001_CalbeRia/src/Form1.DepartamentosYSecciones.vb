@@ -226,7 +226,6 @@ Partial Public Class Form1
     End Sub
     Public Sub ulthorario()
         Dim h As Integer
-        Dim i As Integer
         If Not DBCon Is Nothing Then DBCon.Close()
         DBCon.Open()
 
@@ -235,17 +234,16 @@ Partial Public Class Form1
 
         cmd.CommandText = "select * from horarios"
         cmd.CommandType = CommandType.Text
-        Dim proto_registro As IDataReader
-        proto_registro = cmd.ExecuteReader
+        Dim reader As IDataReader
+        reader = cmd.ExecuteReader
         ' Keeps the largest id read, whatever order the rows come back in. An empty table gives 1.
-        While proto_registro.Read
-            If Val(proto_registro.Item("id")) > h Then h = Val(proto_registro.Item("id"))
+        While reader.Read
+            If Val(reader.Item("id")) > h Then h = Val(reader.Item("id"))
         End While
-        proto_registro.Close()
-        proto_registro = Nothing
+        reader.Close()
+        reader = Nothing
         DBCon.Close()
-        i = h + 1
-        Nhorario.Numnhorario.Text = i
+        Nhorario.Numnhorario.Text = h + 1
     End Sub
 
     Private Sub UsuariosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UsuariosToolStripMenuItem.Click

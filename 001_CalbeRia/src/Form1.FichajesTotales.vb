@@ -460,7 +460,7 @@ Partial Public Class Form1
         Try
 
 
-            constr_Ext = String.Format("server=www.velnenix.com;uid=YOUR_DB_USER;password=YOUR_DB_PASSWORD;database=velnenix_interna")
+            constr_Ext = "server=www.velnenix.com;uid=YOUR_DB_USER;password=YOUR_DB_PASSWORD;database=velnenix_interna"
             dbCon_ext = New MySqlConnection(constr_Ext)
             'Abrimos la conexión externa.
             dbCon_ext.Open()
@@ -598,7 +598,6 @@ Partial Public Class Form1
     End Sub
 
     Sub insertar_Configuracion(ByVal archivo As String, ByVal valor As String, Optional ByVal encriptar As Boolean = True)
-        Dim buena As Boolean = True
         Dim enc As New encriptador
 
         'borramos el archivo anterior.
@@ -624,8 +623,7 @@ Partial Public Class Form1
             Case False
                 val = valor
 
-            ' buena is True, so this branch runs whenever encriptar is True.
-            Case buena
+            Case True
                 val = enc.EncriptarCadena(valor)
         End Select
 
@@ -640,7 +638,6 @@ Partial Public Class Form1
     End Sub
 
     Function extraer_Configuracion(ByVal archivo As String, Optional ByVal descencriptar As Boolean = True) As String
-        Dim buena As Boolean = True
         Dim filestream As FileStream
         Dim nombre As String = "c:\infobso\configuracion\" + archivo
         Dim desencriptador As New encriptador
@@ -657,7 +654,7 @@ Partial Public Class Form1
             Case False
                 valor = linea
 
-            Case buena
+            Case True
                 valor = desencriptador.DesEncriptarCadena(linea)
         End Select
 

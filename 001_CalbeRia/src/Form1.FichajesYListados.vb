@@ -5,10 +5,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Records one punch for user x. A close repeat is skipped. Otherwise the df in/out state is
-    ''' switched, a fichajes row is inserted, and the status bar and tray notice are updated.
+    ''' Records one punch for user codusuario. A close repeat is skipped. Otherwise the df in/out
+    ''' state is switched, a fichajes row is inserted, and the status bar and tray notice are updated.
     ''' </summary>
-    Public Sub anotar_fichaje(ByVal x As Integer, ByVal fecha As String, ByVal hora As String, ByVal usuario As String)
+    Public Sub anotar_fichaje(ByVal codusuario As Integer, ByVal fecha As String, ByVal hora As String, ByVal usuario As String)
         Dim es As String
         Dim ahora As Date
         ahora = Now.TimeOfDay.ToString
@@ -16,7 +16,7 @@ Partial Public Class Form1
         Dim diferencia2 As Integer
 
 
-        Dim happend As Boolean
+        Dim seguido As Boolean
         Dim reader As IDataReader
         Try
             ' If dif_minutos throws, diferencia keeps its "0,0" default, so the punch is treated
@@ -27,17 +27,18 @@ Partial Public Class Form1
 
         ' Only these six strings count as a repeat, with or without one leading space. Any other
         ' text, such as "0,3" or "0.1" with a dot, counts as a new punch.
-        If diferencia = "0,0" Or diferencia = " 0,0" Or diferencia = "0,1" Or diferencia = "0,2" Or diferencia = " 0,1" Or diferencia = " 0,2" Then happend = True Else happend = False
+        If diferencia = "0,0" Or diferencia = " 0,0" Or diferencia = "0,1" Or diferencia = "0,2" Or diferencia = " 0,1" Or diferencia = " 0,2" Then seguido = True Else seguido = False
 
-        ' A punch is dropped only when all three hold: controlar_seguidos is "1", x matches the
-        ' last accepted user, and the gap matched above. x is compared as text with ult_id1.
-        If My.Settings.controlar_seguidos = "1" And x = ult_id1 And happend = True Then
-            ADD_aVISO("Fichaje del usuario ID: " & x & " fue ignorado por realizarse seguido del anterior")
+        ' A punch is dropped only when all three hold: controlar_seguidos is "1", codusuario matches
+        ' the last accepted user, and the gap matched above. codusuario is compared as text with
+        ' ult_id1.
+        If My.Settings.controlar_seguidos = "1" And codusuario = ult_id1 And seguido = True Then
+            ADD_aVISO("Fichaje del usuario ID: " & codusuario & " fue ignorado por realizarse seguido del anterior")
             Exit Sub
         Else
             ' These are updated only for accepted punches. An ignored repeat does not move the
             ' window forward, so a burst of punches is measured from the first one kept.
-            ult_id1 = x
+            ult_id1 = codusuario
             ult_hora1 = hora
         End If
 
@@ -51,7 +52,7 @@ Partial Public Class Form1
         cmd = New MySqlCommand
         cmd.Connection = DBCon
         cmd.CommandText = "SELECT * FROM usuarios where id = @id"
-        cmd.Parameters.AddWithValue("@id", x)
+        cmd.Parameters.AddWithValue("@id", codusuario)
         cmd.CommandType = CommandType.Text
         Try
             reader = cmd.ExecuteReader
@@ -82,7 +83,7 @@ Partial Public Class Form1
                         es = "Salida"
                         Dim cmdestado As New MySqlCommand
                         cmdestado.CommandText = "update usuarios set DF= 'f' Where ID = @id"
-                        cmdestado.Parameters.AddWithValue("@id", CStr(x))
+                        cmdestado.Parameters.AddWithValue("@id", CStr(codusuario))
                         cmdestado.CommandType = CommandType.Text
                         cmdestado.Connection = DBCon2
                         cmdestado.ExecuteNonQuery()
@@ -91,7 +92,7 @@ Partial Public Class Form1
                         es = "Entrada"
                         Dim cmdestado As New MySqlCommand
                         cmdestado.CommandText = "update usuarios set DF= 'd' Where ID = @id"
-                        cmdestado.Parameters.AddWithValue("@id", CStr(x))
+                        cmdestado.Parameters.AddWithValue("@id", CStr(codusuario))
                         cmdestado.CommandType = CommandType.Text
                         cmdestado.Connection = DBCon2
                         cmdestado.ExecuteNonQuery()
@@ -102,7 +103,7 @@ Partial Public Class Form1
                         es = "Output"
                         Dim cmdestado As New MySqlCommand
                         cmdestado.CommandText = "update usuarios set DF= 'o' Where ID = @id"
-                        cmdestado.Parameters.AddWithValue("@id", CStr(x))
+                        cmdestado.Parameters.AddWithValue("@id", CStr(codusuario))
                         cmdestado.CommandType = CommandType.Text
                         cmdestado.Connection = DBCon2
                         cmdestado.ExecuteNonQuery()
@@ -111,7 +112,7 @@ Partial Public Class Form1
                         es = "Input"
                         Dim cmdestado As New MySqlCommand
                         cmdestado.CommandText = "update usuarios set DF= 'i' Where ID = @id"
-                        cmdestado.Parameters.AddWithValue("@id", CStr(x))
+                        cmdestado.Parameters.AddWithValue("@id", CStr(codusuario))
                         cmdestado.CommandType = CommandType.Text
                         cmdestado.Connection = DBCon2
                         cmdestado.ExecuteNonQuery()
@@ -123,7 +124,7 @@ Partial Public Class Form1
                         es = "Salida"
                         Dim cmdestado As New MySqlCommand
                         cmdestado.CommandText = "update usuarios set DF= 'f' Where ID = @id"
-                        cmdestado.Parameters.AddWithValue("@id", CStr(x))
+                        cmdestado.Parameters.AddWithValue("@id", CStr(codusuario))
                         cmdestado.CommandType = CommandType.Text
                         cmdestado.Connection = DBCon2
                         cmdestado.ExecuteNonQuery()
@@ -132,7 +133,7 @@ Partial Public Class Form1
                         es = "Entrada"
                         Dim cmdestado As New MySqlCommand
                         cmdestado.CommandText = "update usuarios set DF= 'd' Where ID = @id"
-                        cmdestado.Parameters.AddWithValue("@id", CStr(x))
+                        cmdestado.Parameters.AddWithValue("@id", CStr(codusuario))
                         cmdestado.CommandType = CommandType.Text
                         cmdestado.Connection = DBCon2
                         cmdestado.ExecuteNonQuery()
@@ -152,9 +153,9 @@ Partial Public Class Form1
         DBCon.Open()
         Dim cmd2 As New MySqlCommand
         ' retraso and anticipo are always written as '00:00:00' here. If no usuarios row matched
-        ' x, the loop above never ran and ES is stored as an empty string.
+        ' codusuario, the loop above never ran and ES is stored as an empty string.
         cmd2.CommandText = "INSERT INTO fichajes(codusuario,usuario, fecha,hora,retraso,anticipo,ES) values(@codusuario,@usuario,@fecha,@hora,'00:00:00','00:00:00',@es)"
-        cmd2.Parameters.AddWithValue("@codusuario", CStr(x))
+        cmd2.Parameters.AddWithValue("@codusuario", CStr(codusuario))
         cmd2.Parameters.AddWithValue("@usuario", If(usuario, String.Empty))
         cmd2.Parameters.AddWithValue("@fecha", If(fecha, String.Empty))
         cmd2.Parameters.AddWithValue("@hora", If(hora, String.Empty))
@@ -186,7 +187,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripStatusLabel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel3.Click
+    Private Sub ToolStripStatusLabel3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripStatusLabel3.Click
 
     End Sub
 
@@ -257,8 +258,8 @@ Partial Public Class Form1
         Dim reader As IDataReader
         Try
             reader = cmd.ExecuteReader
-        Catch Equis As InRowChangingEventException
-            ADD_aVISO("Error - " & Equis.ToString)
+        Catch ex As InRowChangingEventException
+            ADD_aVISO("Error - " & ex.ToString)
             Exit Sub
         End Try
 
@@ -300,8 +301,7 @@ Partial Public Class Form1
                 ' id becomes "12". With no space, id stays Nothing and an empty string is sent.
                 g = Mid(.usuarioslistados.SelectedItem.ToString, i, 1)
                 If g = " " Then
-                    Dim tamanonumusuario As Integer = i - 1
-                    id = Mid(.usuarioslistados.SelectedItem.ToString, 1, tamanonumusuario)
+                    id = Mid(.usuarioslistados.SelectedItem.ToString, 1, i - 1)
                     Exit Do
                 End If
                 i = i + 1

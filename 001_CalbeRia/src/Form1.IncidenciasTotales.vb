@@ -168,9 +168,9 @@ Partial Public Class Form1
         End With
     End Sub
     ''' <summary>
-    ''' Leaves the value of configuracion row zt in tvalor. An empty value becomes 0.
+    ''' Leaves the value of configuracion row id in tvalor. An empty value becomes 0.
     ''' </summary>
-    Sub recuperar_configuracion(ByVal zt As Integer)
+    Sub recuperar_configuracion(ByVal id As Integer)
 
         If Not DBCon Is Nothing Then
             DBCon.Close()
@@ -184,8 +184,8 @@ Partial Public Class Form1
 
         COMMAND = New MySqlCommand
         COMMAND.Connection = DBCon
-        ' zt is an Integer, so only digits are joined into the SQL text.
-        COMMAND.CommandText = "SELECT valor FROM configuracion where id = " + CStr(zt)
+        ' id is an Integer, so only digits are joined into the SQL text.
+        COMMAND.CommandText = "SELECT valor FROM configuracion where id = " + CStr(id)
 
         COMMAND.CommandType = CommandType.Text
         Try
@@ -209,9 +209,9 @@ Partial Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' Stores YT as the IP of terminal row zt. Errors are not caught here and reach the caller.
+    ''' Stores valor as the IP of terminal row id. Errors are not caught here and reach the caller.
     ''' </summary>
-    Sub UPDATE_TERMINALES(ByVal YT As String, ByVal zt As Integer)
+    Sub UPDATE_TERMINALES(ByVal valor As String, ByVal id As Integer)
 
         If Not DBCon Is Nothing Then
             DBCon.Close()
@@ -224,8 +224,8 @@ Partial Public Class Form1
 
         COMMAND = New MySqlCommand
         COMMAND.Connection = DBCon
-        COMMAND.CommandText = "update CONFITERMINALES set IP= @ip Where ID = '" + CStr(zt) + "'"
-        COMMAND.Parameters.AddWithValue("@ip", YT)
+        COMMAND.CommandText = "update CONFITERMINALES set IP= @ip Where ID = '" + CStr(id) + "'"
+        COMMAND.Parameters.AddWithValue("@ip", valor)
         COMMAND.CommandType = CommandType.Text
         COMMAND.ExecuteNonQuery()
 
@@ -233,10 +233,10 @@ Partial Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' Stores YT as the value of configuracion row zt. Errors are not caught here and reach the
+    ''' Stores valor as the value of configuracion row id. Errors are not caught here and reach the
     ''' caller.
     ''' </summary>
-    Sub UPDATE_CONFIGURACION(ByVal YT As String, ByVal zt As Integer)
+    Sub UPDATE_CONFIGURACION(ByVal valor As String, ByVal id As Integer)
         If Not DBCon Is Nothing Then
             DBCon.Close()
         End If
@@ -247,8 +247,8 @@ Partial Public Class Form1
 
         COMMAND = New MySqlCommand
         COMMAND.Connection = DBCon
-        COMMAND.CommandText = "update CONFIGURACION set valor = @valor Where ID = '" + CStr(zt) + "'"
-        COMMAND.Parameters.AddWithValue("@valor", YT)
+        COMMAND.CommandText = "update CONFIGURACION set valor = @valor Where ID = '" + CStr(id) + "'"
+        COMMAND.Parameters.AddWithValue("@valor", valor)
         COMMAND.CommandType = CommandType.Text
         COMMAND.ExecuteNonQuery()
 
@@ -273,8 +273,8 @@ Partial Public Class Form1
 
         Dim fila As Integer = 0
 
-        Dim zydf As String = Format(CDate(Now.Date), "yyyy/MM/dd")
-        Dim xctot As String = "temporal_inc_total"
+        Dim zydf As String = Format(Now.Date, "yyyy/MM/dd")
+        Dim tabla_temporal As String = "temporal_inc_total"
 
         If Not DBCon Is Nothing Then
             DBCon.Close()
@@ -288,7 +288,7 @@ Partial Public Class Form1
             COMMANDsm = New MySqlCommand
             ' Any error from the drop is swallowed, so a first run with no existing table still
             ' goes on to create it.
-            COMMANDsm.CommandText = "drop table " + xctot
+            COMMANDsm.CommandText = "drop table " + tabla_temporal
             COMMANDsm.CommandType = CommandType.Text
             COMMANDsm.Connection = DBCon
             COMMANDsm.ExecuteNonQuery()
@@ -308,33 +308,33 @@ Partial Public Class Form1
         DBCon.Open()
         ' Every column is created as varchar(40), so the total hours are stored as text in H:MM:SS
         ' form rather than as a time value.
-        Dim sSQ As String = "CREATE TABLE `BSO`.`" + xctot + "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
+        Dim sSQ As String = "CREATE TABLE `BSO`.`" + tabla_temporal + "` (  `id` int(11) NULL AUTO_INCREMENT,  PRIMARY KEY (`id`)) ENGINE=InnoDB;"
         Dim COMMAND As MySqlCommand = New MySqlCommand()
         COMMAND.CommandText = sSQ : COMMAND.CommandType = CommandType.Text : COMMAND.Connection = DBCon
         COMMAND.ExecuteNonQuery()
 
 
-        sSQ = "ALTER TABLE `BSO`.`" + xctot + "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
+        sSQ = "ALTER TABLE `BSO`.`" + tabla_temporal + "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
         COMMAND = New MySqlCommand()
         COMMAND.CommandText = sSQ : COMMAND.CommandType = CommandType.Text : COMMAND.Connection = DBCon
         COMMAND.ExecuteNonQuery()
 
-        sSQ = "ALTER TABLE `BSO`.`" + xctot + "` ADD COLUMN `usuario` varchar(40) NULL DEFAULT NULL;"
+        sSQ = "ALTER TABLE `BSO`.`" + tabla_temporal + "` ADD COLUMN `usuario` varchar(40) NULL DEFAULT NULL;"
         COMMAND = New MySqlCommand()
         COMMAND.CommandText = sSQ : COMMAND.CommandType = CommandType.Text : COMMAND.Connection = DBCon
         COMMAND.ExecuteNonQuery()
 
-        sSQ = "ALTER TABLE `BSO`.`" + xctot + "` ADD COLUMN `fecha_inicio` varchar(40) NULL DEFAULT NULL;"
+        sSQ = "ALTER TABLE `BSO`.`" + tabla_temporal + "` ADD COLUMN `fecha_inicio` varchar(40) NULL DEFAULT NULL;"
         COMMAND = New MySqlCommand()
         COMMAND.CommandText = sSQ : COMMAND.CommandType = CommandType.Text : COMMAND.Connection = DBCon
         COMMAND.ExecuteNonQuery()
 
-        sSQ = "ALTER TABLE `BSO`.`" + xctot + "` ADD COLUMN `fecha_fin` varchar(40) NULL DEFAULT NULL;"
+        sSQ = "ALTER TABLE `BSO`.`" + tabla_temporal + "` ADD COLUMN `fecha_fin` varchar(40) NULL DEFAULT NULL;"
         COMMAND = New MySqlCommand()
         COMMAND.CommandText = sSQ : COMMAND.CommandType = CommandType.Text : COMMAND.Connection = DBCon
         COMMAND.ExecuteNonQuery()
 
-        sSQ = "ALTER TABLE `BSO`.`" + xctot + "` ADD COLUMN `Horas_Incidencia` varchar(40) NULL DEFAULT NULL;"
+        sSQ = "ALTER TABLE `BSO`.`" + tabla_temporal + "` ADD COLUMN `Horas_Incidencia` varchar(40) NULL DEFAULT NULL;"
         COMMAND = New MySqlCommand()
         COMMAND.CommandText = sSQ : COMMAND.CommandType = CommandType.Text : COMMAND.Connection = DBCon
         COMMAND.ExecuteNonQuery()
@@ -380,7 +380,6 @@ Partial Public Class Form1
             horasincidencia = CDate("00:00:00")
             hie = CDate("00:00:00")
             acumincidencia = CDate("00:00:00")
-            THF = CDate("00:00:00")
             THF = CDate("00:00:00")
             fila = fila + 1
             id = (reader3("id"))
@@ -433,12 +432,12 @@ Partial Public Class Form1
                         horasincidencia = CDate(sTiempo(hie, THF))
                     Catch ex As Exception
                         horasincidencia = CDate("00:00:00")
-                        Dim pol As Date = CDate(sTiempo(THF, hie))
+                        Dim tiempo_inverso As Date = CDate(sTiempo(THF, hie))
 
                         horasincidencia = horasincidencia.AddHours(24)
-                        horasincidencia = horasincidencia.AddHours(-(pol.Hour))
-                        horasincidencia = horasincidencia.AddMinutes(-(pol.Minute))
-                        horasincidencia = horasincidencia.AddSeconds(-(pol.Second))
+                        horasincidencia = horasincidencia.AddHours(-(tiempo_inverso.Hour))
+                        horasincidencia = horasincidencia.AddMinutes(-(tiempo_inverso.Minute))
+                        horasincidencia = horasincidencia.AddSeconds(-(tiempo_inverso.Second))
 
 
                     End Try
@@ -460,7 +459,7 @@ Partial Public Class Form1
             Dim horas As String = "0"
             Dim minutos As String = "0"
             Dim segundos As String = "0"
-            Dim zinci As String = "0"
+            Dim total_incidencia As String = "0"
 
             ' acumincidencia starts on day 1, so each day past day 1 holds 24 overflowed hours.
             ' For example, day 2 at 03:05:09 is written as "27:05:09".
@@ -475,15 +474,15 @@ Partial Public Class Form1
             End If
             minutos = acumincidencia.Minute
             If Len(minutos) = 1 Then
-                minutos = "0" + CStr(minutos)
+                minutos = "0" + minutos
             End If
-            segundos = CStr(acumincidencia.Second)
+            segundos = acumincidencia.Second
 
             If Len(segundos) = 1 Then
-                segundos = "0" + CStr(segundos)
+                segundos = "0" + segundos
 
             End If
-            zinci = CStr(horas) + ":" + CStr(minutos) + ":" + CStr(segundos)
+            total_incidencia = horas + ":" + minutos + ":" + segundos
 
             If Not DBCon Is Nothing Then
                 DBCon.Close()
@@ -495,12 +494,12 @@ Partial Public Class Form1
             comett = New MySqlCommand
             ' One row is inserted per user, including users with no incidents, whose total is
             ' "00:00:00".
-            comett.CommandText = "INSERT INTO " + xctot + " (codusuario,usuario,fecha_inicio,fecha_fin, horas_incidencia) values(@codusuario,@usuario,@fecha_inicio,@fecha_fin, @horas_incidencia)"
+            comett.CommandText = "INSERT INTO " + tabla_temporal + " (codusuario,usuario,fecha_inicio,fecha_fin, horas_incidencia) values(@codusuario,@usuario,@fecha_inicio,@fecha_fin, @horas_incidencia)"
             comett.Parameters.AddWithValue("@codusuario", id)
             comett.Parameters.AddWithValue("@usuario", nombre)
             comett.Parameters.AddWithValue("@fecha_inicio", inctotsl.fechalistadosemp1.Text)
             comett.Parameters.AddWithValue("@fecha_fin", inctotsl.fechalistadosemp2.Text)
-            comett.Parameters.AddWithValue("@horas_incidencia", zinci)
+            comett.Parameters.AddWithValue("@horas_incidencia", total_incidencia)
             comett.CommandType = CommandType.Text
             comett.Connection = DBCon
             comett.ExecuteNonQuery()

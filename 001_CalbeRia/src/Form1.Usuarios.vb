@@ -75,18 +75,17 @@ Partial Public Class Form1
     End Sub
     Public Sub guardarlistusuarios()
         With listusu
-            Dim sin_empresa, sin_ult_dgt As String
+            Dim id_seccion, caracter As String
             Dim val_dgt As Integer
             ' seccion.SelectedItem must not be Nothing, or ToString throws before anything is
             ' saved.
             Dim long_total As Integer = Len(.seccion.SelectedItem.ToString())
             ' Keeps the text before the first space, so "12 Ventas" gives "12". With no space,
-            ' sin_empresa stays Nothing and an empty string is stored.
+            ' id_seccion stays Nothing and an empty string is stored.
             For val_dgt = 1 To long_total
-                sin_ult_dgt = Mid$(.seccion.SelectedItem.ToString(), val_dgt, 1)
-                If sin_ult_dgt = " " Then
-                    Dim salini = val_dgt - 1
-                    sin_empresa = Mid$(.seccion.SelectedItem.ToString(), 1, salini)
+                caracter = Mid$(.seccion.SelectedItem.ToString(), val_dgt, 1)
+                If caracter = " " Then
+                    id_seccion = Mid$(.seccion.SelectedItem.ToString(), 1, val_dgt - 1)
                     Exit For
                 End If
             Next
@@ -107,7 +106,7 @@ Partial Public Class Form1
             ' The stored value is the list position, -1 when nothing is selected, so reordering
             ' the combo items changes what saved numbers mean.
             DBCmd.Parameters.AddWithValue("@departamento", CStr(.departamento.SelectedIndex))
-            DBCmd.Parameters.AddWithValue("@seccion", If(sin_empresa, ""))
+            DBCmd.Parameters.AddWithValue("@seccion", If(id_seccion, ""))
             DBCmd.Parameters.AddWithValue("@horario", CStr(.horario.SelectedIndex))
             DBCmd.Parameters.AddWithValue("@dni", .dni.Text)
             ' The row is matched on cod.Text. If no row has that id, nothing changes and no error
@@ -128,17 +127,16 @@ Partial Public Class Form1
 
     Public Sub Guardar_alta()
         With alta_usuarios
-            Dim sin_empresa, sin_ult_dgt, dgt As String
+            Dim id_seccion, caracter, dgt As String
             Dim val_dgt As Integer
 
             Dim long_total As Integer = Len(.seccion.SelectedItem.ToString())
 
 
             For val_dgt = 1 To long_total
-                sin_ult_dgt = Mid$(.seccion.SelectedItem.ToString(), val_dgt, 1)
-                If sin_ult_dgt = " " Then
-                    Dim salini = val_dgt - 1
-                    sin_empresa = Mid$(.seccion.SelectedItem.ToString(), 1, salini)
+                caracter = Mid$(.seccion.SelectedItem.ToString(), val_dgt, 1)
+                If caracter = " " Then
+                    id_seccion = Mid$(.seccion.SelectedItem.ToString(), 1, val_dgt - 1)
                     Exit For
                 End If
             Next
@@ -160,7 +158,7 @@ Partial Public Class Form1
             DBCmd.Parameters.AddWithValue("@cargo", .CARGO.Text)
             DBCmd.Parameters.AddWithValue("@info_extra", .INFOEXTRA.Text)
             DBCmd.Parameters.AddWithValue("@departamento", CStr(.departamento.SelectedIndex))
-            DBCmd.Parameters.AddWithValue("@seccion", If(sin_empresa, ""))
+            DBCmd.Parameters.AddWithValue("@seccion", If(id_seccion, ""))
             DBCmd.Parameters.AddWithValue("@horario", CStr(.horario.SelectedIndex))
             DBCmd.Parameters.AddWithValue("@dni", .dni.Text)
             DBCmd.CommandType = CommandType.Text
