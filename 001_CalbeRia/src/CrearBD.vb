@@ -30,7 +30,7 @@ Public Class CrearBD
         ' The login is always root; only the server and the password come from the form. No
         ' database is named in the string, so every statement below qualifies its table with
         ' `BSO`.
-        Dim cadenaConexion As String = "server=" & serv.Text & ";uid=root;password=" & pass.Text & ""
+        Dim cadenaConexion As String = "server=" & serv.Text & ";uid=root;password=" & pass.Text
         Dim conection As New MySql.Data.MySqlClient.MySqlConnection(cadenaConexion)
         'Condicion para saber sino ha habido errores en la conexion con la base de datos.
             Try
@@ -39,7 +39,7 @@ Public Class CrearBD
                 ' handler.
                 conection.Open()
             Catch mysql_ex As MySql.Data.MySqlClient.MySqlException
-                MsgBox(mysql_ex.Message.ToString)
+                MsgBox(mysql_ex.Message)
                 Conectado = False
                 ' The full exception text goes to Form1.gestion_de_error, while the user sees only
                 ' the message.
@@ -64,7 +64,7 @@ Public Class CrearBD
             Catch ex As Exception
                 conection.Close()
                 If Conectado Then
-                    MsgBox(ex.Message.ToString)
+                    MsgBox(ex.Message)
                     Form1.gestion_de_error(ex.ToString)
                     Exit Sub
                 End If
@@ -1153,7 +1153,7 @@ Public Class CrearBD
             Form1.Close()
         Catch ex As Exception
             Form1.gestion_de_error(ex.ToString)
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             Exit Sub
         End Try
 

@@ -88,7 +88,7 @@ Partial Public Class Form1
         ' The box is cleared on every tick, so it only shows the latest read.
         Text1.Text = ""
         Dim comando As String, dispositivo As String
-        Dim idDispositivo As String = CStr(1)
+        Dim idDispositivo As String = "1"
         dispositivo = "DeviceInfo(dev_id = """ + idDispositivo + """ dev_type = ""HW_HDCP"" comm_type = ""ip"" ip_address = ""192.168.0.102"" commukey = """")"
         ' This date range covers the whole log, so every tick asks for all records again.
         comando = "GetRecord(start_time= ""1900-01-01 00:00:00"" end_time= ""2099-12-31 24:00:00"")"

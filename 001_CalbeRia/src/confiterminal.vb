@@ -80,7 +80,6 @@ Public Class confiterminal
             Dim celda As Object
             ' The first grid column must hold the terminal ID, because it is the lookup key.
             celda = row.Cells(0).Value
-            Dim result As Boolean = True
             ' Cleared first, as in CellContentClick, so the previous terminal's port and pass are
             ' not left in place.
             port_2.Text = ""
@@ -142,7 +141,6 @@ Public Class confiterminal
             row = Me.DataGrid2.Rows(e.RowIndex)
             Dim celda As Object
             celda = row.Cells(0).Value
-            Dim result As Boolean = True
             ' Cleared first, so a terminal whose port or pass cannot be read shows blanks instead
             ' of the previous terminal's values.
             port_2.Text = ""
@@ -259,7 +257,6 @@ Public Class confiterminal
             row = Me.DataGrid2.Rows(e.RowIndex)
             Dim celda As Object
             celda = row.Cells(0).Value
-            Dim result As Boolean = True
 
             If Not Form1.DBCon Is Nothing Then Form1.DBCon.Close()
 
@@ -305,7 +302,6 @@ Public Class confiterminal
             row = Me.DataGrid2.Rows(e.RowIndex)
             Dim celda As Object
             celda = row.Cells(0).Value
-            Dim result As Boolean = True
 
             If Not Form1.DBCon Is Nothing Then Form1.DBCon.Close()
 

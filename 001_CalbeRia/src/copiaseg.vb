@@ -3,7 +3,7 @@ Imports System.Management
 Public Class copiaseg
     Dim sql As String
     Private cm As MySqlCommand
-    Dim x As String, tipo_bit As String
+    Dim ruta_mysql As String, tipo_bit As String
     Private Sub copia_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
@@ -202,16 +202,16 @@ Public Class copiaseg
 
                     Select Case tipo_bit
                         Case "32 bits"
-                            x = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MySQL AB\MYSQL Server 5.0", "Location", 0)
+                            ruta_mysql = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MySQL AB\MYSQL Server 5.0", "Location", 0)
                         Case "64 bits"
-                            x = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\MySQL AB\MYSQL Server 5.0", "Location", 0)
+                            ruta_mysql = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Wow6432Node\MySQL AB\MYSQL Server 5.0", "Location", 0)
                         Case Else
-                            x = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MySQL AB\MYSQL Server 5.0", "Location", 0)
+                            ruta_mysql = My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MySQL AB\MYSQL Server 5.0", "Location", 0)
                     End Select
 
                     ' The bin path is quoted because the install folder may contain spaces.
                     ' --force makes the mysql client continue past SQL errors.
-                    orden = Chr(34) & x & "bin\" & Chr(34) & "mysql.exe --host=localhost" & " --user=root --password=" & ArgumentoBat(Form1.password.Text) & " --force BSO < " & RutaBat(TextBox1.Text)
+                    orden = Chr(34) & ruta_mysql & "bin\" & Chr(34) & "mysql.exe --host=localhost" & " --user=root --password=" & ArgumentoBat(Form1.password.Text) & " --force BSO < " & RutaBat(TextBox1.Text)
                     Try
                         retorno = creararchivobat(orden, IO.Path.Combine(Application.StartupPath, "restaurar.bat"))
                         If retorno = True Then
@@ -251,7 +251,7 @@ Public Class copiaseg
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Shell(x & "copia.bat", AppWinStyle.Hide, True)
+        Shell(ruta_mysql & "copia.bat", AppWinStyle.Hide, True)
     End Sub
 
 End Class

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Send a message to the terminal. Only shown with ShowDialog; the device command is not known.
+''' Send a message to the terminal. Only shown with ShowDialog.
 ''' </summary>
 Public Class enmsg
 

@@ -129,7 +129,7 @@ Public Class fich_man
             cmdlist.CommandText = "SELECT * FROM `Fichajes` WHERE `ID`=@id;"
             ' Str reserves a leading sign position for non-negative numbers, so an ID of 42 is
             ' sent as " 42".
-            cmdlist.Parameters.AddWithValue("@id", CStr(Str(idsel)))
+            cmdlist.Parameters.AddWithValue("@id", Str(idsel))
 
             cmdlist.CommandType = CommandType.Text
             rsData = cmdlist.ExecuteReader
@@ -176,7 +176,7 @@ Public Class fich_man
             cmdlist.Connection = Form1.DBCon
             n_hora.Text = "000000"
             cmdlist.CommandText = "SELECT * FROM `Fichajes` WHERE `ID`=@id;"
-            cmdlist.Parameters.AddWithValue("@id", CStr(Str(idsel)))
+            cmdlist.Parameters.AddWithValue("@id", Str(idsel))
 
             cmdlist.CommandType = CommandType.Text
             rsData = cmdlist.ExecuteReader
@@ -219,7 +219,7 @@ Public Class fich_man
             cmdlist.Connection = Form1.DBCon
             n_hora.Text = "000000"
             cmdlist.CommandText = "SELECT * FROM `Fichajes` WHERE `ID`=@id;"
-            cmdlist.Parameters.AddWithValue("@id", CStr(Str(idsel)))
+            cmdlist.Parameters.AddWithValue("@id", Str(idsel))
 
             cmdlist.CommandType = CommandType.Text
             rsData = cmdlist.ExecuteReader
@@ -262,7 +262,7 @@ Public Class fich_man
             cmdlist.Connection = Form1.DBCon
             n_hora.Text = "000000"
             cmdlist.CommandText = "SELECT * FROM `Fichajes` WHERE `ID`=@id;"
-            cmdlist.Parameters.AddWithValue("@id", CStr(Str(idsel)))
+            cmdlist.Parameters.AddWithValue("@id", Str(idsel))
 
             cmdlist.CommandType = CommandType.Text
             rsData = cmdlist.ExecuteReader

@@ -173,18 +173,18 @@ Public Class fichemp
         Dim col() As String
         Dim fuente As Font
         Dim fuente2 As Font
-        Dim ili As Integer
-        Dim ili2 As Integer
-        Dim ip As System.Drawing.PointF
-        ip = New System.Drawing.PointF
+        Dim lineas As Integer
+        Dim posy_lineas As Integer
+        Dim punto As System.Drawing.PointF
+        punto = New System.Drawing.PointF
         fuente = New Font("Arial", 14, FontStyle.Bold)
         fuente2 = New Font("Arial", 8, FontStyle.Bold)
         ' The logo is read from disk on every page. If the file is missing, the exception comes
         ' out of prt.Print() and is shown by its Catch.
         Dim imagen As Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath(), "Resources", "logotipo2.jpg"))
 
-        ip.X = 15.0F : ip.Y = 15.0F
-        e.Graphics.DrawImage(imagen, ip)
+        punto.X = 15.0F : punto.Y = 15.0F
+        e.Graphics.DrawImage(imagen, punto)
 
         Select Case My.Settings.idioma
             Case "1"
@@ -218,8 +218,8 @@ Public Class fichemp
 
 
         'dibujamos las cabeceras del datagrid en la impresora
-        ili = 0
-        ili2 = 175
+        lineas = 0
+        posy_lineas = 175
         ' The header row always starts at y 175. The company block above uses fixed coordinates
         ' and does not move it.
         posy = 175
@@ -269,7 +269,7 @@ Public Class fichemp
 
         posy += fuente.GetHeight(e.Graphics)
 
-        ili2 = ili2 + 15
+        posy_lineas = posy_lineas + 15
         posx = 10
         col = Nothing
 
@@ -293,8 +293,8 @@ Public Class fichemp
                 End If
             Next
             posy += fuente.GetHeight(e.Graphics)
-            ili += 1
-            ili2 += 15
+            lineas += 1
+            posy_lineas += 15
             col = Nothing
             posx = 10
             f += 1

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Registrar Incidencia: opened by Form1's RegistrarIncidencia menu item; the code uses no members.
+''' Registrar Incidencia: opened by Form1's RegistrarIncidencia menu item.
 ''' </summary>
 Public Class listinci
 

@@ -441,7 +441,6 @@ Public Class listusu
         Dim id As Object
         id = DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
-        Dim ok As Boolean = True
 
         ' The form is reset first so an id with no matching row leaves blank fields, with alta
         ' 1990-01-01 and baja 2099-12-31. Index 0 in each list is the state guar_Click rejects as
@@ -571,7 +570,6 @@ Public Class listusu
         Dim id As Object
         id = DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
-        Dim ok As Boolean = True
 
         cod.Text = ""
         nombre.Text = ""
@@ -683,7 +681,6 @@ Public Class listusu
         Dim id As Object
         id = DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
-        Dim ok As Boolean = True
 
         cod.Text = ""
         nombre.Text = ""
@@ -794,7 +791,6 @@ Public Class listusu
         Dim id As Object
         id = DataGrid1.Rows(e.RowIndex).Cells(0).Value
 
-        Dim ok As Boolean = True
 
         cod.Text = ""
         nombre.Text = ""
@@ -925,7 +921,7 @@ Public Class listusu
         tot = DataGrid1.RowCount
 
         Dim ID As Object
-        Dim nif As String
+        Dim autoridad As String
 
         Dim arch3 As IO.FileStream
         Dim sw3 As IO.StreamWriter
@@ -949,9 +945,9 @@ Public Class listusu
         sw3 = New IO.StreamWriter(arch3)
 
         Dim i As Integer = 0
-        Dim tarjeta As String
-        Dim tarjeta2 As String
-        Dim cad As String
+        Dim chequeo As String
+        Dim opendoor As String
+        Dim numtarjeta As String
 
         For i = 0 To tot - 1
 
@@ -970,27 +966,27 @@ Public Class listusu
 
             ID = DataGrid1.Rows(i).Cells(0).Value
 
-            nif = DataGrid1.Rows(i).Cells(8).Value
+            autoridad = DataGrid1.Rows(i).Cells(8).Value
 
             ' An empty authority is written as "0X0", and empty door or check types as "card", so
             ' every attribute in the record has a value.
-            If nif = "" Then nif = "0X0"
+            If autoridad = "" Then autoridad = "0X0"
 
-            cad = DataGrid1.Rows(i).Cells(5).Value
-            tarjeta2 = DataGrid1.Rows(i).Cells(7).Value
+            numtarjeta = DataGrid1.Rows(i).Cells(5).Value
+            opendoor = DataGrid1.Rows(i).Cells(7).Value
 
-            If tarjeta2 = "" Then tarjeta2 = "card"
+            If opendoor = "" Then opendoor = "card"
 
-            tarjeta = DataGrid1.Rows(i).Cells(6).Value
+            chequeo = DataGrid1.Rows(i).Cells(6).Value
 
-            If tarjeta = "" Then tarjeta = "card"
+            If chequeo = "" Then chequeo = "card"
 
 
             ' One record per row: id, name, authority (column 8), card_num (5), opendoor_type (7)
             ' and check_type (6), followed by eighteen face_data lines from columns 11 to 28. The
             ' grid must have at least 29 columns.
-            Dim linea6 As String = _
-            "Return(result=""success"" id=""" & DataGrid1.Rows(i).Cells(0).Value & """ name=""" & DataGrid1.Rows(i).Cells(1).Value & """ authority=""" & nif & """ card_num=""" & cad & """ calid=""0"" opendoor_type=""" & tarjeta2 & """ check_type=""" & tarjeta & """" & vbNewLine & _
+            Dim linea As String = _
+            "Return(result=""success"" id=""" & DataGrid1.Rows(i).Cells(0).Value & """ name=""" & DataGrid1.Rows(i).Cells(1).Value & """ authority=""" & autoridad & """ card_num=""" & numtarjeta & """ calid=""0"" opendoor_type=""" & opendoor & """ check_type=""" & chequeo & """" & vbNewLine & _
                             " face_data = """ & DataGrid1.Rows(i).Cells(11).Value & """" & vbNewLine & _
                             " face_data = """ & DataGrid1.Rows(i).Cells(12).Value & """" & vbNewLine & _
                             " face_data = """ & DataGrid1.Rows(i).Cells(13).Value & """" & vbNewLine & _
@@ -1009,7 +1005,6 @@ Public Class listusu
                             " face_data = """ & DataGrid1.Rows(i).Cells(26).Value & """" & vbNewLine & _
                             " face_data = """ & DataGrid1.Rows(i).Cells(27).Value & """" & vbNewLine & _
                             " face_data=""" & DataGrid1.Rows(i).Cells(28).Value & """" & ")" & vbNewLine
-            Dim linea As String = linea6
 
 
             sw3.Write(linea)

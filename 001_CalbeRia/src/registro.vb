@@ -133,7 +133,7 @@ Public Class registro
     ''' body in email_pendiente. Each failure overwrites the previous pending text, and a later
     ''' success does not clear it. Settings are saved on both paths.
     ''' </summary>
-    Sub enviar_Email(ByVal tema As String, ByVal tema2 As String)
+    Sub enviar_Email(ByVal tema As String, ByVal cuerpo As String)
 
         Try
             SmtpMail.SmtpServer = "smtp.mail.example"
@@ -141,14 +141,14 @@ Public Class registro
             Mailmsg.From = "\" & registradoa.Text & " - " & email.Text & "\ < registro@mail.example >"
             Mailmsg.BodyFormat = MailFormat.Text
             Mailmsg.Subject = "GarriNo Off Face - " + tema
-            Mailmsg.Body = tema2
+            Mailmsg.Body = cuerpo
 
             SmtpMail.Send(Mailmsg)
             My.Settings.enviado_Email = True
 
         Catch ex As Exception
             My.Settings.enviado_Email = False
-            My.Settings.email_pendiente = tema + " - " + tema2
+            My.Settings.email_pendiente = tema + " - " + cuerpo
         End Try
         My.Settings.Save()
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Terminal type dialog. Only shown with ShowDialog; no Form1 method belongs to it.
+''' Terminal type dialog. Only shown with ShowDialog.
 ''' </summary>
 Public Class tipo_term
 
