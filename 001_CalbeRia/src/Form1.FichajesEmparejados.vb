@@ -13,36 +13,36 @@ Partial Public Class Form1
     ''' their pairs.
     ''' </summary>
     Sub creartablatempfichajesemparaejados()
-        Dim h As String
-        Dim k As String
-        Dim q As DateTime
+        Dim tipo_fichaje As String
+        Dim coddepartamento As String
+        Dim tiempo_inverso As DateTime
         Dim y As Integer
         Dim fecha As String = Format(Now.Date, "yyyy/MM/dd")
         Dim hora As DateTime
-        Dim v2 As String
+        Dim nombre_usuario As String
         Dim z As String
         Dim tabla As String = "temporal"
-        Dim t As MySqlCommand
-        Dim i As DateTime
-        Dim s As DateTime
+        Dim cmdborrar As MySqlCommand
+        Dim hora_salida As DateTime
+        Dim anticipo As DateTime
         Dim usuario As String
-        Dim p As DateTime
+        Dim retraso As DateTime
         Dim v As Integer
         Dim u As String
         Dim w As String
         Dim x As Integer
-        Dim c As String
-        Dim hhora As DateTime
-        Dim aadelanto As DateTime
+        Dim codseccion As String
+        Dim total_retraso As DateTime
+        Dim total_anticipo As DateTime
         Dim shoras As DateTime
         Dim tshoras As DateTime
-        Dim lala As DateTime
+        Dim horas_par As DateTime
         Dim extras As DateTime
         Dim tiempo_trabajado As DateTime
-        Dim q4 As String
+        Dim id_usuario As String
         Dim fechaa As String
         Dim fdia As String
-        Dim fficha_f_entradaalone As DateTime
+        Dim fficha_f_entrada As DateTime
         Dim fficha_f_salida As DateTime
         Dim f_p_iniciodejornada As DateTime
         Dim lm_fecha_hora_salida As DateTime
@@ -71,23 +71,22 @@ Partial Public Class Form1
                 DBCon.Close()
             End If
             DBCon.Open()
-            t = New MySqlCommand
-            t.CommandText = ("drop table " & tabla)
-            t.CommandType = CommandType.Text
-            t.Connection = DBCon
-            t.ExecuteNonQuery()
+            cmdborrar = New MySqlCommand
+            cmdborrar.CommandText = ("drop table " & tabla)
+            cmdborrar.CommandType = CommandType.Text
+            cmdborrar.Connection = DBCon
+            cmdborrar.ExecuteNonQuery()
         Catch : End Try
 
 
         ' The department code is the text before the first space of the selected item, so "12
-        ' Ventas" gives "12". An item with no space leaves k unset. SelectedItem is read here
-        ' outside any Try, so a department item must be selected even for a single-employee or
-        ' all-employee report.
+        ' Ventas" gives "12". An item with no space leaves coddepartamento unset. SelectedItem is
+        ' read here outside any Try, so a department item must be selected even for a
+        ' single-employee or all-employee report.
         For y = 1 To Len(fichemp.departamento.SelectedItem.ToString)
             z = Mid(fichemp.departamento.SelectedItem.ToString, y, 1)
             If z = " " Then
-                Dim limit As Integer = y - 1
-                k = Mid(fichemp.departamento.SelectedItem.ToString, 1, limit)
+                coddepartamento = Mid(fichemp.departamento.SelectedItem.ToString, 1, y - 1)
 
 
                 Exit For
@@ -95,21 +94,20 @@ Partial Public Class Form1
         Next
 
 
-        ' The section code is cut the same way. The Try makes the section optional: when reading
-        ' the item throws, for instance with nothing selected, c falls back to "0", the Integer 0
-        ' stored in a String.
+        ' The section code is cut the same way. The Try makes the section optional: when reading the
+        ' item throws, for instance with nothing selected, codseccion falls back to "0", the Integer
+        ' 0 stored in a String.
         Try
 
             For x = 1 To Len(fichemp.seccion.SelectedItem.ToString)
                 w = Mid(fichemp.seccion.SelectedItem.ToString, x, 1)
                 If w = " " Then
-                    Dim limit2 As Integer = x - 1
-                    c = Mid(fichemp.seccion.SelectedItem.ToString, 1, limit2)
+                    codseccion = Mid(fichemp.seccion.SelectedItem.ToString, 1, x - 1)
                     Exit For
                 End If
             Next
 
-        Catch : c = 0 : End Try
+        Catch : codseccion = 0 : End Try
 
         If Not DBCon Is Nothing Then
             DBCon.Close()
@@ -126,74 +124,74 @@ Partial Public Class Form1
                 ' they reach it only when the connection's default database is BSO. The id column
                 ' keeps rows in insertion order: each employee's pair rows, followed by that
                 ' employee's totals row.
-                Dim qwe As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
+                Dim sql As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
                " `id` int(11) NULL AUTO_INCREMENT, " & _
                " PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                 Dim insCmd1 As MySqlCommand = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `usuario` varchar(140) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `usuario` varchar(140) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `fecha` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `fecha` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Entrada` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Entrada` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Salida` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Salida` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Total_Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Total_Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_LaborabLes` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_LaborabLes` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Extra` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Extra` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
@@ -201,147 +199,147 @@ Partial Public Class Form1
 
             ' The same columns as Case "1": every insert below names them, whatever the language.
             Case "2"
-                Dim qwe As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
+                Dim sql As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
                " `id` int(11) NULL AUTO_INCREMENT, " & _
                " PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                 Dim insCmd1 As MySqlCommand = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `usuario` varchar(140) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `usuario` varchar(140) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `fecha` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `fecha` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Entrada` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Entrada` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Salida` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Salida` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Total_Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Total_Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_LaborabLes` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_LaborabLes` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Extra` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Extra` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
             ' Identical to Case "1".
             Case Else
-                Dim qwe As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
+                Dim sql As String = "CREATE TABLE `BSO`.`" & tabla & "` ( " & _
                " `id` int(11) NULL AUTO_INCREMENT, " & _
                " PRIMARY KEY (`id`)) ENGINE=InnoDB;"
                 Dim insCmd1 As MySqlCommand = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `codusuario` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `usuario` varchar(140) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `usuario` varchar(140) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `fecha` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `fecha` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Entrada` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Entrada` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Salida` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Salida` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Total_Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Total_Horas_Trabajadas` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_LaborabLes` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_LaborabLes` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
-                qwe = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Extra` varchar(40) NULL DEFAULT NULL;"
+                sql = "ALTER TABLE `BSO`.`" & tabla & "` ADD COLUMN `Horas_Extra` varchar(40) NULL DEFAULT NULL;"
 
                 insCmd1 = New MySqlCommand()
-                insCmd1.CommandText = qwe
+                insCmd1.CommandText = sql
                 insCmd1.CommandType = CommandType.Text
                 insCmd1.Connection = DBCon
                 insCmd1.ExecuteNonQuery()
@@ -358,8 +356,7 @@ Partial Public Class Form1
                 For v = 1 To Len(.usuariosempa.SelectedItem.ToString)
                     u = Mid(.usuariosempa.SelectedItem.ToString, v, 1)
                     If u = " " Then
-                        Dim limit As Integer = v - 1
-                        usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, limit)
+                        usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, v - 1)
 
 
                         Exit For
@@ -395,21 +392,22 @@ Partial Public Class Form1
                     Return
                 End Try
                 While reader.Read()
-                    v2 = reader("usuaRIO")
-                    h = reader("ES")
+                    nombre_usuario = reader("usuaRIO")
+                    tipo_fichaje = reader("ES")
                     fecha = reader("fecha")
 
 
-                    ' retraso and anticipo are optional per row. When a read throws, for instance
-                    ' on a DBNull that cannot become a Date, p or s counts as zero for that row.
+                    ' retraso and anticipo are optional per row. When a read throws, for instance on
+                    ' a DBNull that cannot become a Date, retraso or anticipo counts as zero for
+                    ' that row.
                     Try
 
 
-                        p = reader("retraso")
-                    Catch : p = Nothing : End Try
+                        retraso = reader("retraso")
+                    Catch : retraso = Nothing : End Try
                     Try
-                        s = reader("anticipo")
-                    Catch : s = Nothing : End Try
+                        anticipo = reader("anticipo")
+                    Catch : anticipo = Nothing : End Try
 
 
                     ' The entry marker follows the language setting: "Entrada" for "1" and unknown
@@ -421,53 +419,54 @@ Partial Public Class Form1
                             ' An entry only records its time and adds its lateness and early time;
                             ' it produces no table row. If two entries come in a row, only the
                             ' later one stays in hora, and the earlier one never gets a row.
-                            If h = "Entrada" Then
+                            If tipo_fichaje = "Entrada" Then
                                 hora = reader("hora")
 
-                                ' Only the hour, minute and second of p are added, so hhora grows
-                                ' as a running duration from 0001-01-01 00:00:00. A total of 25
-                                ' hours reads as day 2, 01:00:00.
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
+                                ' Only the hour, minute and second of retraso are added, so
+                                ' total_retraso grows as a running duration from 0001-01-01
+                                ' 00:00:00. A total of 25 hours reads as day 2, 01:00:00.
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
 
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Else
                                 ' An exit read before any entry in the range pairs with hora's
                                 ' default value, which is midnight. Two exits in a row both pair
                                 ' with the same entry.
-                                i = reader("hora")
+                                hora_salida = reader("hora")
 
 
-                                ' When sTiempo(hora, i) throws, the fallback takes 24 hours minus
-                                ' sTiempo(i, hora). For example, if sTiempo(i, hora) gives
-                                ' 16:00:00, lala goes from 0001-01-02 00:00:00 down to 0001-01-01
-                                ' 08:00:00, which is an 8-hour span.
+                                ' When sTiempo(hora, hora_salida) throws, the fallback takes 24
+                                ' hours minus sTiempo(hora_salida, hora). For example, if
+                                ' sTiempo(hora_salida, hora) gives 16:00:00, horas_par goes from
+                                ' 0001-01-02 00:00:00 down to 0001-01-01 08:00:00, which is an
+                                ' 8-hour span.
                                 Try
-                                    lala = sTiempo(hora, i)
-                                Catch : lala = "00:00:00"
+                                    horas_par = sTiempo(hora, hora_salida)
+                                Catch : horas_par = "00:00:00"
 
-                                    q = sTiempo(i, hora)
-                                    lala = lala.AddHours(24)
-                                    lala = lala.AddHours(-q.Hour)
-                                    lala = lala.AddMinutes(-q.Minute)
-                                    lala = lala.AddSeconds(-q.Second)
+                                    tiempo_inverso = sTiempo(hora_salida, hora)
+                                    horas_par = horas_par.AddHours(24)
+                                    horas_par = horas_par.AddHours(-tiempo_inverso.Hour)
+                                    horas_par = horas_par.AddMinutes(-tiempo_inverso.Minute)
+                                    horas_par = horas_par.AddSeconds(-tiempo_inverso.Second)
                                 End Try
-                                ' Only the time-of-day part of lala is summed, so any whole days
+                                ' Only the time-of-day part of horas_par is summed, so any whole days
                                 ' it holds are dropped.
-                                shoras = shoras.AddHours(lala.Hour)
-                                shoras = shoras.AddMinutes(lala.Minute)
-                                shoras = shoras.AddSeconds(lala.Second)
+                                shoras = shoras.AddHours(horas_par.Hour)
+                                shoras = shoras.AddMinutes(horas_par.Minute)
+                                shoras = shoras.AddSeconds(horas_par.Second)
                                 ' Each exit row adds its own retraso and anticipo as well, so both
                                 ' ends of a pair count toward the totals.
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
 
                                 ' The punch reader still holds DBCon open, and a connection serves
                                 ' only one open reader at a time, so the insert goes through
@@ -481,13 +480,13 @@ Partial Public Class Form1
                                 Dim insC2 As MySqlCommand = New MySqlCommand
                                 insC2.CommandText = "INSERT INTO " & tabla & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
                                 insC2.Parameters.AddWithValue("@codusuario", usuario)
-                                insC2.Parameters.AddWithValue("@usuario", v2)
+                                insC2.Parameters.AddWithValue("@usuario", nombre_usuario)
                                 insC2.Parameters.AddWithValue("@fecha", fecha)
                                 ' CStr formats the times with the current culture. The columns are
                                 ' varchar, so the stored text follows that format.
                                 insC2.Parameters.AddWithValue("@entrada", CStr(hora))
-                                insC2.Parameters.AddWithValue("@salida", CStr(i))
-                                insC2.Parameters.AddWithValue("@horas", CStr(lala))
+                                insC2.Parameters.AddWithValue("@salida", CStr(hora_salida))
+                                insC2.Parameters.AddWithValue("@horas", CStr(horas_par))
                                 insC2.CommandType = CommandType.Text
                                 insC2.Connection = DBCon2
                                 insC2.ExecuteNonQuery()
@@ -497,39 +496,39 @@ Partial Public Class Form1
 
                             ' With setting "2" the entry marker is "Input"; rows marked "Entrada"
                             ' fall into the exit branch here.
-                            If h = "Input" Then
+                            If tipo_fichaje = "Input" Then
                                 hora = reader("hora")
 
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
 
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Else
-                                i = reader("hora")
+                                hora_salida = reader("hora")
 
 
                                 Try
-                                    lala = sTiempo(hora, i)
-                                Catch : lala = "00:00:00"
+                                    horas_par = sTiempo(hora, hora_salida)
+                                Catch : horas_par = "00:00:00"
 
-                                    q = sTiempo(i, hora)
-                                    lala = lala.AddHours(24)
-                                    lala = lala.AddHours(-q.Hour)
-                                    lala = lala.AddMinutes(-q.Minute)
-                                    lala = lala.AddSeconds(-q.Second)
+                                    tiempo_inverso = sTiempo(hora_salida, hora)
+                                    horas_par = horas_par.AddHours(24)
+                                    horas_par = horas_par.AddHours(-tiempo_inverso.Hour)
+                                    horas_par = horas_par.AddMinutes(-tiempo_inverso.Minute)
+                                    horas_par = horas_par.AddSeconds(-tiempo_inverso.Second)
                                 End Try
-                                shoras = shoras.AddHours(lala.Hour)
-                                shoras = shoras.AddMinutes(lala.Minute)
-                                shoras = shoras.AddSeconds(lala.Second)
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                shoras = shoras.AddHours(horas_par.Hour)
+                                shoras = shoras.AddMinutes(horas_par.Minute)
+                                shoras = shoras.AddSeconds(horas_par.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
 
                                 If DBCon2 IsNot Nothing Then
                                     DBCon2.Close()
@@ -540,11 +539,11 @@ Partial Public Class Form1
                                 Dim insC2 As MySqlCommand = New MySqlCommand
                                 insC2.CommandText = "INSERT INTO " & tabla & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
                                 insC2.Parameters.AddWithValue("@codusuario", usuario)
-                                insC2.Parameters.AddWithValue("@usuario", v2)
+                                insC2.Parameters.AddWithValue("@usuario", nombre_usuario)
                                 insC2.Parameters.AddWithValue("@fecha", fecha)
                                 insC2.Parameters.AddWithValue("@entrada", CStr(hora))
-                                insC2.Parameters.AddWithValue("@salida", CStr(i))
-                                insC2.Parameters.AddWithValue("@horas", CStr(lala))
+                                insC2.Parameters.AddWithValue("@salida", CStr(hora_salida))
+                                insC2.Parameters.AddWithValue("@horas", CStr(horas_par))
                                 insC2.CommandType = CommandType.Text
                                 insC2.Connection = DBCon2
                                 insC2.ExecuteNonQuery()
@@ -553,39 +552,39 @@ Partial Public Class Form1
                             End If
                         Case Else
                             ' Same pairing as Case "1", using the Spanish marker and column names.
-                            If h = "Entrada" Then
+                            If tipo_fichaje = "Entrada" Then
                                 hora = reader("hora")
 
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
 
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Else
-                                i = reader("hora")
+                                hora_salida = reader("hora")
 
 
                                 Try
-                                    lala = sTiempo(hora, i)
-                                Catch : lala = "00:00:00"
+                                    horas_par = sTiempo(hora, hora_salida)
+                                Catch : horas_par = "00:00:00"
 
-                                    q = sTiempo(i, hora)
-                                    lala = lala.AddHours(24)
-                                    lala = lala.AddHours(-q.Hour)
-                                    lala = lala.AddMinutes(-q.Minute)
-                                    lala = lala.AddSeconds(-q.Second)
+                                    tiempo_inverso = sTiempo(hora_salida, hora)
+                                    horas_par = horas_par.AddHours(24)
+                                    horas_par = horas_par.AddHours(-tiempo_inverso.Hour)
+                                    horas_par = horas_par.AddMinutes(-tiempo_inverso.Minute)
+                                    horas_par = horas_par.AddSeconds(-tiempo_inverso.Second)
                                 End Try
-                                shoras = shoras.AddHours(lala.Hour)
-                                shoras = shoras.AddMinutes(lala.Minute)
-                                shoras = shoras.AddSeconds(lala.Second)
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                shoras = shoras.AddHours(horas_par.Hour)
+                                shoras = shoras.AddMinutes(horas_par.Minute)
+                                shoras = shoras.AddSeconds(horas_par.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
 
                                 If DBCon2 IsNot Nothing Then
                                     DBCon2.Close()
@@ -596,11 +595,11 @@ Partial Public Class Form1
                                 Dim insC2 As MySqlCommand = New MySqlCommand
                                 insC2.CommandText = "INSERT INTO " & tabla & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
                                 insC2.Parameters.AddWithValue("@codusuario", usuario)
-                                insC2.Parameters.AddWithValue("@usuario", v2)
+                                insC2.Parameters.AddWithValue("@usuario", nombre_usuario)
                                 insC2.Parameters.AddWithValue("@fecha", fecha)
                                 insC2.Parameters.AddWithValue("@entrada", CStr(hora))
-                                insC2.Parameters.AddWithValue("@salida", CStr(i))
-                                insC2.Parameters.AddWithValue("@horas", CStr(lala))
+                                insC2.Parameters.AddWithValue("@salida", CStr(hora_salida))
+                                insC2.Parameters.AddWithValue("@horas", CStr(horas_par))
                                 insC2.CommandType = CommandType.Text
                                 insC2.Connection = DBCon2
                                 insC2.ExecuteNonQuery()
@@ -796,7 +795,7 @@ Partial Public Class Form1
                 Dim insC5 As MySqlCommand = New MySqlCommand
                 insC5.CommandText = "INSERT INTO `" & tabla & "`(codusuario,usuario,fecha,entrada,salida, horas_trabajadas,Total_Horas_trabajadas,horas_laborables,horas_extra) values(@codusuario,@usuario,'','','', '',@total,@laborables,@extra)"
                 insC5.Parameters.AddWithValue("@codusuario", usuario)
-                insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & v2)
+                insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & nombre_usuario)
                 insC5.Parameters.AddWithValue("@total", ControlDeHorasL_Y_E_sub)
                 insC5.Parameters.AddWithValue("@laborables", .n_hora.Text)
                 insC5.Parameters.AddWithValue("@extra", ControlDeHorasL_Y_E_e)
@@ -827,7 +826,7 @@ Partial Public Class Form1
                 selecUsers = New MySqlCommand
                 selecUsers.Connection = DBCon3
                 selecUsers.CommandText = "SELECT id,name FROM USUARIOS where (departamento = @departamento)"
-                selecUsers.Parameters.AddWithValue("@departamento", k)
+                selecUsers.Parameters.AddWithValue("@departamento", coddepartamento)
                 selecUsers.CommandType = CommandType.Text
 
                 Dim reader5 As IDataReader
@@ -839,13 +838,13 @@ Partial Public Class Form1
                 Catch : Return
                 End Try
                 While reader5.Read()
-                    q4 = reader5("id")
-                    v2 = reader5("name")
+                    id_usuario = reader5("id")
+                    nombre_usuario = reader5("name")
                     ' The hours worked restart for each employee from a time-only Date, whose date
-                    ' part is 0001-01-01, so each totals row covers just that employee; tshoras
-                    ' sums them for the labels, and hhora and aadelanto run on over all employees.
-                    ' hora and the entry timestamp are not reset, so they carry over from the
-                    ' previous employee until a new entry is read.
+                    ' part is 0001-01-01, so each totals row covers just that employee; tshoras sums
+                    ' them for the labels, and total_retraso and total_anticipo run on over all
+                    ' employees. hora and the entry timestamp are not reset, so they carry over from
+                    ' the previous employee until a new entry is read.
                     shoras = "00:00:00"
 
 
@@ -854,8 +853,7 @@ Partial Public Class Form1
                     For v = 1 To Len(.usuariosempa.SelectedItem.ToString)
                         u = Mid(.usuariosempa.SelectedItem.ToString, v, 1)
                         If u = " " Then
-                            Dim limit As Integer = v - 1
-                            usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, limit)
+                            usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, v - 1)
 
 
                             Exit For
@@ -873,8 +871,8 @@ Partial Public Class Form1
 
                     selecUsers2.Connection = DBCon
                     selecUsers2.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)  order by Fecha ASC, Hora ASC"
-                    ' Punches are fetched by q4, the id from USUARIOS.
-                    selecUsers2.Parameters.AddWithValue("@codusuario", q4)
+                    ' Punches are fetched by id_usuario, the id from USUARIOS.
+                    selecUsers2.Parameters.AddWithValue("@codusuario", id_usuario)
                     selecUsers2.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                     selecUsers2.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
                     selecUsers2.CommandType = CommandType.Text
@@ -887,45 +885,45 @@ Partial Public Class Form1
                     Catch : Return
                     End Try
                     While reader2.Read()
-                        ' v2 starts as the USUARIOS name and is then replaced by usuaRIO from each
-                        ' punch row. The totals row uses whichever came last.
-                        v2 = reader2("usuaRIO")
-                        h = reader2("ES")
+                        ' nombre_usuario starts as the USUARIOS name and is then replaced by usuaRIO
+                        ' from each punch row. The totals row uses whichever came last.
+                        nombre_usuario = reader2("usuaRIO")
+                        tipo_fichaje = reader2("ES")
                         fecha = reader2("fecha")
                         Try
-                            p = reader2("retraso")
-                        Catch : p = Nothing : End Try
+                            retraso = reader2("retraso")
+                        Catch : retraso = Nothing : End Try
                         Try
-                            s = reader2("anticipo")
-                        Catch : s = Nothing : End Try
+                            anticipo = reader2("anticipo")
+                        Catch : anticipo = Nothing : End Try
 
                         ' In this branch "Entrada" or the English "Input" marks an entry, whatever
                         ' the language setting. Any other ES value is treated as an exit.
-                        If h = "Entrada" Or h = "Input" Then
+                        If tipo_fichaje = "Entrada" Or tipo_fichaje = "Input" Then
                             hora = reader2("hora")
                             Try
                                 fechaa = reader2("fecha")
                                 ' Date and time are joined into one Date, so the pair is measured
                                 ' with both dates and not only the times of day. If the text does
                                 ' not convert, the previous value is kept.
-                                fficha_f_entradaalone = reader2("fecha") & " " & reader2("hora")
+                                fficha_f_entrada = reader2("fecha") & " " & reader2("hora")
                             Catch axcp As Exception
 
                             End Try
                             Try
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Catch axcp As Exception
                                 gestion_de_error(axcp.ToString)
                                 ADD_aVISO("Error " & axcp.ToString)
                             End Try
 
                         Else
-                            i = reader2("hora")
+                            hora_salida = reader2("hora")
 
 
                             'añade hoars trabajadas y la salida que me la trago el for 
@@ -940,7 +938,7 @@ Partial Public Class Form1
                                 horas_tiempo = 0
                                 minutos_tiempo = 0
                                 segundos_tiempo = 0
-                                lala = sTiempo(fficha_f_entradaalone, fficha_f_salida)
+                                horas_par = sTiempo(fficha_f_entrada, fficha_f_salida)
                             Catch axc As Exception
 
                                 ' This fallback runs only when sTiempo throws. It takes 24 hours
@@ -948,19 +946,19 @@ Partial Public Class Form1
                                 ' adds the result to extras.
                                 Try
 
-                                    lala = "00:00:00" 'obteniendo extras
+                                    horas_par = "00:00:00" 'obteniendo extras
 
-                                    q = sTiempo(i, hora)
+                                    tiempo_inverso = sTiempo(hora_salida, hora)
 
-                                    lala = lala.AddHours(24)
-                                    lala = lala.AddHours(-q.Hour)
-                                    lala = lala.AddMinutes(-q.Minute)
-                                    lala = lala.AddSeconds(-q.Second)
+                                    horas_par = horas_par.AddHours(24)
+                                    horas_par = horas_par.AddHours(-tiempo_inverso.Hour)
+                                    horas_par = horas_par.AddMinutes(-tiempo_inverso.Minute)
+                                    horas_par = horas_par.AddSeconds(-tiempo_inverso.Second)
 
 
-                                    extras = extras.AddHours(lala.Hour)
-                                    extras = extras.AddMinutes(lala.Minute)
-                                    extras = extras.AddSeconds(lala.Second)
+                                    extras = extras.AddHours(horas_par.Hour)
+                                    extras = extras.AddMinutes(horas_par.Minute)
+                                    extras = extras.AddSeconds(horas_par.Second)
 
 
                                 Catch lax As Exception
@@ -969,20 +967,20 @@ Partial Public Class Form1
                                 End Try
                             End Try
                             Try
-                                ' Only the time of day of lala is added, so a pair of 24 hours or
+                                ' Only the time of day of horas_par is added, so a pair of 24 hours or
                                 ' more loses its whole days.
-                                shoras = shoras.AddHours(lala.Hour)
-                                shoras = shoras.AddMinutes(lala.Minute)
-                                shoras = shoras.AddSeconds(lala.Second)
+                                shoras = shoras.AddHours(horas_par.Hour)
+                                shoras = shoras.AddMinutes(horas_par.Minute)
+                                shoras = shoras.AddSeconds(horas_par.Second)
 
 
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
 
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Catch axcp As Exception
                                 gestion_de_error(axcp.ToString)
                                 ADD_aVISO("Error " & axcp.ToString)
@@ -999,12 +997,12 @@ Partial Public Class Form1
                             Dim insC2 As MySqlCommand = New MySqlCommand
                             insC2.CommandText = "INSERT INTO " & tabla & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
                             ' Here codusuario is the USUARIOS id, not text cut from a combo item.
-                            insC2.Parameters.AddWithValue("@codusuario", q4)
-                            insC2.Parameters.AddWithValue("@usuario", v2)
+                            insC2.Parameters.AddWithValue("@codusuario", id_usuario)
+                            insC2.Parameters.AddWithValue("@usuario", nombre_usuario)
                             insC2.Parameters.AddWithValue("@fecha", fecha)
                             insC2.Parameters.AddWithValue("@entrada", CStr(hora))
-                            insC2.Parameters.AddWithValue("@salida", CStr(i))
-                            insC2.Parameters.AddWithValue("@horas", CStr(lala))
+                            insC2.Parameters.AddWithValue("@salida", CStr(hora_salida))
+                            insC2.Parameters.AddWithValue("@horas", CStr(horas_par))
                             insC2.CommandType = CommandType.Text
                             insC2.Connection = DBCon2
 
@@ -1177,8 +1175,8 @@ Partial Public Class Form1
                     ' punches in the range; in that case it shows 00:00:00 worked.
                     Dim insC5 As MySqlCommand = New MySqlCommand
                     insC5.CommandText = "INSERT INTO `" & tabla & "`(codusuario,usuario,fecha,entrada,salida, horas_trabajadas,Total_Horas_trabajadas,horas_laborables,horas_extra) values(@codusuario,@usuario,'','','', '',@total,@laborables,@extra)"
-                    insC5.Parameters.AddWithValue("@codusuario", q4)
-                    insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & v2)
+                    insC5.Parameters.AddWithValue("@codusuario", id_usuario)
+                    insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & nombre_usuario)
                     insC5.Parameters.AddWithValue("@total", ControlDeHorasL_Y_E_sub)
                     insC5.Parameters.AddWithValue("@laborables", .n_hora.Text)
                     insC5.Parameters.AddWithValue("@extra", ControlDeHorasL_Y_E_e)
@@ -1213,9 +1211,9 @@ Partial Public Class Form1
                 selecUsers = New MySqlCommand
                 selecUsers.Connection = DBCon3
                 selecUsers.CommandText = "SELECT id,name FROM USUARIOS where (departamento = @departamento) and (seccion = @seccion)"
-                selecUsers.Parameters.AddWithValue("@departamento", k)
-                ' c is "0" when the section could not be read above.
-                selecUsers.Parameters.AddWithValue("@seccion", c)
+                selecUsers.Parameters.AddWithValue("@departamento", coddepartamento)
+                ' codseccion is "0" when the section could not be read above.
+                selecUsers.Parameters.AddWithValue("@seccion", codseccion)
                 selecUsers.CommandType = CommandType.Text
 
                 Dim reader5 As IDataReader
@@ -1225,8 +1223,8 @@ Partial Public Class Form1
                 Catch : Return
                 End Try
                 While reader5.Read()
-                    q4 = reader5("id")
-                    v2 = reader5("name")
+                    id_usuario = reader5("id")
+                    nombre_usuario = reader5("name")
                     ' The hours worked restart per employee, as in the department branch.
                     shoras = "00:00:00"
 
@@ -1236,8 +1234,7 @@ Partial Public Class Form1
                     For v = 1 To Len(.usuariosempa.SelectedItem.ToString)
                         u = Mid(.usuariosempa.SelectedItem.ToString, v, 1)
                         If u = " " Then
-                            Dim limit As Integer = v - 1
-                            usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, limit)
+                            usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, v - 1)
 
 
                             Exit For
@@ -1255,7 +1252,7 @@ Partial Public Class Form1
 
                     selecUsers2.Connection = DBCon
                     selecUsers2.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)  order by Fecha ASC, Hora ASC"
-                    selecUsers2.Parameters.AddWithValue("@codusuario", q4)
+                    selecUsers2.Parameters.AddWithValue("@codusuario", id_usuario)
                     selecUsers2.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                     selecUsers2.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
                     selecUsers2.CommandType = CommandType.Text
@@ -1266,42 +1263,42 @@ Partial Public Class Form1
                     Catch : Return
                     End Try
                     While reader2.Read()
-                        v2 = reader2("usuaRIO")
-                        h = reader2("ES")
+                        nombre_usuario = reader2("usuaRIO")
+                        tipo_fichaje = reader2("ES")
                         fecha = reader2("fecha")
                         Try
-                            p = reader2("retraso")
-                        Catch : p = Nothing : End Try
+                            retraso = reader2("retraso")
+                        Catch : retraso = Nothing : End Try
                         Try
-                            s = reader2("anticipo")
-                        Catch : s = Nothing : End Try
+                            anticipo = reader2("anticipo")
+                        Catch : anticipo = Nothing : End Try
 
                         ' "Entrada" or "Input" counts as an entry here as well; any other ES value
                         ' is an exit.
-                        If h = "Entrada" Or h = "Input" Then
+                        If tipo_fichaje = "Entrada" Or tipo_fichaje = "Input" Then
                             hora = reader2("hora")
                             Try
                                 fechaa = reader2("fecha")
                                 ' The full date and time of the entry, used with the exit's to
                                 ' measure the pair.
-                                fficha_f_entradaalone = reader2("fecha") & " " & reader2("hora")
+                                fficha_f_entrada = reader2("fecha") & " " & reader2("hora")
                             Catch axcp As Exception
 
                             End Try
                             Try
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Catch axcp As Exception
                                 gestion_de_error(axcp.ToString)
                                 ADD_aVISO("Error " & axcp.ToString)
                             End Try
 
                         Else
-                            i = reader2("hora")
+                            hora_salida = reader2("hora")
 
 
                             'añade hoars trabajadas y la salida que me la trago el for 
@@ -1313,25 +1310,25 @@ Partial Public Class Form1
                                 horas_tiempo = 0
                                 minutos_tiempo = 0
                                 segundos_tiempo = 0
-                                ' If this throws, lala is rebuilt by the fallback below.
-                                lala = sTiempo(fficha_f_entradaalone, fficha_f_salida)
+                                ' If this throws, horas_par is rebuilt by the fallback below.
+                                horas_par = sTiempo(fficha_f_entrada, fficha_f_salida)
                             Catch axc As Exception
 
                                 Try
 
-                                    lala = "00:00:00" 'obteniendo extras
+                                    horas_par = "00:00:00" 'obteniendo extras
 
-                                    q = sTiempo(i, hora)
+                                    tiempo_inverso = sTiempo(hora_salida, hora)
 
-                                    lala = lala.AddHours(24)
-                                    lala = lala.AddHours(-q.Hour)
-                                    lala = lala.AddMinutes(-q.Minute)
-                                    lala = lala.AddSeconds(-q.Second)
+                                    horas_par = horas_par.AddHours(24)
+                                    horas_par = horas_par.AddHours(-tiempo_inverso.Hour)
+                                    horas_par = horas_par.AddMinutes(-tiempo_inverso.Minute)
+                                    horas_par = horas_par.AddSeconds(-tiempo_inverso.Second)
 
 
-                                    extras = extras.AddHours(lala.Hour)
-                                    extras = extras.AddMinutes(lala.Minute)
-                                    extras = extras.AddSeconds(lala.Second)
+                                    extras = extras.AddHours(horas_par.Hour)
+                                    extras = extras.AddMinutes(horas_par.Minute)
+                                    extras = extras.AddSeconds(horas_par.Second)
 
 
                                 Catch lax As Exception
@@ -1341,19 +1338,19 @@ Partial Public Class Form1
                                 End Try
                             End Try
                             Try
-                                ' Only lala's time of day is summed.
-                                shoras = shoras.AddHours(lala.Hour)
-                                shoras = shoras.AddMinutes(lala.Minute)
-                                shoras = shoras.AddSeconds(lala.Second)
+                                ' Only horas_par's time of day is summed.
+                                shoras = shoras.AddHours(horas_par.Hour)
+                                shoras = shoras.AddMinutes(horas_par.Minute)
+                                shoras = shoras.AddSeconds(horas_par.Second)
 
 
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
 
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Catch axcp As Exception
                                 gestion_de_error(axcp.ToString)
                                 ADD_aVISO("Error " & axcp.ToString)
@@ -1369,12 +1366,12 @@ Partial Public Class Form1
                             '' Insertar los campos 
                             Dim insC2 As MySqlCommand = New MySqlCommand
                             insC2.CommandText = "INSERT INTO " & tabla & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
-                            insC2.Parameters.AddWithValue("@codusuario", q4)
-                            insC2.Parameters.AddWithValue("@usuario", v2)
+                            insC2.Parameters.AddWithValue("@codusuario", id_usuario)
+                            insC2.Parameters.AddWithValue("@usuario", nombre_usuario)
                             insC2.Parameters.AddWithValue("@fecha", fecha)
                             insC2.Parameters.AddWithValue("@entrada", CStr(hora))
-                            insC2.Parameters.AddWithValue("@salida", CStr(i))
-                            insC2.Parameters.AddWithValue("@horas", CStr(lala))
+                            insC2.Parameters.AddWithValue("@salida", CStr(hora_salida))
+                            insC2.Parameters.AddWithValue("@horas", CStr(horas_par))
                             insC2.CommandType = CommandType.Text
                             insC2.Connection = DBCon2
 
@@ -1544,8 +1541,8 @@ Partial Public Class Form1
                     ' One totals row per employee, labelled with the last name read for that
                     ' employee.
                     insC5.CommandText = "INSERT INTO `" & tabla & "`(codusuario,usuario,fecha,entrada,salida, horas_trabajadas,Total_Horas_trabajadas,horas_laborables,horas_extra) values(@codusuario,@usuario,'','','', '',@total,@laborables,@extra)"
-                    insC5.Parameters.AddWithValue("@codusuario", q4)
-                    insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & v2)
+                    insC5.Parameters.AddWithValue("@codusuario", id_usuario)
+                    insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & nombre_usuario)
                     insC5.Parameters.AddWithValue("@total", ControlDeHorasL_Y_E_sub)
                     insC5.Parameters.AddWithValue("@laborables", .n_hora.Text)
                     insC5.Parameters.AddWithValue("@extra", ControlDeHorasL_Y_E_e)
@@ -1586,10 +1583,10 @@ Partial Public Class Form1
                 Catch : Return
                 End Try
                 While reader5.Read()
-                    q4 = reader5("id")
-                    v2 = reader5("name")
+                    id_usuario = reader5("id")
+                    nombre_usuario = reader5("name")
                     shoras = "00:00:00"
-                    ' This branch sums tiempo_trabajado rather than lala, so it also restarts at
+                    ' This branch sums tiempo_trabajado rather than horas_par, so it also restarts at
                     ' zero for each employee.
                     tiempo_trabajado = "00:00:00"
 
@@ -1597,8 +1594,7 @@ Partial Public Class Form1
                     For v = 1 To Len(.usuariosempa.SelectedItem.ToString)
                         u = Mid(.usuariosempa.SelectedItem.ToString, v, 1)
                         If u = " " Then
-                            Dim limit As Integer = v - 1
-                            usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, limit)
+                            usuario = Mid(.usuariosempa.SelectedItem.ToString, 1, v - 1)
 
 
                             Exit For
@@ -1616,7 +1612,7 @@ Partial Public Class Form1
 
                     selecUsers2.Connection = DBCon
                     selecUsers2.CommandText = "SELECT * FROM fichajes where (codusuario = @codusuario) and (fecha between @fecha1 And @fecha2)  order by Fecha ASC, Hora ASC"
-                    selecUsers2.Parameters.AddWithValue("@codusuario", q4)
+                    selecUsers2.Parameters.AddWithValue("@codusuario", id_usuario)
                     selecUsers2.Parameters.AddWithValue("@fecha1", .fechalistadosemp1.Text)
                     selecUsers2.Parameters.AddWithValue("@fecha2", .fechalistadosemp2.Text)
 
@@ -1628,16 +1624,16 @@ Partial Public Class Form1
                     Catch : Return
                     End Try
                     While reader2.Read()
-                        v2 = reader2("usuaRIO")
-                        h = reader2("ES")
+                        nombre_usuario = reader2("usuaRIO")
+                        tipo_fichaje = reader2("ES")
                         fecha = reader2("fecha")
                         Try
-                            p = reader2("retraso")
-                        Catch : p = Nothing : End Try
+                            retraso = reader2("retraso")
+                        Catch : retraso = Nothing : End Try
                         Try
-                            s = reader2("anticipo")
-                        Catch : s = Nothing : End Try
-                        If h = "Entrada" Or h = "Input" Then
+                            anticipo = reader2("anticipo")
+                        Catch : anticipo = Nothing : End Try
+                        If tipo_fichaje = "Entrada" Or tipo_fichaje = "Input" Then
                             hora = reader2("hora")
                             Try
                                 fechaa = reader2("fecha")
@@ -1648,19 +1644,19 @@ Partial Public Class Form1
 
                             End Try
                             Try
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Catch axcp As Exception
                                 gestion_de_error(axcp.ToString)
                                 ADD_aVISO("Error " & axcp.ToString)
                             End Try
 
                         Else
-                            i = reader2("hora")
+                            hora_salida = reader2("hora")
 
 
                             'añade hoars trabajadas y la salida que me la trago el for 
@@ -1673,21 +1669,21 @@ Partial Public Class Form1
                                 minutos_tiempo = 0
                                 segundos_tiempo = 0
                                 ' tiempo_trabajado takes sTiempo's result directly. The fallback
-                                ' below writes lala, which this branch neither sums nor stores.
+                                ' below writes horas_par, which this branch neither sums nor stores.
                                 tiempo_trabajado = sTiempo(f_p_iniciodejornada, lm_fecha_hora_salida)
                             Catch axc As Exception
 
                                 Try
-                                    lala = "00:00:00" 'obteniendo extras
-                                    q = sTiempo(i, hora)
-                                    lala = lala.AddHours(24)
-                                    lala = lala.AddHours(-q.Hour)
-                                    lala = lala.AddMinutes(-q.Minute)
-                                    lala = lala.AddSeconds(-q.Second)
+                                    horas_par = "00:00:00" 'obteniendo extras
+                                    tiempo_inverso = sTiempo(hora_salida, hora)
+                                    horas_par = horas_par.AddHours(24)
+                                    horas_par = horas_par.AddHours(-tiempo_inverso.Hour)
+                                    horas_par = horas_par.AddMinutes(-tiempo_inverso.Minute)
+                                    horas_par = horas_par.AddSeconds(-tiempo_inverso.Second)
 
-                                    extras = extras.AddHours(lala.Hour)
-                                    extras = extras.AddMinutes(lala.Minute)
-                                    extras = extras.AddSeconds(lala.Second)
+                                    extras = extras.AddHours(horas_par.Hour)
+                                    extras = extras.AddMinutes(horas_par.Minute)
+                                    extras = extras.AddSeconds(horas_par.Second)
 
                                 Catch lax As Exception
                                     gestion_de_error(lax.ToString)
@@ -1702,12 +1698,12 @@ Partial Public Class Form1
                                 shoras = shoras.AddMinutes(tiempo_trabajado.Minute)
                                 shoras = shoras.AddSeconds(tiempo_trabajado.Second)
 
-                                hhora = hhora.AddHours(p.Hour)
-                                hhora = hhora.AddMinutes(p.Minute)
-                                hhora = hhora.AddSeconds(p.Second)
-                                aadelanto = aadelanto.AddHours(s.Hour)
-                                aadelanto = aadelanto.AddMinutes(s.Minute)
-                                aadelanto = aadelanto.AddSeconds(s.Second)
+                                total_retraso = total_retraso.AddHours(retraso.Hour)
+                                total_retraso = total_retraso.AddMinutes(retraso.Minute)
+                                total_retraso = total_retraso.AddSeconds(retraso.Second)
+                                total_anticipo = total_anticipo.AddHours(anticipo.Hour)
+                                total_anticipo = total_anticipo.AddMinutes(anticipo.Minute)
+                                total_anticipo = total_anticipo.AddSeconds(anticipo.Second)
                             Catch axcp As Exception
                                 gestion_de_error(axcp.ToString)
                                 ADD_aVISO("Error " & axcp.ToString)
@@ -1722,12 +1718,12 @@ Partial Public Class Form1
                             '' Insertar los campos 
                             Dim insC2 As MySqlCommand = New MySqlCommand
                             insC2.CommandText = "INSERT INTO " & tabla & " (codusuario,usuario,fecha,entrada,salida, horas_trabajadas) values(@codusuario,@usuario,@fecha,@entrada,@salida,@horas)"
-                            insC2.Parameters.AddWithValue("@codusuario", q4)
-                            insC2.Parameters.AddWithValue("@usuario", v2)
+                            insC2.Parameters.AddWithValue("@codusuario", id_usuario)
+                            insC2.Parameters.AddWithValue("@usuario", nombre_usuario)
                             insC2.Parameters.AddWithValue("@fecha", fecha)
                             insC2.Parameters.AddWithValue("@entrada", CStr(hora))
-                            insC2.Parameters.AddWithValue("@salida", CStr(i))
-                            ' The hours column stores tiempo_trabajado in this branch, not lala.
+                            insC2.Parameters.AddWithValue("@salida", CStr(hora_salida))
+                            ' The hours column stores tiempo_trabajado in this branch, not horas_par.
                             insC2.Parameters.AddWithValue("@horas", CStr(tiempo_trabajado))
                             insC2.CommandType = CommandType.Text
                             insC2.Connection = DBCon2
@@ -1895,8 +1891,8 @@ Partial Public Class Form1
                     Dim insC5 As MySqlCommand = New MySqlCommand
                     ' The totals row has the same layout as in the other branches.
                     insC5.CommandText = "INSERT INTO `" & tabla & "`(codusuario,usuario,fecha,entrada,salida, horas_trabajadas,Total_Horas_trabajadas,horas_laborables,horas_extra) values(@codusuario,@usuario,'','','', '',@total,@laborables,@extra)"
-                    insC5.Parameters.AddWithValue("@codusuario", q4)
-                    insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & v2)
+                    insC5.Parameters.AddWithValue("@codusuario", id_usuario)
+                    insC5.Parameters.AddWithValue("@usuario", " Total horas trabajadas " & nombre_usuario)
                     insC5.Parameters.AddWithValue("@total", ControlDeHorasL_Y_E_sub)
                     insC5.Parameters.AddWithValue("@laborables", .n_hora.Text)
                     insC5.Parameters.AddWithValue("@extra", ControlDeHorasL_Y_E_e)
@@ -1919,10 +1915,10 @@ Partial Public Class Form1
             End If
 
 
-            ' The final labels format shoras, hhora and aadelanto the same way, as H:MM:SS with
-            ' hours beyond 24 folded into the hour field. Day <> 1 is the same test as Day > 1,
-            ' since Day is never below 1. In the loop branches these values cover every employee
-            ' processed.
+            ' The final labels format shoras, total_retraso and total_anticipo the same way, as
+            ' H:MM:SS with hours beyond 24 folded into the hour field. Day <> 1 is the same test as
+            ' Day > 1, since Day is never below 1. In the loop branches these values cover every
+            ' employee processed.
             Dim ControlDeHorasL_Y_E_tb As String = "0"
             Dim ControlDeHorasL_Y_E_b As String = "0"
             Dim ControlDeHorasL_Y_E_D_b As String = "0"
@@ -1951,21 +1947,21 @@ Partial Public Class Form1
             Dim ControlDeHorasL_Y_E_D2_b As String = "0"
             Dim ControlDeHorasL_Y_E_sub2_b As String = "0"
 
-            ' hhora is the summed retraso, shown as hours lost from the schedule.
-            If hhora.Day <> 1 Then
+            ' total_retraso is the summed retraso, shown as hours lost from the schedule.
+            If total_retraso.Day <> 1 Then
 
-                ControlDeHorasL_Y_E_t2_b = 24 * (hhora.Day - 1)
+                ControlDeHorasL_Y_E_t2_b = 24 * (total_retraso.Day - 1)
 
             End If
-            ControlDeHorasL_Y_E_t2_b = Int(ControlDeHorasL_Y_E_t2_b) + hhora.Hour
+            ControlDeHorasL_Y_E_t2_b = Int(ControlDeHorasL_Y_E_t2_b) + total_retraso.Hour
             If Len(ControlDeHorasL_Y_E_t2_b) = 1 Then
                 ControlDeHorasL_Y_E_t2_b = "0" & ControlDeHorasL_Y_E_t2_b
             End If
-            ControlDeHorasL_Y_E_2_b = hhora.Minute
+            ControlDeHorasL_Y_E_2_b = total_retraso.Minute
             If Len(ControlDeHorasL_Y_E_2_b) = 1 Then
                 ControlDeHorasL_Y_E_2_b = "0" & ControlDeHorasL_Y_E_2_b
             End If
-            ControlDeHorasL_Y_E_D2_b = hhora.Second
+            ControlDeHorasL_Y_E_D2_b = total_retraso.Second
             If Len(ControlDeHorasL_Y_E_D2_b) = 1 Then
                 ControlDeHorasL_Y_E_D2_b = "0" & ControlDeHorasL_Y_E_D2_b
             End If
@@ -1977,20 +1973,20 @@ Partial Public Class Form1
             Dim ControlDeHorasL_Y_E_D2 As String = "0"
             Dim ControlDeHorasL_Y_E_sub2 As String = "0"
 
-            ' aadelanto is the summed anticipo, shown as hours added to the schedule.
-            If aadelanto.Day <> 1 Then
-                ControlDeHorasL_Y_E_t2 = 24 * (aadelanto.Day - 1)
+            ' total_anticipo is the summed anticipo, shown as hours added to the schedule.
+            If total_anticipo.Day <> 1 Then
+                ControlDeHorasL_Y_E_t2 = 24 * (total_anticipo.Day - 1)
 
             End If
-            ControlDeHorasL_Y_E_t2 = Int(ControlDeHorasL_Y_E_t2) + aadelanto.Hour
+            ControlDeHorasL_Y_E_t2 = Int(ControlDeHorasL_Y_E_t2) + total_anticipo.Hour
             If Len(ControlDeHorasL_Y_E_t2) = 1 Then
                 ControlDeHorasL_Y_E_t2 = "0" & ControlDeHorasL_Y_E_t2
             End If
-            ControlDeHorasL_Y_E_2 = aadelanto.Minute
+            ControlDeHorasL_Y_E_2 = total_anticipo.Minute
             If Len(ControlDeHorasL_Y_E_2) = 1 Then
                 ControlDeHorasL_Y_E_2 = "0" & ControlDeHorasL_Y_E_2
             End If
-            ControlDeHorasL_Y_E_D2 = aadelanto.Second
+            ControlDeHorasL_Y_E_D2 = total_anticipo.Second
             If Len(ControlDeHorasL_Y_E_D2) = 1 Then
                 ControlDeHorasL_Y_E_D2 = "0" & ControlDeHorasL_Y_E_D2
             End If
