@@ -288,7 +288,7 @@ Partial Public Class Form1
                     ' value starts at offset 4.
                     Dim esto3 As Integer = InStr(result2(t), "id") + 4
                     Dim iddd As Integer
-                    Dim iddd_STR As String
+                    Dim codusuario As String
 
                     Dim queesto3 As String
                     For i2 = esto3 To Len(result2(t))
@@ -298,15 +298,15 @@ Partial Public Class Form1
                         If queesto3 = Chr(34) Then
                             Dim cuantas2 As Integer = i2 - esto3
 
-                            iddd_STR = Mid(result2(t), esto3, cuantas2)
+                            codusuario = Mid(result2(t), esto3, cuantas2)
                             Exit For
                         End If
 
                     Next
 
-                    Text1.Text = Text1.Text & vbNewLine & nombre & " " & iddd_STR & " " & fecha & " " & hora
+                    Text1.Text = Text1.Text & vbNewLine & nombre & " " & codusuario & " " & fecha & " " & hora
 
-                    anotar_fichaje(iddd_STR, fecha, hora, nombre)
+                    anotar_fichaje(codusuario, fecha, hora, nombre)
                 Next
 
 

@@ -91,16 +91,16 @@ Partial Public Class Form1
             Dim dataA As MySqlDataAdapter
             Dim reader As IDataReader
             Dim ds As DataSet
-            Dim lsz As Integer
+            Dim longitud As Integer
             Dim ctexto As String
-            Dim sccad As String
+            Dim codusuario As String
             ' The user code is the text of the selected list entry up to its first space, compared
             ' in lower case.
-            lsz = Len(.usuarioslistados.SelectedItem.ToString())
-            For c As Integer = 1 To lsz
+            longitud = Len(.usuarioslistados.SelectedItem.ToString())
+            For c As Integer = 1 To longitud
                 ctexto = Mid(.usuarioslistados.SelectedItem.ToString(), c, 1)
                 If ctexto = " " Then
-                    sccad = Mid(.usuarioslistados.SelectedItem.ToString(), 1, c - 1)
+                    codusuario = Mid(.usuarioslistados.SelectedItem.ToString(), 1, c - 1)
                     Exit For
                 End If
             Next
@@ -110,7 +110,7 @@ Partial Public Class Form1
                 COMMAND.CommandText = "SELECT * FROM fichajes where fecha between @fecha1 And @fecha2  order by Fecha ASC, Hora ASC"
             Else
                 COMMAND.CommandText = "SELECT id,usuario,fecha,hora,ES FROM fichajes where (codusuario = @codusuario)and (fecha between @fecha1 And @fecha2)   order by Fecha ASC, Hora ASC"
-                COMMAND.Parameters.AddWithValue("@codusuario", LCase(sccad))
+                COMMAND.Parameters.AddWithValue("@codusuario", LCase(codusuario))
             End If
             COMMAND.Parameters.AddWithValue("@fecha1", .fechalistados1.Text)
             COMMAND.Parameters.AddWithValue("@fecha2", .fechalistados2.Text)
@@ -124,12 +124,12 @@ Partial Public Class Form1
             .DataGrid4.DataSource = ds.Tables(0).DefaultView
             DBCon.Close()
 
-            Dim storenumpositioms As Integer
+            Dim mitad_filas As Integer
             Dim gridrows As Integer = .DataGrid4.RowCount
-            If storenumpositioms Mod 2 = 0 Then
-                storenumpositioms = gridrows / 2
+            If mitad_filas Mod 2 = 0 Then
+                mitad_filas = gridrows / 2
             Else
-                storenumpositioms = (gridrows + 1) / 2
+                mitad_filas = (gridrows + 1) / 2
             End If
 
 
@@ -273,7 +273,7 @@ Partial Public Class Form1
 
         Dim fila As Integer = 0
 
-        Dim zydf As String = Format(Now.Date, "yyyy/MM/dd")
+        Dim hoy As String = Format(Now.Date, "yyyy/MM/dd")
         Dim tabla_temporal As String = "temporal_inc_total"
 
         If Not DBCon Is Nothing Then
