@@ -351,7 +351,7 @@ Public Class Form1
 
         Dim cripto As New encriptador
         Dim archivoStream As System.IO.FileStream
-        Dim arhivoStreamWriter As System.IO.StreamWriter
+        Dim archivoStreamWriter As System.IO.StreamWriter
 
         Dim Path As String = "c:\infobso\configuracion\" + (archivo)
         Dim contenido As String
@@ -363,9 +363,9 @@ Public Class Form1
         End If
 
         archivoStream = IO.File.Open(Path, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
-        arhivoStreamWriter = New IO.StreamWriter(archivoStream)
-        arhivoStreamWriter.Write(contenido)
-        arhivoStreamWriter.Close()
+        archivoStreamWriter = New IO.StreamWriter(archivoStream)
+        archivoStreamWriter.Write(contenido)
+        archivoStreamWriter.Close()
 
     End Sub
 
